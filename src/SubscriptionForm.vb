@@ -1,0 +1,6 @@
+''' <summary>
+''' All members come from the designer partial. This half adds none.
+''' </summary>
+Friend Class SubscriptionForm
+
+End Class

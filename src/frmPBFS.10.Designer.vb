@@ -1,0 +1,4 @@
+Partial Class frmPBFS
+    Inherits System.Windows.Forms.Form
+
+End Class
