@@ -498,7 +498,7 @@ Public Class AutoCalculateAnswersCode
     Public Sub AnalyzeMostCommon()
         For i As Integer = 1 To 29
 
-            Dim filePath As String = Path.Combine(My.Application.Info.DirectoryPath, "Database\Previous\TestMode", $"{filterFileAI}{i}.txt")
+            Dim filePath As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database\Previous\TestMode", $"{filterFileAI}{i}.txt")
 
 
             ' A skipped file leaves its slot unchanged, which is 0 on a fresh instance or the
@@ -548,7 +548,7 @@ Public Class AutoCalculateAnswersCode
     Public Sub AnalyzeLeastCommon()
         For i As Integer = 1 To 29
 
-            Dim filePath As String = Path.Combine(My.Application.Info.DirectoryPath, "Database\Previous\TestMode", $"{filterFileAI}{i}.txt")
+            Dim filePath As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database\Previous\TestMode", $"{filterFileAI}{i}.txt")
 
             If Not File.Exists(filePath) Then
                 Console.WriteLine($"File: {filePath} does not exist.")
@@ -593,7 +593,7 @@ Public Class AutoCalculateAnswersCode
     Public Sub AnalyzeAllRows()
         For i As Integer = 1 To 29
 
-            Dim filePath As String = Path.Combine(My.Application.Info.DirectoryPath, "Database\Previous\TestMode", $"{filterFileAI}{i}.txt")
+            Dim filePath As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database\Previous\TestMode", $"{filterFileAI}{i}.txt")
 
             If Not File.Exists(filePath) Then
                 Console.WriteLine($"File: {filePath} does not exist.")
@@ -643,7 +643,7 @@ Public Class AutoCalculateAnswersCode
     End Sub
     Public Sub AnalyzeLastTwoRows()
         For i As Integer = 1 To 29
-            Dim filePath As String = Path.Combine(My.Application.Info.DirectoryPath, "Database\Previous\TestMode", $"{filterFileAI}{i}.txt")
+            Dim filePath As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database\Previous\TestMode", $"{filterFileAI}{i}.txt")
 
             If Not File.Exists(filePath) Then
                 Console.WriteLine($"File: {filePath} does not exist.")
@@ -700,7 +700,7 @@ Public Class AutoCalculateAnswersCode
         Dim cumulativeResults As New Dictionary(Of String, Dictionary(Of Integer, Integer))()
 
         For i As Integer = 1 To 29
-            Dim filePath As String = Path.Combine(My.Application.Info.DirectoryPath, "Database\Previous\TestMode", $"{filterFileAI}{i}.txt")
+            Dim filePath As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database\Previous\TestMode", $"{filterFileAI}{i}.txt")
 
             If Not File.Exists(filePath) Then
                 Console.WriteLine($"File: {filePath} does not exist.")
@@ -773,7 +773,7 @@ Public Class AutoCalculateAnswersCode
         PatternAnalysisResults = cumulativeResults
 
         ' Save cumulative results to a file
-        Dim filePathCumulative As String = Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\PatternAnalysisResults.txt")
+        Dim filePathCumulative As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\PatternAnalysisResults.txt")
         SavePatternAnalysisResultsToFile(cumulativeResults, filePathCumulative)
 
         UpdateAnswersAI = "Patterns"
@@ -786,7 +786,7 @@ Public Class AutoCalculateAnswersCode
         ' here, after the results files were already written.
         Dim statistics = CalculateStatistics(aggregatedData)
         Console.WriteLine($"Mean: {statistics("Mean")}, Median: {statistics("Median")}, Mode: {statistics("Mode")}, Standard Deviation: {statistics("StandardDeviation")}")
-        Dim filePathStatistics As String = Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\PatternStatistics.txt")
+        Dim filePathStatistics As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\PatternStatistics.txt")
         SaveStatisticsToFile(statistics, filePathStatistics)
 
         ' Visualize the data
@@ -908,7 +908,7 @@ Public Class AutoCalculateAnswersCode
             ApplyCriteria(selectedCriteria.Item1, selectedCriteria.Item2.Value)
         End If
         ' Save statistics to a file
-        Dim filePath As String = Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\PatternStatistics.txt")
+        Dim filePath As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\PatternStatistics.txt")
         SaveStatisticsToFile(statistics, filePath)
 
         ' Visualize the data
@@ -922,7 +922,7 @@ Public Class AutoCalculateAnswersCode
         Next
 
         ' Save cumulative results to a file
-        Dim filePathCumulative As String = Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\PatternAnalysisResults.txt")
+        Dim filePathCumulative As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\PatternAnalysisResults.txt")
         ' This saves the results captured before ApplyCriteria ran, so the saved file does not
         ' reflect the chosen criteria.
         SavePatternAnalysisResultsToFile(results, filePathCumulative)
@@ -944,7 +944,7 @@ Public Class AutoCalculateAnswersCode
         ' its own slot i-1, so iterations never share a slot. Console lines from different files
         ' can interleave. All iterations finish before the summary below is printed.
         Parallel.For(1, 30, parallelOptions, Sub(i)
-                                                 Dim filePath As String = Path.Combine(My.Application.Info.DirectoryPath, "Database\Previous\TestMode", $"{filterFileAI}{i}.txt")
+                                                 Dim filePath As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database\Previous\TestMode", $"{filterFileAI}{i}.txt")
 
                                                  If Not File.Exists(filePath) Then
                                                      Console.WriteLine($"File: {filePath} does not exist.")
@@ -1357,7 +1357,7 @@ Public Class AutoCalculateAnswersCode
     ''' Writes five lines per filter for all 29 slots, including slots whose files were skipped.
     ''' </summary>
     Public Sub SaveAnalyzeAllRowsResults()
-        Dim filePath As String = Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\Results_AnalyzeAllRows.txt")
+        Dim filePath As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\Results_AnalyzeAllRows.txt")
         Dim results As New StringBuilder()
 
         results.AppendLine("Stored Results for AnalyzeAllRows:")
@@ -1374,7 +1374,7 @@ Public Class AutoCalculateAnswersCode
     End Sub
 
     Public Sub SaveAnalyzeLastTwoResults()
-        Dim filePath As String = Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\Results_AnalyzeLastTwo.txt")
+        Dim filePath As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\Results_AnalyzeLastTwo.txt")
         Dim results As New StringBuilder()
 
         results.AppendLine("Stored Results for AnalyzeLastTwo:")
@@ -1391,7 +1391,7 @@ Public Class AutoCalculateAnswersCode
     End Sub
 
     Public Sub SaveAnalyzePatternsResults()
-        Dim filePath As String = Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\Results_AnalyzePatterns.txt")
+        Dim filePath As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\Results_AnalyzePatterns.txt")
         Dim results As New StringBuilder()
 
         results.AppendLine("Stored Results for AnalyzePatterns:")
@@ -1407,7 +1407,7 @@ Public Class AutoCalculateAnswersCode
         SaveResultsToFile(results.ToString(), filePath)
     End Sub
     Public Sub SaveAnalyzeBetweenLastResults()
-        Dim filePath As String = Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\Results_AnalyzeBetweenLast.txt")
+        Dim filePath As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\Results_AnalyzeBetweenLast.txt")
         Dim results As New StringBuilder()
 
         results.AppendLine("Stored Results for AnalyzeBetweenLast:")
@@ -1424,7 +1424,7 @@ Public Class AutoCalculateAnswersCode
     End Sub
 
     Public Sub SaveAnalyzeMostCommonResults()
-        Dim filePath As String = Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\Results_AnalyzeMostCommon.txt")
+        Dim filePath As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\Results_AnalyzeMostCommon.txt")
         Dim results As New StringBuilder()
 
         results.AppendLine("Stored Results for AnalyzeMostCommon:")
@@ -1438,7 +1438,7 @@ Public Class AutoCalculateAnswersCode
         SaveResultsToFile(results.ToString(), filePath)
     End Sub
     Public Sub SaveAnalyzeLeastCommonResults()
-        Dim filePath As String = Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\Results_AnalyzeLeastCommon.txt")
+        Dim filePath As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database\AI\Results_AnalyzeLeastCommon.txt")
         Dim results As New StringBuilder()
 
         results.AppendLine("Stored Results for AnalyzeLeastCommon:")

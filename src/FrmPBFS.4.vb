@@ -748,4 +748,16 @@ Partial Public Class FrmPBFS
 
         Application.Restart()
     End Sub
+    ' Filled by issue #6
+    Private Sub BtnCreate_Click(sender As Object, e As EventArgs)
+    End Sub
+    ' Filled by issue #6
+    Private Sub BtnDefaults_Click(sender As Object, e As EventArgs)
+    End Sub
+    ' Filled by issue #6
+    Private Sub BtnCheck_Results_Start_Click(sender As Object, e As EventArgs)
+    End Sub
+    ' Filled by issue #6
+    Private Sub BtnCheck_Results_Close_Click(sender As Object, e As EventArgs)
+    End Sub
 End Class

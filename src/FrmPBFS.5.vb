@@ -146,4 +146,12 @@ Partial Public Class FrmPBFS
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Shows the loading label before the chosen file is read.
+    ''' </summary>
+    Private Sub FileProcessTime()
+        lblLoadingResults.Text = "Loading Results... (Please Wait)"
+        lblLoadingResults.Visible = True
+        lblLoadingResults.Refresh()
+    End Sub
 End Class

@@ -51,6 +51,17 @@ Partial Public Class FrmPBFS
     ''' as zero rather than failing.
     ''' </summary>
     Public _cFmFt As Integer
+    ''' <summary>
+    ''' Ft is the name the filters count kept lines under; it is the same field as _cFmFt.
+    ''' </summary>
+    Public Property Ft As Integer
+        Get
+            Return _cFmFt
+        End Get
+        Set(value As Integer)
+            _cFmFt = value
+        End Set
+    End Property
     Public _cFmSfn As Integer
     Public _checkFilterCount As Integer
     ''' <summary>

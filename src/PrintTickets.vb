@@ -691,4 +691,7 @@ Public Class PrintTickets
             _x += 1
         Loop While _x <= 100
     End Sub
+    ' Filled by issue #9
+    Private Sub Print_PrintPage(sender As Object, e As Printing.PrintPageEventArgs)
+    End Sub
 End Class

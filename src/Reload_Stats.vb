@@ -1,6 +1,13 @@
 Module Reload_Stats
 
     ''' <summary>
+    ''' The splash window's name for ReloadAllStats.
+    ''' </summary>
+    Sub de()
+        ReloadAllStats()
+    End Sub
+
+    ''' <summary>
     ''' Runs only when an internet connection is found; otherwise nothing changes. During splash
     ''' startup the update runs without asking.
     ''' </summary>

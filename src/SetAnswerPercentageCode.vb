@@ -114,16 +114,16 @@ Public Class SetAnswerPercentageCode
                         ' appears in the second, not how often the two appear together. For
                         ' example, 3 matches plus 4 matches gives 7.
                         c = 0
-                        For Each val In filterData(pairIndex)
+                        For Each item In filterData(pairIndex)
                             Dim numVal As Double
-                            If Double.TryParse(val, numVal) AndAlso numVal = sl1 Then
+                            If Double.TryParse(item, numVal) AndAlso numVal = sl1 Then
                                 c += 1
                             End If
                         Next
 
-                        For Each val In filterData(pairIndex + 1)
+                        For Each item In filterData(pairIndex + 1)
                             Dim numVal As Double
-                            If Double.TryParse(val, numVal) AndAlso numVal = sl2 Then
+                            If Double.TryParse(item, numVal) AndAlso numVal = sl2 Then
                                 c += 1
                             End If
                         Next

@@ -651,7 +651,7 @@ Public Class SetAnswersOptions
                 ' This path is relative, so it resolves against the process's current directory,
                 ' not the application folder the other loaders use. Only Filter1 to Filter29 are
                 ' read here, not Filter0.
-                Dim filePath As String = Path.Combine(directoryPath, $"Filter{filterNumber}.txt")
+                Dim filePath As String = IO.Path.Combine(directoryPath, $"Filter{filterNumber}.txt")
 
                 If File.Exists(filePath) Then
                     ' Read the file line by line

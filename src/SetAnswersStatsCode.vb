@@ -7,6 +7,13 @@ Public Class SetAnswersStatsCode
     Private ReadOnly i1 As Integer = 0
 
     ''' <summary>
+    ''' The start-up name for db.
+    ''' </summary>
+    Public Sub LoadStats()
+        db()
+    End Sub
+
+    ''' <summary>
     ''' Tallies 29 answer positions, then runs the follow-up analyses and the save. It writes
     ''' directly to form controls, so it must run on the UI thread, which stays responsive only
     ''' through the DoEvents calls.

@@ -16,7 +16,7 @@ Public Class SetAnswersViewStats
 
         ' Filters are numbered 1 to 29. A missing file is skipped and adds no rows.
         For i As Integer = 1 To 29
-            Dim answerFilePath As String = Path.Combine(folderPath, $"Filter{i}.txt")
+            Dim answerFilePath As String = IO.Path.Combine(folderPath, $"Filter{i}.txt")
             If File.Exists(answerFilePath) Then
                 For Each line As String In File.ReadLines(answerFilePath)
                     ' Only the first space-separated token is counted. A blank line, or one

@@ -17,7 +17,7 @@ Public Class frmGetAveragesAnswers
         For filterIndex As Int32 = 1 To 29
             ' The relative path resolves against the current working directory. A missing file is
             ' skipped without notice.
-            Dim filePath As String = Path.Combine(directoryPath, $"Filter{filterIndex}.txt")
+            Dim filePath As String = IO.Path.Combine(directoryPath, $"Filter{filterIndex}.txt")
 
             ' Process the file if it exists
             If File.Exists(filePath) Then

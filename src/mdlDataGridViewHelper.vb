@@ -25,4 +25,11 @@ Module mdlDataGridViewHelper
         dgv_MainI.AlternatingRowsDefaultCellStyle.BackColor = Color.LightGoldenrodYellow
 
     End Sub
+
+    ''' <summary>
+    ''' Turns on double buffering, which DataGridView keeps in a protected property.
+    ''' </summary>
+    Public Sub EnableDoubleBuffering(ByVal dgv As DataGridView)
+        GetType(DataGridView).GetProperty("DoubleBuffered", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(dgv, True, Nothing)
+    End Sub
 End Module

@@ -41,6 +41,7 @@ Module mdlPublic
     Public RunFilter As Boolean
     Public End_Total, Start_Total, Calculate_Total As Integer
     Public FileDel As String
+    Public FileSavePath As String
     Public FileLength As Integer = 0, FileLengthP As Integer = 0, FileLengthStats As Integer = 0, PatternLen As Integer = 0, FileNumber As Integer
     Public filterFile As String = "1"
     Public Filter1Run As Boolean = False

@@ -234,7 +234,7 @@ Public Class Filter25
                 ' If the check file cannot be opened, the IOException lands in the Catch and
                 ' ckbEnableHCN is not reset.
                 ReadFile(chkStateHCN) '<---------------------------Hot/Cold/Neutral Check File Call
-                FrmPBFS.frmChangeHotColdNeut.ckbEnableHCN.CheckState = False
+                frmChangeHotColdNeut.ckbEnableHCN.CheckState = False
             Catch ex As IOException
                 Console.WriteLine($"Error creating file '{chkStateHCN}': {ex.Message}")
             End Try
@@ -246,7 +246,7 @@ Public Class Filter25
                 Using reader As New StreamReader(chkStateHCN)
                     While reader.Peek() >= 0
                         Dim HCNvariable As CheckState = CType(reader.ReadLine(), Integer)
-                        FrmPBFS.frmChangeHotColdNeut.ckbEnableHCN.CheckState = HCNvariable
+                        frmChangeHotColdNeut.ckbEnableHCN.CheckState = HCNvariable
                     End While
                 End Using
             Catch ex As IOException

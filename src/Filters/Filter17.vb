@@ -1,0 +1,5 @@
+' Filled by issue #8
+Namespace Filters
+    Public Class Filter17
+    End Class
+End Namespace

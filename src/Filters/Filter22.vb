@@ -1,0 +1,5 @@
+' Filled by issue #8
+Namespace Filters
+    Public Class Filter22
+    End Class
+End Namespace

@@ -1,0 +1,9 @@
+' Filled by issue #5
+Public Class TestModeAnswersAllCode
+    Public Sub dd()
+    End Sub
+
+    Public Sub LoadTestModeAnswerAllTab()
+        dd()
+    End Sub
+End Class
