@@ -581,11 +581,11 @@ Partial Public Class FrmPBFS
 
     Public Shared Sub LinkLabel3_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles lnkActivatePBFS.LinkClicked
         ' Process.Start with a URL opens it in the default browser.
-        System.Diagnostics.Process.Start("https://lottery-tools.example/payment.php?username=" & username)
+        System.Diagnostics.Process.Start(ServiceUrl("https://lottery-tools.example/payment.php?username=" & username))
     End Sub
 
     Public Shared Sub LnkActivateMain_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles lnkActivateMain.LinkClicked
-        System.Diagnostics.Process.Start("https://lottery-tools.example/payment.php?username=" & username)
+        System.Diagnostics.Process.Start(ServiceUrl("https://lottery-tools.example/payment.php?username=" & username))
     End Sub
 
 

@@ -35,7 +35,7 @@ Public Module LotteryNumberExtractor
         ' out, which throws WebDriverTimeoutException.
         Try
             ' Define the URL of the webpage
-            Dim url As String = "http://www.lotterypowerpicks.com/pb_hotcold.htm"
+            Dim url As String = ServiceUrl("http://www.lotterypowerpicks.com/pb_hotcold.htm")
             ' Navigate to the URL
             driver.Navigate().GoToUrl(url)
 

@@ -14,7 +14,7 @@ Module MdlCheckInternetConnection
 
     Public Function CheckForInternetConnection() As Boolean
         Try
-            Dim request As HttpWebRequest = CType(WebRequest.Create("https://www.google.com"), HttpWebRequest)
+            Dim request As HttpWebRequest = CType(WebRequest.Create(ServiceUrl("https://www.google.com")), HttpWebRequest)
             ' Timeout is in milliseconds, so the check can block for up to 50 seconds.
             request.Timeout = 50000
 

@@ -32,7 +32,7 @@ Public Class frmCreatAccount
                     Dim postData As String = $"username={Uri.EscapeDataString(username)}&password={Uri.EscapeDataString(password)}&email={Uri.EscapeDataString(email)}"
                     Dim byteArray As Byte() = Encoding.UTF8.GetBytes(postData)
 
-                    Dim request As HttpWebRequest = DirectCast(WebRequest.Create("https://accounts-api.example/app/create_account.php"), HttpWebRequest)
+                    Dim request As HttpWebRequest = DirectCast(WebRequest.Create(ServiceUrl("https://accounts-api.example/app/create_account.php")), HttpWebRequest)
                     request.Method = "POST"
                     request.ContentType = "application/x-www-form-urlencoded"
                     ' Byte count, not character count: "é" is one character but two UTF-8 bytes.
@@ -82,7 +82,7 @@ Public Class frmCreatAccount
     ''' False.
     ''' </summary>
     Private Function CheckEmailExists(email As String) As Boolean
-        Dim request As HttpWebRequest = DirectCast(WebRequest.Create($"https://accounts-api.example/app/check_email.php?email={Uri.EscapeDataString(email)}"), HttpWebRequest)
+        Dim request As HttpWebRequest = DirectCast(WebRequest.Create(ServiceUrl($"https://accounts-api.example/app/check_email.php?email={Uri.EscapeDataString(email)}")), HttpWebRequest)
         request.Method = "GET"
 
         Try

@@ -9,7 +9,7 @@ Public Class frmDownloadingUpdate
 
     Private Async Sub frmDownloadingUpdate_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim strLatestVer As String = mdlLatestVersion.LatestVer().Replace(".", "_")
-        Dim strDownloadFile As String = $"https://downloads.example/download/PBFS_{strLatestVer}.exe"
+        Dim strDownloadFile As String = ServiceUrl($"https://downloads.example/download/PBFS_{strLatestVer}.exe")
         Dim updateDir As String = $"{My.Application.Info.DirectoryPath}\Update"
         Dim updateFilePath As String = $"{updateDir}\PBFS_Update.exe"
         If Not Directory.Exists(updateDir) Then

@@ -34,7 +34,7 @@ Public Class frmForgotPassword
                 Dim postBytes As Byte() = Encoding.UTF8.GetBytes(postData)
 
                 ' Create an HttpWebRequest
-                Dim request As HttpWebRequest = CType(WebRequest.Create("https://service.example/app/request_password_reset.php"), HttpWebRequest)
+                Dim request As HttpWebRequest = CType(WebRequest.Create(ServiceUrl("https://service.example/app/request_password_reset.php")), HttpWebRequest)
                 request.Method = "POST"
                 request.ContentType = "application/x-www-form-urlencoded"
                 ' This must be set before GetRequestStream and must equal the number of bytes

@@ -172,7 +172,7 @@ Partial Public Class FrmPBFS
             ' are deleted and before anything is downloaded.
             ParseDrawingDate(lblDd.Text)
 
-            Dim url = "https://www.texaslottery.com/export/sites/lottery/Games/Powerball/Winning_Numbers/print.html_2013354932.html"
+            Dim url = ServiceUrl("https://www.texaslottery.com/export/sites/lottery/Games/Powerball/Winning_Numbers/print.html_2013354932.html")
             Dim updateLines() As String = DownloadUpdateData(url)
 
             Dim drawingDetails As List(Of String()) = GetLatestDrawingDetails(updateLines)
@@ -448,7 +448,7 @@ Partial Public Class FrmPBFS
     Public Sub GetPowerBallNumbers()
         'website where we will read the next drawing
         Dim nextWc As New System.Net.WebClient
-        Dim nextWebsite As String = "https://www.lotteryusa.com/powerball/"
+        Dim nextWebsite As String = ServiceUrl("https://www.lotteryusa.com/powerball/")
         Dim nextR As StreamReader = New StreamReader(nextWc.OpenRead(nextWebsite))
         Dim nextStr As String = nextR.ReadToEnd 'storing the website source code into a string
         Dim nextL() As String 'an array which will contain all the lines of the code
@@ -465,7 +465,7 @@ Partial Public Class FrmPBFS
 
         'website where we will read the data
         Dim webClient1 As New System.Net.WebClient
-        Dim website As String = "https://www.texaslottery.com/export/sites/lottery/Games/Powerball/index.html#LastDraw"
+        Dim website As String = ServiceUrl("https://www.texaslottery.com/export/sites/lottery/Games/Powerball/index.html#LastDraw")
 
         Dim r As StreamReader = New StreamReader(webClient1.OpenRead(website))
         Dim str As String = r.ReadToEnd 'storing the website source code into a string

@@ -20,7 +20,7 @@ Public Class frmResetPassword
                 Dim postData As String = $"token={Uri.EscapeDataString(token)}&password={Uri.EscapeDataString(password)}"
                 Dim data As Byte() = Encoding.UTF8.GetBytes(postData)
 
-                Dim req As HttpWebRequest = WebRequest.Create("https://app-portal.example/app/reset_password.php")
+                Dim req As HttpWebRequest = WebRequest.Create(ServiceUrl("https://app-portal.example/app/reset_password.php"))
                 req.Method = "POST"
                 req.ContentType = "application/x-www-form-urlencoded"
                 req.ContentLength = data.Length

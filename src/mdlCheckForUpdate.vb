@@ -9,7 +9,7 @@ Public Module mdlCheckForUpdate
     ''' </summary>
     Public Function IsUpdateAvailable(currentVersion As String) As Boolean
         Try
-            Dim url As String = "https://updates.example/app/check_update.php"
+            Dim url As String = ServiceUrl("https://updates.example/app/check_update.php")
             Dim request As HttpWebRequest = CType(WebRequest.Create(url), HttpWebRequest)
             request.Method = "GET"
             request.ContentType = "application/json"

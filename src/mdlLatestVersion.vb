@@ -11,7 +11,7 @@ Module mdlLatestVersion
     ''' </summary>
     Public Function LatestVer() As String
         Try
-            Dim request As HttpWebRequest = CType(WebRequest.Create("https://updates.example/app/check_update.php"), HttpWebRequest)
+            Dim request As HttpWebRequest = CType(WebRequest.Create(ServiceUrl("https://updates.example/app/check_update.php")), HttpWebRequest)
             request.Method = "GET"
             request.ContentType = "application/json"
             Using response As HttpWebResponse = CType(request.GetResponse(), HttpWebResponse)

@@ -1,0 +1,42 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Lays out the program's data files in the test output folder (the program's own folder when it
+''' runs from the tests) and answers the modal boxes a job opens.
+''' </summary>
+Public Module TestSupport
+    Public ReadOnly Property AppDir As String = PB_Filter_System.My.Application.Info.DirectoryPath
+
+    ''' <summary>Writes lines to a file under the program folder, making its folder.</summary>
+    Public Sub WriteData(relativePath As String, ParamArray lines As String())
+        Dim fullPath As String = IO.Path.Combine(AppDir, relativePath)
+        Directory.CreateDirectory(IO.Path.GetDirectoryName(fullPath))
+        File.WriteAllLines(fullPath, lines)
+    End Sub
+
+    Public Function ReadData(relativePath As String) As String()
+        Return File.ReadAllLines(IO.Path.Combine(AppDir, relativePath))
+    End Function
+
+    Public Sub DeleteData(relativePath As String)
+        Dim fullPath As String = IO.Path.Combine(AppDir, relativePath)
+        If File.Exists(fullPath) Then File.Delete(fullPath)
+    End Sub
+
+    ''' <summary>
+    ''' Runs action while a timer answers every modal box that opens (MsgBox, CustomMessageBox,
+    ''' a ShowDialog form) with answer, so the run does not wait on a person.
+    ''' </summary>
+    Public Sub Answering(answer As DialogResult, action As Action)
+        Dim mainForms As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Using closer As New Timer With {.Interval = 200}
+            AddHandler closer.Tick, Sub()
+                                        For Each box In Application.OpenForms.Cast(Of Form)().ToList()
+                                            If box.Modal AndAlso Not mainForms.Contains(box) Then box.DialogResult = answer
+                                        Next
+                                    End Sub
+            closer.Start()
+            action()
+        End Using
+    End Sub
+End Module
