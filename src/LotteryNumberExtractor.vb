@@ -19,6 +19,7 @@ Public Module LotteryNumberExtractor
         ' Set up ChromeDriver options with additional switches
         Dim options As New ChromeOptions()
         options.AddArgument("--headless") ' Run Chrome in headless mode (without GUI)
+        options.AddArgument("--no-sandbox") ' Chromium refuses to start as root without it
         options.AddArgument("--disable-gpu") ' Disable GPU hardware acceleration
         options.AddArgument("--ignore-certificate-errors") ' Ignore SSL certificate errors
         options.AddArgument("--ignore-ssl-errors") ' Ignore general SSL errors

@@ -758,7 +758,7 @@ Partial Public Class FrmPBFS
         ' Call the function to update elapsed time
         UpdateElapsedTime()
     End Sub
-    ' Filled by issue #3
-    Public Sub BtnUpdatePB_Numbers_Click(sender As Object, e As EventArgs)
+    Public Sub BtnUpdatePB_Numbers_Click(sender As Object, e As EventArgs) Handles btnUpdatePB_Numbers.Click
+        GetPowerBallNumbers()
     End Sub
 End Class
