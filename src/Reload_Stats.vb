@@ -175,7 +175,7 @@ Module Reload_Stats
 
 
                 ' Training from file runs only when FirstRun is False.
-                If My.Settings.FirstRun = False Then frmSetAnswersAIML.btnTrainFromFile.PerformClick()
+                If My.Settings.FirstRun = False Then frmSetAnswersAIML.Show() : frmSetAnswersAIML.btnTrainFromFile.PerformClick()
             Else
                 System.Windows.Forms.Application.DoEvents()
                 If Splash_Load = True Then FrmPBFS.Show()

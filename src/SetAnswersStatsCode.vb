@@ -1367,14 +1367,14 @@ Public Class SetAnswersStatsCode
 
             'store all answers to array for use in not used filters
 
-            TestModeAnswersAll.btnSaveTMA.PerformClick()
+            TestModeAnswersAll.btnSaveTMA_Click(TestModeAnswersAll.btnSaveTMA, EventArgs.Empty)
 
             FrmPBFS.Label5.Text = "Please Wait... Calculating Set Answers Stats (31 of 32)"
             Splash_Intro.lblInfo.Text = "Calculating... Set Answers Stats (31 of 32)"
             Application.DoEvents()
 
-            ' PerformClick runs the save handler before returning, so the ready message appears
-            ' only after the save has finished.
+            ' The save handler is called directly (PerformClick does nothing on the hidden form),
+            ' so the ready message appears only after the save has finished.
             FrmPBFS.Label5.Text = "Select Filters To Run... (Ready)"
             Splash_Intro.lblInfo.Text = "PBFS... (Ready)"
 
