@@ -102,7 +102,6 @@ Partial Class CustomMessageBox
         Me.Name = "CustomMessageBox"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.TopMost = True
-        AddHandler Me.Load, AddressOf Me.CustomMessageBox_Load
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -567,6 +567,7 @@ Partial Class FrmPBFS
         Me.tabCheck_Results.BackColor = System.Drawing.Color.Transparent
         Me.tabCheck_Results.BackgroundImage = CType(resources.GetObject("tabCheck_Results.BackgroundImage"), System.Drawing.Image)
         Me.tabCheck_Results.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.tabCheck_Results.Controls.Add(Me.Prize_Chart)
         Me.tabCheck_Results.Controls.Add(Me.GroupBox1)
         Me.tabCheck_Results.Controls.Add(Me.btnPrize_Chart)
         Me.tabCheck_Results.Controls.Add(Me.Label29)
@@ -763,7 +764,6 @@ Partial Class FrmPBFS
         Me.cmbFilter.Name = "cmbFilter"
         Me.cmbFilter.Size = New System.Drawing.Size(230, 23)
         Me.cmbFilter.TabIndex = 95
-        AddHandler Me.cmbFilter.SelectedIndexChanged, AddressOf Me.CmbFilter_SelectedIndexChanged
         '
         'CmbPP
         '

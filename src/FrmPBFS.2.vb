@@ -379,6 +379,7 @@ Partial Public Class FrmPBFS
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
         Me.dgvViewResults = New System.Windows.Forms.DataGridView()
         Me.Button10 = New System.Windows.Forms.Button()
+        Me.Prize_Chart = New CodeVendor.Controls.Grouper()
         Me.Button11 = New System.Windows.Forms.Button()
         Me.PictureBox4 = New System.Windows.Forms.PictureBox()
         Me.Label21 = New System.Windows.Forms.Label()
@@ -693,7 +694,6 @@ Partial Public Class FrmPBFS
         Me.btnPause.TabIndex = 129
         Me.btnPause.Text = "Pa&use"
         Me.btnPause.UseVisualStyleBackColor = False
-        AddHandler Me.btnPause.Click, AddressOf Me.BtnPause_Click
         '
         'lnkActivateMain
         '

@@ -146,6 +146,16 @@ Partial Class FrmPBFS
         Me.Button10.Text = "Close"
         Me.Button10.UseVisualStyleBackColor = True
         '
+        'Prize_Chart
+        '
+        Me.Prize_Chart.Controls.Add(Me.Button11)
+        Me.Prize_Chart.Controls.Add(Me.PictureBox4)
+        Me.Prize_Chart.Location = New System.Drawing.Point(10, 22)
+        Me.Prize_Chart.Name = "Prize_Chart"
+        Me.Prize_Chart.Size = New System.Drawing.Size(957, 475)
+        Me.Prize_Chart.TabIndex = 125
+        Me.Prize_Chart.Text = "PowerBall Prize Chart"
+        '
         'Button11
         '
         Me.Button11.AutoSize = True

@@ -699,7 +699,7 @@ Partial Public Class FrmPBFS
         End Try
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Button1.Enabled = False
         Try
             gViewResults.Visible = False
@@ -734,7 +734,7 @@ Partial Public Class FrmPBFS
         End If
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs)
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         GroupBox1.Visible = False
     End Sub
 
@@ -748,16 +748,87 @@ Partial Public Class FrmPBFS
 
         Application.Restart()
     End Sub
-    ' Filled by issue #6
-    Private Sub BtnCreate_Click(sender As Object, e As EventArgs)
+    Public Sub BtnCreate_Click(sender As Object, e As EventArgs) Handles btnCreate.Click
+        ' The Alt-key map calls this directly, so a disabled button (a filter run, or no
+        ' subscription) stops it here.
+        If Not btnCreate.Enabled Then Exit Sub
+        Dim master As New MasterDataBase
+        master.CreateMasterDatabase()
     End Sub
-    ' Filled by issue #6
-    Private Sub BtnDefaults_Click(sender As Object, e As EventArgs)
+
+    Public Sub BtnDefaults_Click(sender As Object, e As EventArgs) Handles btnDefaults.Click
+        ' The designer values of the Settings tab's number boxes.
+        txtFirstNumberMinMD.Text = "1"
+        txtSecondNumberMinMD.Text = "3"
+        txtThirdNumberMinMD.Text = "8"
+        txtForthNumberMinMD.Text = "19"
+        txtFifthNumberMinMD.Text = "31"
+        txtFirstNumberMaxMD.Text = "50"
+        txtSecondNumberMaxMD.Text = "59"
+        txtThirdNumberMaxMD.Text = "60"
+        txtForthNumberMaxMD.Text = "68"
+        txtFifthNumberMaxMD.Text = "69"
+        txtPoweBallMaxMD.Text = "29"
     End Sub
-    ' Filled by issue #6
-    Private Sub BtnCheck_Results_Start_Click(sender As Object, e As EventArgs)
+
+    Public Sub BtnCheck_Results_Start_Click(sender As Object, e As EventArgs) Handles btnCheck_Results_Start.Click
+        ' Called directly by the Alt-key map as well, so a disabled button stops it here.
+        If Not btnCheck_Results_Start.Enabled Then Exit Sub
+        If String.IsNullOrEmpty(cmbFilter.Text) Then
+            MsgBox("Select a filter to check.")
+            Exit Sub
+        End If
+        ' Results takes the winning numbers from the drawing shown and fills WB1-5, PBR and CmbPP.
+        Dim S_F As New Results
+        S_F.Check_Results()
     End Sub
-    ' Filled by issue #6
-    Private Sub BtnCheck_Results_Close_Click(sender As Object, e As EventArgs)
+
+    Public Sub BtnCheck_Results_Close_Click(sender As Object, e As EventArgs) Handles btnCheck_Results_Close.Click
+        ' Back to the designer values of the Check Results tab.
+        For Each t As TextBox In {T1, T2, T3, T4, T5, T6}
+            t.Text = "0"
+            t.Enabled = False
+        Next
+        For n As Integer = 0 To 8
+            tabCheck_Results.Controls($"_lblNumbers_{n}").Text = "0"
+        Next
+        RsTotal.Text = "0"
+        lblTotalF.Text = "0"
+        lblCost.Text = "0.00"
+        lblCostPP.Text = "0.00"
+        lblw.Text = "0.00"
+        lblwpp.Text = "0.00"
+        lblMatchR.Text = String.Empty
+        lblInformation.Text = "Information: "
+        pgBar.Value = 0
+        cmbFilter.Text = String.Empty
+        Prize_Chart.Visible = False
+        GroupBox1.Visible = False
+    End Sub
+
+    Public Sub BtnView_Results_Click(sender As Object, e As EventArgs) Handles btnView_Results.Click
+        ' ViewResults lists the lines the last check matched.
+        ViewResults.Show()
+    End Sub
+
+    Public Sub BtnPrintTcks_Click(sender As Object, e As EventArgs) Handles btnPrintTcks.Click
+        PrintTickets.Show()
+    End Sub
+
+    Public Sub BtnPrize_Chart_Click(sender As Object, e As EventArgs) Handles btnPrize_Chart.Click
+        Prize_Chart.Visible = True
+    End Sub
+
+    Public Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
+        Prize_Chart.Visible = False
+    End Sub
+
+    Public Sub BtnSelectResume_Click(sender As Object, e As EventArgs) Handles btnSelectResume.Click
+        ' The next filter run starts from the chosen list (GetFilterFileName takes its first word).
+        If String.IsNullOrEmpty(CmbResume.Text) Then
+            MsgBox("Select a filter list to resume from.")
+            Exit Sub
+        End If
+        FilterResumeClicked = True
     End Sub
 End Class

@@ -621,7 +621,6 @@ Partial Class FrmPBFS
         Me.Label51.Size = New System.Drawing.Size(40, 19)
         Me.Label51.TabIndex = 164
         Me.Label51.Text = "Edit"
-        AddHandler Me.Label51.Click, AddressOf Me.Label51_Click
         '
         'Label50
         '

@@ -41,10 +41,11 @@ Public Class MasterDataBase
 
             End If
 
-            ' 200,000,001 slots. ResultsSave is raised before each store, so from 0 it fills index
-            ' 1 upward, matching the save loop. More lines than that raise
-            ' IndexOutOfRangeException.
+            ' 200,000,001 slots. ResultsSave (a filter run leaves its count there) restarts at 0 and
+            ' is raised before each store, so it fills index 1 upward, matching the save loop. More
+            ' lines than that raise IndexOutOfRangeException.
             Dim ArrayResults(200000000) As String
+            ResultsSave = 0
 
             ' Val gives 0 for non-numeric text, so that loop does not run and no lines are built.
             Dim num1max As Integer = Val(FrmPBFS.txtFirstNumberMaxMD.Text)

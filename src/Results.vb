@@ -177,14 +177,18 @@ Public Class Results
         Dim OpFilter(FileLength) As String
 
         i = 0
+        ' The stored matches start afresh with each check, indexed by line like the totals below,
+        ' so View Results lists this check's lines only.
+        x_Count = 0
+        For Each stored In {WB1_DgV, WB2_DgV, WB3_DgV, WB4_DgV, WB5_DgV, PB_DgV}
+            Array.Clear(stored, 0, stored.Length)
+        Next
 
         Using sr As StreamReader = New StreamReader($"{My.Application.Info.DirectoryPath}/Database/Filters/{filterFile}")
 
             While sr.Peek >= 0
 
                 i += 1
-                ' x_Count is not reset in this method. Across runs it keeps growing, while i
-                ' restarts from 0.
                 x_Count += 1
 
                 OpFilter(i) = sr.ReadLine
@@ -358,9 +362,9 @@ Public Class Results
                 BuxWinTotalPpBox = Math.Abs(BuxWinTotalBox * _ppTimes + Val(Win5Box))
                 TotalCounter1 = Math.Abs(Val(LWnBox + BuxWinTotalBox + LWpBox))
 
-                ' Both per-line arrays store the running totals up to line i, not the amount won
-                ' on that line.
-                Win_Total_DG(i) = LWnBox
+                ' Both per-line arrays store the running totals up to line i (those lblw and lblwpp
+                ' show), not the amount won on that line.
+                Win_Total_DG(i) = TotalCounter1
                 ' LWpBox is already inside WinTotalPpBox, so it is subtracted to avoid counting it
                 ' twice. For example, with a multiplier of 2, one 3-match (7) and one
                 ' Powerball-only line (4), the total is 14 + 8 = 22.

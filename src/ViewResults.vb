@@ -1,8 +1,6 @@
 Public Class ViewResults
     Private Sub ViewResults_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' The designer defines eight columns; setting the count to seven drops the last one,
-        ' PowerPlay.
-        DgvView_Results.ColumnCount = 7
+        DgvView_Results.ColumnCount = 8
         DgvView_Results.Columns(0).Name = "WB 1"
         DgvView_Results.Columns(1).Name = "WB 2"
         DgvView_Results.Columns(2).Name = "WB 3"
@@ -10,17 +8,16 @@ Public Class ViewResults
         DgvView_Results.Columns(4).Name = "WB 5"
         DgvView_Results.Columns(5).Name = "PB"
         DgvView_Results.Columns(6).Name = "Winnings"
+        DgvView_Results.Columns(7).Name = "PowerPlay"
 
-        ' Each row supplies three cells; the remaining four are null and show the grid's
-        ' NullValue, "00".
-        Dim row As String() = New String() {"", "", ""}
-        DgvView_Results.Rows.Add(row)
-        row = New String() {"", "", ""}
-        DgvView_Results.Rows.Add(row)
-        row = New String() {"", "", ""}
-        DgvView_Results.Rows.Add(row)
-        row = New String() {"", "", ""}
-        DgvView_Results.Rows.Add(row)
+        ' One row per line of the last check that matched a number, with the totals up to that
+        ' line. Numbers it did not match are null and show the grid's NullValue, "00".
+        For k As Integer = 1 To x_Count
+            If WB1_DgV(k) & WB2_DgV(k) & WB3_DgV(k) & WB4_DgV(k) & WB5_DgV(k) & PB_DgV(k) <> String.Empty Then
+                DgvView_Results.Rows.Add(WB1_DgV(k), WB2_DgV(k), WB3_DgV(k), WB4_DgV(k), WB5_DgV(k), PB_DgV(k),
+                                         Format(Win_Total_DG(k), "Currency"), Format(Win_Total_PowerP_DG(k), "Currency"))
+            End If
+        Next
         Application.DoEvents()
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click

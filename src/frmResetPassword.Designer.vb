@@ -125,7 +125,6 @@ Partial Class frmResetPassword
         Me.btnClose.TabIndex = 8
         Me.btnClose.Text = "Close"
         Me.btnClose.UseVisualStyleBackColor = True
-        AddHandler Me.btnClose.Click, AddressOf Me.btnClose_Click
         '
         'frmResetPassword
         '
