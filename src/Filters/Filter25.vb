@@ -74,7 +74,7 @@ Public Class Filter25
     ''' gone.
     ''' </summary>
     Public Sub New()
-        MyBase.New
+        MyBase.New(25)
         UpdateProgress(1, 6, "Calculating Stats...", FrmPBFS)
         Try
             Call ProcessFiles()
