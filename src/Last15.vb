@@ -24,11 +24,13 @@ Public Class Last15
         If File.Exists(CKF) Then
             If Test_Mode = True And BothLastADynamic = False Then
                 Using R As New StreamReader(My.Application.Info.DirectoryPath & "/Database/" & "PB_Drawings_Compare.txt")
+                    ' Test record n is scored against the drawings from line n on: the lines
+                    ' before it are skipped once.
+                    Dim y As Integer = TestModeiCount - 1
+                    For x = 1 To y
+                        R.ReadLine()
+                    Next
                     Do While R.Peek >= 0
-                        Dim y As Integer = TestModeiCount - 1
-                        For x = 1 To y
-                            R.ReadLine()
-                        Next
                         l2 += 1
                         iData(l2) = R.ReadLine
                         BothLastA(fp) = Mid(iData(l2), 1, 2)

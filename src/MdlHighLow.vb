@@ -19,7 +19,7 @@ Module MdlHighLow
     ''' <summary>
     ''' Follows the same rule as FindHigh, so an empty array throws.
     ''' </summary>
-    Private Function FindLownumber(ByVal lown() As Integer) As Integer
+    Public Function FindLownumber(ByVal lown() As Integer) As Integer
 
         Dim minNum As Integer = lown(0)
 

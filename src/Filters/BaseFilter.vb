@@ -32,6 +32,16 @@ Public MustInherit Class BaseFilter
         End Get
     End Property
 
+    ''' <summary>White ball k of past drawing d (d = 1 the newest), as Last15 loads them.</summary>
+    Protected Shared Function Drawn(d As Integer, k As Integer) As Integer
+        Return CInt(Val(BothLastA(5 * (d - 1) + k)))
+    End Function
+
+    ''' <summary>The Powerball of past drawing d (d = 1 the newest).</summary>
+    Protected Shared Function DrawnPB(d As Integer) As Integer
+        Return CInt(Val(BothLast_PBA(d)))
+    End Function
+
     ' This is a shared UI update
     Protected Sub UpdateProgress(stepNumber As Integer, totalSteps As Integer, message As String, frm As FrmPBFS)
         frm.Label5.Text = $"{message} ({stepNumber} of {totalSteps})"

@@ -28,7 +28,7 @@ Public Class Filter02
     Protected Overrides Function Score(n() As Integer) As Boolean()
         Dim pass(Checks) As Boolean
         For j As Integer = 1 To 6
-            Dim r As Integer = Reversed(CInt(Val(If(j <= 5, BothLastA(j), BothLast_PBA(1)))))
+            Dim r As Integer = Reversed(If(j <= 5, Drawn(1, j), DrawnPB(1)))
             For k As Integer = 1 To 5
                 pass(5 * (j - 1) + k) = n(k) <> r
             Next

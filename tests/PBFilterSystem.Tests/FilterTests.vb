@@ -5,8 +5,8 @@ Imports PB_Filter_System.Filters
 ''' boxes and answer files set, then the start button's handler.
 ''' </summary>
 Public Class FilterTests
-    ' Drawings newest first: white balls, then the Powerball.
-    Private Shared ReadOnly History As String() = {"12 23 34 45 56 07", "03 14 25 36 47 18", "05 16 27 38 49 20", "06 17 28 39 50 21"}
+    ' 47 drawings newest first (white balls, then the Powerball): four, then fillers no line meets.
+    Private Shared ReadOnly History As String() = {"12 23 34 45 56 07", "03 14 25 36 47 18", "05 16 27 38 49 20", "06 17 28 39 50 21"}.Concat(Enumerable.Repeat("61 62 63 64 65 26", 43)).ToArray()
 
     ''' <summary>
     ''' Lays out the history, the list and the answer ranges (filter, low, high), checks the
@@ -35,7 +35,7 @@ Public Class FilterTests
         PB_Filter_System.My.Settings.AutoRun = False
         FilterNumber = 0
         filterFile = "Smart_List.txt"
-        TestModeiCount = 0
+        Test_Mode = False
         ' The main window loads the last drawings when it starts; test mode reloads them per line.
         Dim last As New Last15()
         last.Last15WithSingles()
@@ -51,5 +51,86 @@ Public Class FilterTests
     Public Sub Filter02KeepsLinesWithoutReversedNumbers()
         ' 31 follows 13 and 43 is the last drawing's 34 reversed: 32 of 34 checks pass.
         AssertKeeps(2, 33, 34, "01 02 03 04 05 06", "13 31 43 50 60 03")
+    End Sub
+
+    <Fact>
+    Public Sub Filter03KeepsLinesWithoutCrossedNumbers()
+        ' 13 and 22 cross the digits of the last drawing's 12 and 23.
+        AssertKeeps(3, 21, 22, "01 09 10 11 60 06", "13 22 40 50 60 06")
+    End Sub
+
+    <Fact>
+    Public Sub Filter04KeepsLinesWithoutLeapFrogs()
+        ' 34 and 45 are the last drawing's third and fourth balls, two places over.
+        AssertKeeps(4, 11, 12, "01 02 04 05 06 07", "34 45 50 60 65 06")
+    End Sub
+
+    <Fact>
+    Public Sub Filter05KeepsLinesWithoutSumsOrDifferences()
+        ' 35 = 12 + 23 and 46 = 12 + 34.
+        AssertKeeps(5, 34, 35, "01 02 04 06 08 10", "01 02 04 35 46 10")
+    End Sub
+
+    <Fact>
+    Public Sub Filter07KeepsLinesWithoutLastNumbersOrDigits()
+        ' 12 is the last drawing's first ball: same number, in the drawing, same units, same tens.
+        AssertKeeps(7, 40, 41, "01 04 05 06 08 10", "12 14 15 16 18 10")
+    End Sub
+
+    <Fact>
+    Public Sub Filter17ChecksTheHighLowBandsWhenSet()
+        Dim keep As String = "05 10 35 55 60 06", outside As String = "21 25 28 29 31 06"
+        WriteData("Database/HighLow/high_low_values.txt", "40,20,10,30,50,60", "50,30,1,20,45,69")
+        RunChain({keep, outside}, False, {17, 4, 5})
+        Assert.Equal({keep}, ReadData("Database/Filters/lotto_filter1.txt"))
+        DeleteData("Database/HighLow/high_low_values.txt")
+        RunChain({keep, outside}, False, {17, 4, 5})
+        Assert.Equal({keep, outside}, ReadData("Database/Filters/lotto_filter1.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub Filter19KeepsLinesWithoutMultiples()
+        ' 10 is a multiple of 5 and 24 of the last drawing's 12.
+        AssertKeeps(19, 28, 29, "05 07 11 13 17 06", "05 10 24 25 26 06")
+    End Sub
+
+    <Fact>
+    Public Sub Filter20KeepsLinesWithoutSumsOrDifferencesOfItsOwn()
+        ' 2 + 4 = 6, and 4 - 2, 6 - 4, 40 - 20 and 6 - 2 are balls of the line.
+        AssertKeeps(20, 11, 12, "01 03 07 15 31 06", "02 04 06 20 40 06")
+    End Sub
+
+    <Fact>
+    Public Sub Filter22KeepsLinesWithoutHalvesOrDoubles()
+        ' 24 and 46 double the last drawing's 12 and 23.
+        AssertKeeps(22, 41, 42, "01 02 04 09 11 06", "01 02 24 46 60 06")
+    End Sub
+
+    <Fact>
+    Public Sub Filter28KeepsLinesWithoutSortedNumbers()
+        ' 03 and 14 are the second drawing's two smallest balls; 07 is the last Powerball.
+        AssertKeeps(28, 235, 236, "01 02 04 07 08 09", "03 14 40 50 60 07")
+    End Sub
+
+    <Fact>
+    Public Sub TwoFiltersInAChainWriteOneListEach()
+        ' Filter 4 drops the second line, filter 19 the third.
+        Dim both As String = "05 07 11 13 17 06"
+        RunChain({both, "34 45 50 60 65 06", "05 10 24 25 26 06"}, False, {4, 11, 12}, {19, 28, 29})
+        Assert.Equal({both, "05 10 24 25 26 06"}, ReadData("Database/Filters/lotto_filter1.txt"))
+        Assert.Equal({both}, ReadData("Database/Filters/lotto_filter2.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub TestModeWritesScoreAndFailedLogs()
+        ' Each line is scored against the drawings from its own place in the history on: the
+        ' first against all of them, the second from the second drawing on. Filter 28's scores and
+        ' check numbers have three digits.
+        RunChain({"03 14 41 50 60 07", "01 02 04 07 08 09"}, True, {2, 0, 34}, {28, 0, 236})
+        Assert.Equal({"33 03 14 41 50 60", "34 01 02 04 07 08"}, ReadData("Database/Previous/TestMode/Filter2.txt"))
+        Assert.Equal({"33 03 14 41 50 60 32"}, ReadData("Database/Previous/TestMode/Failed/Filter2.txt"))
+        Assert.Equal({"233 03 14 41 50 60", "236 01 02 04 07 08"}, ReadData("Database/Previous/TestMode/Filter28.txt"))
+        Assert.Equal({"233 03 14 41 50 60 006", "233 03 14 41 50 60 007", "233 03 14 41 50 60 236"}, ReadData("Database/Previous/TestMode/Failed/Filter28.txt"))
+        Assert.False(File.Exists(IO.Path.Combine(AppDir, "Database/Filters/lotto_filter1.txt")))
     End Sub
 End Class
