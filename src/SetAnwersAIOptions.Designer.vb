@@ -263,7 +263,7 @@ Partial Class SetAnwersAIOptions
         Me.cmbPatternRecognitionAlgorithm.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbPatternRecognitionAlgorithm.Font = New System.Drawing.Font("Arial", 10.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmbPatternRecognitionAlgorithm.FormattingEnabled = True
-        Me.cmbPatternRecognitionAlgorithm.Items.AddRange(New Object() {"K-Nearest Neighbors (KNN)", "Support Vector Machines (SVM)", "Decision Trees", "Neural Networks", "Clustering Algorithm (K-Means)", "Most Likely Patterns", "Least Likely Patterns", "Top Patterns", "Bottom Patterns"})
+        Me.cmbPatternRecognitionAlgorithm.Items.AddRange(New Object() {"K-Nearest Neighbors (KNN)", "Support Vector Machines (SVM)", "Decision Trees", "Neural Networks", "Clustering Algorithms (e.g., K-Means)", "Most Likely Patterns", "Least Likely Patterns", "Top Patterns", "Bottom Patterns"})
         Me.cmbPatternRecognitionAlgorithm.Location = New System.Drawing.Point(187, 354)
         Me.cmbPatternRecognitionAlgorithm.Name = "cmbPatternRecognitionAlgorithm"
         Me.cmbPatternRecognitionAlgorithm.Size = New System.Drawing.Size(276, 29)

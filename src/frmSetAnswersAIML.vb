@@ -481,6 +481,11 @@ Public Class frmSetAnswersAIML
         Console.WriteLine("Predictions successfully saved and populated.")
         FrmPBFS.Label5.Text = "Predictions successfully saved and populated.."
         lblPW.Text = "Predictions successfully saved" & vbCrLf & "and populated.."
+        ' The predictions go into the SetAnswers boxes.
+        For i As Integer = 1 To 29
+            SetAnswers.Controls("sAF" & i).Text = sA(i).ToString
+            SetAnswers.Controls("sAF" & i & "b").Text = sAb(i).ToString
+        Next
         ' Assigning Text to Single relies on implicit conversion. Non-numeric text throws, the
         ' error is logged, and that sAF box is left unchanged. Each sAF box ends up with the
         ' smaller of its pair.
@@ -499,15 +504,6 @@ Public Class frmSetAnswersAIML
                 Console.WriteLine($"Error updating sAF{i}: {ex.Message}")
             End Try
         Next
-        ' ToList copies the open forms first, because closing a form removes it from
-        ' Application.OpenForms during the loop. Every form except FrmPBFS is closed, including
-        ' this one.
-        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If frm IsNot FrmPBFS Then
-                frm.Close()
-            End If
-        Next
-        Application.DoEvents()
         ' The answer files below are written from sA and sAb as read back here.
         With SetAnswers
             sA(1) = .sAF1.Text
@@ -570,6 +566,15 @@ Public Class frmSetAnswersAIML
             sAb(28) = .sAF28b.Text
             sAb(29) = .sAF29b.Text
         End With
+        ' ToList copies the open forms first, because closing a form removes it from
+        ' Application.OpenForms during the loop. Every form except FrmPBFS is closed, including
+        ' this one and SetAnswers, so the boxes are read back first.
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If frm IsNot FrmPBFS Then
+                frm.Close()
+            End If
+        Next
+        Application.DoEvents()
         ' Each file is deleted and then opened for append, so it ends up holding exactly one value
         ' with no trailing newline.
         x = 1
