@@ -33,6 +33,7 @@ Partial Class VisualizationForm
         '
         Me.dgvVisualization.AllowUserToAddRows = False
         Me.dgvVisualization.AllowUserToDeleteRows = False
+        Me.dgvVisualization.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.dgvVisualization.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvVisualization.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colNumber, Me.colCount})
         Me.dgvVisualization.Location = New System.Drawing.Point(12, 12)
@@ -48,7 +49,6 @@ Partial Class VisualizationForm
         Me.colNumber.MinimumWidth = 6
         Me.colNumber.Name = "colNumber"
         Me.colNumber.ReadOnly = True
-        Me.colNumber.Width = 120
         '
         'colCount
         '
@@ -56,7 +56,6 @@ Partial Class VisualizationForm
         Me.colCount.MinimumWidth = 6
         Me.colCount.Name = "colCount"
         Me.colCount.ReadOnly = True
-        Me.colCount.Width = 120
         '
         'btnVisualizationClose
         '
