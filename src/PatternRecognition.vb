@@ -38,6 +38,7 @@ Public Class PatternRecognition
     ''' descent on the hinge loss; each row takes the label whose machine scores it highest.
     ''' </summary>
     Public Function SupportVectorMachines(data As Double()(), labels As Integer()) As Integer()
+        If data.Length = 0 Then Return New Integer() {} ' an empty block (no changes) has nothing to learn
         Dim x = Scale(data)
         Dim classes = labels.Distinct().ToArray()
         Dim weights(classes.Length - 1)() As Double
@@ -68,6 +69,7 @@ Public Class PatternRecognition
     ''' purest halves (Gini), to a depth of 4; a leaf predicts its most common label.
     ''' </summary>
     Public Function DecisionTrees(data As Double()(), labels As Integer()) As Integer()
+        If data.Length = 0 Then Return New Integer() {} ' an empty block (no changes) has nothing to learn
         Dim predictions(data.Length - 1) As Integer
         GrowTree(data, labels, Enumerable.Range(0, data.Length).ToList(), 4, predictions)
         Return predictions
@@ -112,6 +114,7 @@ Public Class PatternRecognition
     ''' trained by back-propagation; each row takes the label with the highest output.
     ''' </summary>
     Public Function NeuralNetworks(data As Double()(), labels As Integer()) As Integer()
+        If data.Length = 0 Then Return New Integer() {} ' an empty block (no changes) has nothing to learn
         Dim x = Scale(data)
         Dim classes = labels.Distinct().ToArray()
         Dim inputs As Integer = x(0).Length

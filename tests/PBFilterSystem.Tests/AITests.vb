@@ -33,6 +33,8 @@ Public Class AITests
             ' Each learns the groups well enough to give most rows their own count (a linear SVM
             ' cannot cut the middle group off in one dimension)
             Assert.True(predictions.Where(Function(p, i) p = labels(i)).Count() >= 8, String.Join(",", predictions))
+            ' An empty block (a file with no changes) gives no predictions
+            Assert.Empty(predict(New Double()() {}, New Integer() {}))
         Next
 
         ' K-means gives a cluster index per row: the three runs of numbers fall in three clusters
@@ -60,7 +62,6 @@ Public Class AITests
         options.Show()
         ' Answers All, both answers: the least and the most likely answer of each filter's log
         options.cmbAIAll.SelectedItem = "Calculate Both Answers"
-        options.cmbPatternRecognitionAlgorithm.SelectedItem = "Clustering Algorithms (e.g., K-Means)"
         options.btnSelect.PerformClick()
 
         Dim answers = PB_Filter_System.My.Forms.SetAnswers
