@@ -228,7 +228,11 @@ Public Class SetAnswersOptions
         With dgv
             .ColumnHeadersDefaultCellStyle.Font = New Font("Arial", 10, FontStyle.Bold)
 
+            ' Mono sizes each added column over rows that lack its cell yet: size once all are in.
+            Dim sizeMode = .AutoSizeColumnsMode
+            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
             .ColumnCount = 7
+            .AutoSizeColumnsMode = sizeMode
             .Columns(0).Name = "Answer:"
             .Columns(1).Name = "WB1:"
             .Columns(2).Name = "WB2:"
@@ -347,7 +351,8 @@ Public Class SetAnswersOptions
     End Sub
 #Disable Warning IDE1006 ' Naming Styles
     ''' <summary>
-    ''' Same rules as ParseLine. The caller fills these arrays from index 1.
+    ''' Same rules as ParseLine, on a SAP line's first six fields (answer and five balls; the PB,
+    ''' date and prize that follow are not shown). The caller fills these arrays from index 1.
     ''' </summary>
     Public Sub ParseLineS(ByVal line As String, ByVal i As Integer, ByRef saTM1() As String, ByRef saTM2() As String, ByRef saTM3() As String, ByRef saTM4() As String, ByRef saTM5() As String, ByRef saTM6() As String)
 #Enable Warning IDE1006 ' Naming Styles
@@ -355,7 +360,7 @@ Public Class SetAnswersOptions
         line = line.Trim()
 
         ' Split the line into columns based on spaces
-        Dim columns() As String = line.Split(New Char() {" "c})
+        Dim columns() As String = line.Split(New Char() {" "c}).Take(6).ToArray()
 
         ' Check if there are exactly 6 columns
         If columns.Length <> 6 Then
@@ -644,7 +649,7 @@ Public Class SetAnswersOptions
             Dim answerCounts As New Dictionary(Of String, Integer)
 
             ' Specify the directory containing the text files
-            Dim directoryPath As String = "Database\Previous\TestMode"
+            Dim directoryPath As String = "Database/Previous/TestMode"
 
             ' Loop through each text file (e.g., Filter1.txt to Filter29.txt)
             For filterNumber As Integer = 1 To 29

@@ -21,7 +21,10 @@ Public Class SetAnswersViewResults
 
         With dgvSAVR
             .ColumnHeadersDefaultCellStyle.Font = New Font("Arial", 10, FontStyle.Bold)
+            ' Mono sizes each added column over rows that lack its cell yet: size once all are in.
+            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
             .ColumnCount = 9
+            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
             .Columns(0).Name = "Filter:"
             .Columns(1).Name = "Answer:"
             .Columns(2).Name = "WB1:"

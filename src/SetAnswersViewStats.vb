@@ -12,7 +12,7 @@ Public Class SetAnswersViewStats
         ' Two "Yes" lines in Filter3.txt give answerCounts("Yes")(3) = 2.
         Dim answerCounts As New Dictionary(Of String, Dictionary(Of Integer, Integer))()
         ' This is a relative path, so it resolves against the process's current working directory.
-        Dim folderPath As String = "Database\Previous\TestMode"
+        Dim folderPath As String = "Database/Previous/TestMode"
 
         ' Filters are numbered 1 to 29. A missing file is skipped and adds no rows.
         For i As Integer = 1 To 29

@@ -15,7 +15,7 @@ Public Class frmBetweenLastSetAnswers
 
         ' Relative path, so it resolves against the process's current working directory, not the
         ' executable's folder.
-        Dim baseFolderPath As String = "Database\Previous\TestMode"
+        Dim baseFolderPath As String = "Database/Previous/TestMode"
 
         ' Loop through Filter1.txt to Filter29.txt
         For filterNumber As Integer = 1 To 29
@@ -85,7 +85,8 @@ Public Class frmBetweenLastSetAnswers
                                   0)
 
             ' Add data to the DataGridView
-            dgvBLSA.Rows.Add(lastSeen, Answer, count, lastSeen, gap, Math.Round(avgGap, 2))
+            ' The grid has no column for the average gap: Windows drops such a value, Mono throws.
+            dgvBLSA.Rows.Add(lastSeen, Answer, count, lastSeen, gap)
         Next
 
         mdlDataGridViewHelper.SetDataGridViewStyles(dgvBLSA)

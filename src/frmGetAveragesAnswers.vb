@@ -11,7 +11,7 @@ Public Class frmGetAveragesAnswers
         Dim answersByFilter As New Dictionary(Of String, Dictionary(Of Int32, Int32))()
 
         ' Define the directory path
-        Dim directoryPath As String = "Database\Previous\TestMode"
+        Dim directoryPath As String = "Database/Previous/TestMode"
 
         ' Loop through each filter file
         For filterIndex As Int32 = 1 To 29

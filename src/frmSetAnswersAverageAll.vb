@@ -79,7 +79,10 @@ Public Class frmSetAnswersAverageAll
             Next
         Next
 
+        ' Mono sizes each added column over rows that lack its cell yet: size once all are in.
+        dgvAverageAll.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         dgvAverageAll.DataSource = dt
+        dgvAverageAll.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         Application.DoEvents()
         SetDataGridViewStyles(dgvAverageAll)
         lblWaitSaA.Visible = False

@@ -200,7 +200,10 @@ Public Class frmSetAnswersFailedAverage
 
                         With dgvFailedAverage
                             .ColumnHeadersDefaultCellStyle.Font = New Font("Arial", 10, FontStyle.Bold)
+                            ' Mono sizes each added column over rows that lack its cell yet: size once all are in.
+                            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
                             .ColumnCount = 6
+                            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
                             .Columns(0).Name = "Filter:"
                             .Columns(1).Name = "Average:"
                             .Columns(2).Name = "Answer:"

@@ -64,9 +64,12 @@ Public Class frmSetAnswersFailedCount
     Private Sub SetupDataGridView()
         ' The guard stops the columns from being added twice.
         If dgvFailedCount.Columns.Count() = 0 Then
+            ' Mono sizes each added column over rows that lack its cell yet: size once all are in.
+            dgvFailedCount.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
             dgvFailedCount.Columns.Add("Filter", "Filter")
             dgvFailedCount.Columns.Add("Answer", "Answer")
             dgvFailedCount.Columns.Add("FailedCount", "Failed Count")
+            dgvFailedCount.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         End If
     End Sub
 

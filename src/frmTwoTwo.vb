@@ -300,7 +300,8 @@ Public Class frmTwoTwo
                                         CStr(pairCount19(i)), fs19(i), CStr(pairCount20(i)), fs20(i), CStr(pairCount21(i)), fs21(i),
                                         CStr(pairCount22(i)), fs22(i), CStr(pairCount23(i)), fs23(i), CStr(pairCount24(i)), fs24(i),
                                         CStr(pairCount25(i)), fs25(i)}
-                    dgvMCABS.Rows.Add(na)
+                    ' Only the 46 columns' values: Windows drops the rest, Mono throws.
+                    dgvMCABS.Rows.Add(na.Take(dgvMCABS.ColumnCount).ToArray())
                 End While
             End Using
             ' Styles are applied once, after all rows exist.

@@ -514,7 +514,8 @@ Public Class frmTwoTwoNoRepeat
                         Dim row As String() = New String() {matchCount1(i), pairText1(i), matchCount2(i), pairText2(i), matchCount3(i), pairText3(i), matchCount4(i), pairText4(i), matchCount5(i), pairText5(i), matchCount6(i), pairText6(i), matchCount7(i), pairText7(i), matchCount8(i), pairText8(i), matchCount9(i), pairText9(i), matchCount10(i), pairText10(i), matchCount11(i), pairText11(i), matchCount12(i), pairText12(i), matchCount13(i), pairText13(i), matchCount14(i), pairText14(i), matchCount15(i), pairText15(i), matchCount16(i), pairText16(i), matchCount17(i), pairText17(i), matchCount18(i), pairText18(i), matchCount19(i), pairText19(i), matchCount20(i), pairText20(i), matchCount21(i), pairText21(i), matchCount22(i), pairText22(i), matchCount23(i), pairText23(i), matchCount24(i), pairText24(i), matchCount25(i), pairText25(i)}
                         ' One grid row is added per source line, in file order. Rows are never
                         ' cleared in this method, so each call to da appends another full set.
-                        dgvMCABSNR.Rows.Add(row)
+                        ' Only the 46 columns' values: Windows drops the rest, Mono throws.
+                        dgvMCABSNR.Rows.Add(row.Take(.ColumnCount).ToArray())
 
                     End With
                 End While
