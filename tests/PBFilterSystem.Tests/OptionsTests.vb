@@ -195,6 +195,7 @@ Public Class OptionsTests
         Dim nr = Application.OpenForms.OfType(Of frmTwoTwoNoRepeat)().Last()
         Dim nrows = Grid(nr.dgvMCABSNR)
         Assert.Equal(3, nrows.Count)
+        Assert.StartsWith("1|8 2|3|2 3|", nrows(2))
         Answering(DialogResult.OK, Sub() nr.btnSave.PerformClick())
         Assert.Equal(nrows(0).Replace("|", " ") & " ", ReadData(Tm & "TwoTwoNoRepeat.txt")(0))
         nr.Close()
