@@ -249,6 +249,7 @@ Partial Class FrmPBFS
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.Panel2)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.Name = "FrmPBFS"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

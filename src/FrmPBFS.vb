@@ -110,10 +110,9 @@ Partial Public Class FrmPBFS
     Public isDisablingControls As Boolean
     ''' <summary>
     ''' This field has the same name as its type. Inside this class, the bare name FrmPBFSHandler
-    ''' refers to the field. Because it is ReadOnly with no initializer, it can only be set in a
-    ''' constructor and otherwise stays Nothing.
+    ''' refers to the field, which holds the handler FrmPBFS_Load calls.
     ''' </summary>
-    Private ReadOnly FrmPBFSHandler As FrmPBFSHandler
+    Private ReadOnly FrmPBFSHandler As FrmPBFSHandler = New FrmPBFSHandler()
     ''' <summary>
     ''' isProcessing starts as False when the form is created.
     ''' </summary>

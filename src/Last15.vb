@@ -8,10 +8,10 @@ Public Class Last15
     Public Sub Last15WithSingles()
         Dim sfilename As String
         Dim l2 As Integer
-        ' Indexed from 1, so the file must hold no more than CountTotal15 lines.
-        Dim iData(mdlPublic.CountTotal15) As String
         sfilename = "PB_Drawings_Compare.txt"
         DbCountl15(sfilename)
+        ' Indexed from 1, so the file must hold no more than CountTotal15 lines.
+        Dim iData(mdlPublic.CountTotal15) As String
         l2 = 0
         Dim fp, sp, tp, frp, fip As Integer
         Dim fpo, spo, tpo, frpo, fipo As Integer

@@ -50,8 +50,8 @@ Public Class frmCreatAccount
                                 If json("status").ToString() = "success" Then
                                     lblInfo.Text = "Account created successfully."
 
-                                    My.Forms.frmLogin.UsernameTextBox = txtBUsername ' Transfer username
-                                    My.Forms.frmLogin.PasswordTextBox = txtBPassword ' Transfer password
+                                    My.Forms.frmLogin.UsernameTextBox.Text = txtBUsername.Text ' Transfer username
+                                    My.Forms.frmLogin.PasswordTextBox.Text = txtBPassword.Text ' Transfer password
 
                                     Application.DoEvents()
 

@@ -368,7 +368,7 @@ Partial Public Class FrmPBFS
     ''' Alt plus a mapped letter calls the handler directly with Nothing for sender and args, so
     ''' those handlers must not use them.
     ''' </summary>
-    Public Sub FrmPBFS_KeyDown(sender As Object, e As KeyEventArgs)
+    Public Sub FrmPBFS_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.Alt Then
             ' Create a dictionary to map key codes to their corresponding actions
             Dim keyActions = New Dictionary(Of Keys, Action) From {
@@ -397,7 +397,7 @@ Partial Public Class FrmPBFS
         End If
 
     End Sub
-    Private Sub FrmPBFS_Load(eventSender As Object, eventArgs As EventArgs)
+    Private Sub FrmPBFS_Load(eventSender As Object, eventArgs As EventArgs) Handles MyBase.Load
         _cFmFt = 0
 
         ' When Splash_Load is set, LoadFrmPBFS is skipped for this load only. The flag is cleared
