@@ -34,18 +34,6 @@ Module Reload_Stats
                     ' back on near the end.
                     .tabPBFS.Enabled = False
                     .Timer1.Enabled = False
-                    Dim cus As New Stats
-                    cus.GetUpdateStats()
-                    .lblInformation.Text = "Please Wait... (Calculating Test Mode Stats)"
-                    Splash_Intro.lblInfo.Text = "Please Wait... (Calculating Stats)"
-                    'LOADS TEST MODE ALL TAB
-                    Dim TMA As New TestModeAnswersAllCode
-                    TMA.LoadTestModeAnswerAllTab()
-
-                    'LOADS Filter Answers
-                    Dim sf As New SetAnswersStatsCode
-                    sf.LoadStats()
-
                     'LOADS LAST 15
                     If IO.File.Exists(CKF) = True Then
                         Dim L15 As New Last15
@@ -54,6 +42,13 @@ Module Reload_Stats
                         ' If this file is missing, the numbers update runs, tab 3 opens and the
                         ' database update starts. The remaining reset steps and flag updates are
                         ' skipped, so Timer1 stays off.
+                        ' During the splash start the main window is not shown yet: the splash
+                        ' closes and the main window opens before the update runs.
+                        If Splash_Load = True Then
+                            Splash_Intro.Close()
+                            Splash_Intro.Dispose()
+                            FrmPBFS.Show()
+                        End If
                         MsgBox("Error: Database File Not Found (Running Update Database)")
                         .BtnUpdatePB_Numbers_Click(.btnUpdatePB_Numbers, EventArgs.Empty)
                         ' Lets queued UI messages run before switching tabs and clicking the
@@ -71,6 +66,11 @@ Module Reload_Stats
                         L15.Last15WithSingles_Second_Pass()
                     Else
                         ' Same recovery path as above, for the second-pass file.
+                        If Splash_Load = True Then
+                            Splash_Intro.Close()
+                            Splash_Intro.Dispose()
+                            FrmPBFS.Show()
+                        End If
                         MsgBox("Error: Database File Not Found (Running Update Database)")
                         .BtnUpdatePB_Numbers_Click(.btnUpdatePB_Numbers, EventArgs.Empty)
                         System.Windows.Forms.Application.DoEvents()
@@ -79,6 +79,18 @@ Module Reload_Stats
                         .cmdUpdateDB.PerformClick()
                         Exit Sub
                     End If
+
+                    Dim cus As New Stats
+                    cus.GetUpdateStats()
+                    .lblInformation.Text = "Please Wait... (Calculating Test Mode Stats)"
+                    Splash_Intro.lblInfo.Text = "Please Wait... (Calculating Stats)"
+                    'LOADS TEST MODE ALL TAB
+                    Dim TMA As New TestModeAnswersAllCode
+                    TMA.LoadTestModeAnswerAllTab()
+
+                    'LOADS Filter Answers
+                    Dim sf As New SetAnswersStatsCode
+                    sf.LoadStats()
 
                     'RUN BUTTON TO LOAD LATEST DATABASE
                     .BtnUpdatePB_Numbers_Click(.btnUpdatePB_Numbers, EventArgs.Empty)
@@ -92,14 +104,6 @@ Module Reload_Stats
                             line = sr.ReadLine()
                         End Using
                         .ckbMainReturn.CheckState = If(line = "1", CheckState.Checked, CheckState.Unchecked)
-                    End If
-
-                    ' Compared as text: only "False" passes False, and every other value, empty
-                    ' included, passes True.
-                    If expiredYN = "False" Then
-                        .SetActivationControls(False)
-                    Else
-                        .SetActivationControls(True)
                     End If
 
                     mdlDataGridViewHelper.SetDataGridViewStyles(FrmPBFS.dgvViewResults)
@@ -138,6 +142,14 @@ Module Reload_Stats
                     .lblMatch.Text = "Match / No Match"
                     .EnableControlsFR()
                     .EnableControls()
+                    ' After the enabling above, so the subscription check has the last word.
+                    ' Compared as text: only "False" passes False, and every other value, empty
+                    ' included, passes True.
+                    If expiredYN = "False" Then
+                        .SetActivationControls(False)
+                    Else
+                        .SetActivationControls(True)
+                    End If
                     SetAnswersOptions.Close()
                     SetAnswers.Visible = False
                     SetAnswers.LoadData()

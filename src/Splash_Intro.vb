@@ -119,8 +119,8 @@ Public Class Splash_Intro
     End Sub
 
     ''' <summary>
-    ''' Defaults for the first run; the image value Loading1 matches no case in LoadMediaPlayer, so
-    ''' it gives the ball video.
+    ''' Defaults for the first run, the same as frmLoginSettings writes (its image list has no other
+    ''' names, and saving from it needs one of them).
     ''' </summary>
     Private Function GetDefaultCheckboxStates() As Dictionary(Of String, String)
         Return New Dictionary(Of String, String) From {
@@ -134,7 +134,7 @@ Public Class Splash_Intro
             {"chkEnablePairs", True.ToString()},
             {"chkEnableFrequency", False.ToString()},
             {"chkEnableHistory", True.ToString()},
-            {"cmbLoadingImage", "Loading1"}
+            {"cmbLoadingImage", "Loading Ball"}
         }
     End Function
 

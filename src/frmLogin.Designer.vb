@@ -48,7 +48,6 @@ Partial Class frmLogin
         'UsernameLabel
         '
         Me.UsernameLabel.AutoSize = True
-        Me.UsernameLabel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.UsernameLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.UsernameLabel.Location = New System.Drawing.Point(140, 120)
         Me.UsernameLabel.Name = "UsernameLabel"
@@ -59,7 +58,6 @@ Partial Class frmLogin
         'PasswordLabel
         '
         Me.PasswordLabel.AutoSize = True
-        Me.PasswordLabel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PasswordLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.PasswordLabel.Location = New System.Drawing.Point(140, 175)
         Me.PasswordLabel.Name = "PasswordLabel"
