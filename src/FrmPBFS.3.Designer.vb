@@ -886,6 +886,7 @@ Partial Class FrmPBFS
         'DgvCounts
         '
         Me.DgvCounts.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.DgvCounts.AllowUserToAddRows = False
         Me.DgvCounts.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllHeaders
         Me.DgvCounts.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DgvCounts.Location = New System.Drawing.Point(6, 7)
@@ -920,6 +921,7 @@ Partial Class FrmPBFS
         'DgvAverages
         '
         Me.DgvAverages.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.DgvAverages.AllowUserToAddRows = False
         Me.DgvAverages.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllHeaders
         Me.DgvAverages.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DgvAverages.Location = New System.Drawing.Point(6, 7)
@@ -955,6 +957,7 @@ Partial Class FrmPBFS
         'DgvValue
         '
         Me.DgvValue.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.DgvValue.AllowUserToAddRows = False
         Me.DgvValue.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllHeaders
         Me.DgvValue.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DgvValue.Location = New System.Drawing.Point(6, 7)
@@ -989,6 +992,7 @@ Partial Class FrmPBFS
         'DgbProbability
         '
         Me.DgbProbability.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.DgbProbability.AllowUserToAddRows = False
         Me.DgbProbability.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllHeaders
         Me.DgbProbability.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DgbProbability.Location = New System.Drawing.Point(6, 7)
@@ -1023,6 +1027,7 @@ Partial Class FrmPBFS
         'dgvPVal
         '
         Me.dgvPVal.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.dgvPVal.AllowUserToAddRows = False
         Me.dgvPVal.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllHeaders
         Me.dgvPVal.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvPVal.Location = New System.Drawing.Point(6, 7)
@@ -1094,6 +1099,7 @@ Partial Class FrmPBFS
         'DgvHotColdWB1
         '
         Me.DgvHotColdWB1.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.DgvHotColdWB1.AllowUserToAddRows = False
         Me.DgvHotColdWB1.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllHeaders
         Me.DgvHotColdWB1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DgvHotColdWB1.Location = New System.Drawing.Point(6, 12)
@@ -1127,6 +1133,7 @@ Partial Class FrmPBFS
         'DgvHotColdWB2
         '
         Me.DgvHotColdWB2.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.DgvHotColdWB2.AllowUserToAddRows = False
         Me.DgvHotColdWB2.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllHeaders
         Me.DgvHotColdWB2.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DgvHotColdWB2.Location = New System.Drawing.Point(2, 11)
@@ -1160,6 +1167,7 @@ Partial Class FrmPBFS
         'DgvHotColdWB3
         '
         Me.DgvHotColdWB3.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.DgvHotColdWB3.AllowUserToAddRows = False
         Me.DgvHotColdWB3.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllHeaders
         Me.DgvHotColdWB3.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DgvHotColdWB3.Location = New System.Drawing.Point(2, 11)
@@ -1193,6 +1201,7 @@ Partial Class FrmPBFS
         'DgvHotColdWB4
         '
         Me.DgvHotColdWB4.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.DgvHotColdWB4.AllowUserToAddRows = False
         Me.DgvHotColdWB4.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllHeaders
         Me.DgvHotColdWB4.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DgvHotColdWB4.Location = New System.Drawing.Point(2, 11)
@@ -1226,6 +1235,7 @@ Partial Class FrmPBFS
         'DgvHotColdWB5
         '
         Me.DgvHotColdWB5.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.DgvHotColdWB5.AllowUserToAddRows = False
         Me.DgvHotColdWB5.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllHeaders
         Me.DgvHotColdWB5.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DgvHotColdWB5.Location = New System.Drawing.Point(2, 11)
@@ -1238,6 +1248,7 @@ Partial Class FrmPBFS
         'DgvHotCold
         '
         Me.DgvHotCold.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.DgvHotCold.AllowUserToAddRows = False
         Me.DgvHotCold.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllHeaders
         Me.DgvHotCold.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DgvHotCold.Location = New System.Drawing.Point(3, 49)
@@ -1271,6 +1282,7 @@ Partial Class FrmPBFS
         'DgvPairs
         '
         Me.DgvPairs.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.DgvPairs.AllowUserToAddRows = False
         Me.DgvPairs.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllHeaders
         Me.DgvPairs.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DgvPairs.Location = New System.Drawing.Point(5, 7)
@@ -1305,6 +1317,7 @@ Partial Class FrmPBFS
         'dgvFrequency
         '
         Me.dgvFrequency.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.dgvFrequency.AllowUserToAddRows = False
         Me.dgvFrequency.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllHeaders
         Me.dgvFrequency.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvFrequency.Location = New System.Drawing.Point(6, 7)

@@ -10,6 +10,7 @@ Partial Class FrmPBFS
         Me.TextBox7.TabIndex = 9
         Me.TextBox7.Text = resources.GetString("TextBox7.Text")
         Me.DgvHistory.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
+        Me.DgvHistory.AllowUserToAddRows = False
         Me.DgvHistory.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllHeaders
         Me.DgvHistory.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DgvHistory.Location = New System.Drawing.Point(6, 7)

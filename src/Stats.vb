@@ -350,12 +350,20 @@ Public Class Stats
                             Array2A(x) = NumberPrec3(x)
                         End If
 
-                        NumberPrec4(x) = FindMax(Val(FileLengthStats), Val(ForthNumberTotal(x))) / FindMin(Val(FileLengthStats), Val(ForthNumberTotal(x)))
+                        If FindMin(Val(FileLengthStats), Val(ForthNumberTotal(x))) = 0 Then
+                            NumberPrec4(x) = 0
+                        Else
+                            NumberPrec4(x) = FindMax(Val(FileLengthStats), Val(ForthNumberTotal(x))) / FindMin(Val(FileLengthStats), Val(ForthNumberTotal(x)))
+                        End If
                         If x = Val(PBNumberA(4)) Then
                             Array3A(x) = NumberPrec4(x)
                         End If
 
-                        NumberPrec5(x) = FindMax(Val(FileLengthStats), Val(FifthNumberTotal(x))) / FindMin(Val(FileLengthStats), Val(FifthNumberTotal(x)))
+                        If FindMin(Val(FileLengthStats), Val(FifthNumberTotal(x))) = 0 Then
+                            NumberPrec5(x) = 0
+                        Else
+                            NumberPrec5(x) = FindMax(Val(FileLengthStats), Val(FifthNumberTotal(x))) / FindMin(Val(FileLengthStats), Val(FifthNumberTotal(x)))
+                        End If
                         If x = Val(PBNumberA(5)) Then
                             Array4A(x) = NumberPrec5(x)
                         End If

@@ -143,7 +143,7 @@ Public Class frmEditHigh_Low
             Next
         End If
     End Sub
-    Private Sub btnHLClose_Click(sender As Object, e As EventArgs)
+    Private Sub btnHLClose_Click(sender As Object, e As EventArgs) Handles btnHLClose.Click
         btnHLClose.Enabled = False
         Try
             Me.Close()

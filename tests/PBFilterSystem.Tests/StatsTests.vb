@@ -1,0 +1,24 @@
+Public Class StatsTests
+    Private Shared ReadOnly History As String() = {
+        "05 12 23 34 45 10 02 $20 Million 12/14/2026",
+        "05 13 24 35 46 11 03 $30 Million 12/12/2026",
+        "07 12 25 36 47 10 04 $40 Million 12/10/2026"}
+
+    <Fact>
+    Public Sub StatsGridsHoldTheCountsOfTheHistory()
+        WriteData("Database/PB_Drawings_Compare.txt", History)
+        WriteData("Database/Filters/Smart_List.txt", "05 12 23 34 45 10", "07 13 25 36 47 11")
+        Dim settings = PB_Filter_System.My.Forms.frmLoginSettings
+        For Each box In {settings.chkEnableCount, settings.chkEnableBetweenLast, settings.chkEnableBetweenAverage, settings.chkEnableProbability,
+                         settings.chkEnableProbabilityPval, settings.chkEnableHotCold, settings.chkEnablePairs, settings.chkEnableFrequency, settings.chkEnableHistory}
+            box.Checked = True
+        Next
+        TabStats_Updated = False
+        Dim main = PB_Filter_System.My.Forms.FrmPBFS
+        Call New Stats().GetUpdateStats()
+
+        Dim counts = main.DgvCounts.Rows.Cast(Of DataGridViewRow)().First(Function(r) Val(r.Cells(0).Value) = 5)
+        Assert.Equal(2, CInt(Val(counts.Cells(1).Value)))
+        Assert.Equal(3, main.DgvHistory.Rows.Cast(Of DataGridViewRow)().Count(Function(r) r.Cells(0).Value IsNot Nothing))
+    End Sub
+End Class
