@@ -92,6 +92,7 @@ Public Class PrintTickets
     Dim _ypp As Integer = 0
     Dim _yqpb As Integer = 0
     Dim _yqpm As Integer = 0
+    Dim _lines() As String = {}
 
     ''' <summary>
     ''' The button is disabled while the job runs so a second click cannot start another. Finally
@@ -135,7 +136,9 @@ Public Class PrintTickets
         Try
             If CmbSelectDatabase.Text <> String.Empty Then
                 DlgPrint.Document = PreparePrintDocument()
-                DlgPrint.ShowDialog()
+                If DlgPrint.ShowDialog() = DialogResult.OK Then
+                    DlgPrint.Document.Print()
+                End If
             Else
                 MsgBox("Select Database From List First.")
             End If
@@ -691,7 +694,109 @@ Public Class PrintTickets
             _x += 1
         Loop While _x <= 100
     End Sub
-    ' Filled by issue #9
+    ''' <summary>
+    ''' Prints one play slip per page from Database/Filters/{filterFile}: the lines
+    ''' "NN NN NN NN NN PB" fill plays A to E in order, so each page takes the next five lines and
+    ''' HasMorePages stays True while lines remain. The chosen numbers are filled in the 1-69 and
+    ''' 1-26 grids; a quick-pick play marks its QP box instead of its numbers. Power Play and the
+    ''' multi-draw box are marked at the foot of every slip. The page counter goes back to 1 after
+    ''' the last page, so the next document starts over at the first line.
+    ''' </summary>
     Private Sub Print_PrintPage(sender As Object, e As Printing.PrintPageEventArgs)
+        If _pgp = 1 Then
+            _lines = IO.File.ReadAllLines(String.Format("{0}/Database/Filters/{1}", My.Application.Info.DirectoryPath, filterFile))
+            _iL1 = 0
+            _pgc = Math.Max(1, CInt(Math.Ceiling(_lines.Length / 5)))
+            PgbPrintPB.Maximum = _pgc
+        End If
+        PgbPrintPB.Value = _pgp
+        LblPagesProgressBar.Text = $"Page {_pgp} of {_pgc}"
+        PgbPrintPB.Refresh()
+        LblPagesProgressBar.Refresh()
+
+        Dim font As New Font("Arial", 6)
+        Dim fontBold As New Font("Arial", 9, FontStyle.Bold)
+        Dim center As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
+        Dim quickPickMain() As Integer = {_pbPrintNumbersQpr1, _pbPrintNumbersQpr2, _pbPrintNumbersQpr3, _pbPrintNumbersQpr4, _pbPrintNumbersQpr5}
+        Dim quickPickPb() As Integer = {_pbPrintNumbersQppbr1, _pbPrintNumbersQppbr2, _pbPrintNumbersQppbr3, _pbPrintNumbersQppbr4, _pbPrintNumbersQppbr5}
+        e.Graphics.DrawString($"PowerBall Filter System - {filterFile} - Slip {_pgp} of {_pgc}", fontBold, Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top)
+
+        ' Plays A to E, 160 hundredths of an inch apart below the 40 high heading.
+        For _iPb = 0 To 4
+            Array.Clear(_pbPrintNumbers, 0, 71)
+            Array.Clear(_pbPrintNumbersPb, 0, 27)
+            _xb1 = e.MarginBounds.Left
+            _yb1 = e.MarginBounds.Top + 40 + _iPb * 160
+            Dim playText As String = ""
+            If _iL1 < _lines.Length Then
+                playText = _lines(_iL1).Trim
+                Dim numbers() As String = playText.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
+                For _iB1 = 0 To Math.Min(numbers.Length, 6) - 1
+                    If _iB1 < 5 AndAlso Val(numbers(_iB1)) >= 1 AndAlso Val(numbers(_iB1)) <= 69 Then _pbPrintNumbers(CInt(Val(numbers(_iB1)))) = 1
+                    If _iB1 = 5 AndAlso Val(numbers(_iB1)) >= 1 AndAlso Val(numbers(_iB1)) <= 26 Then _pbPrintNumbersPb(CInt(Val(numbers(_iB1)))) = 1
+                Next
+                _iL1 += 1
+            End If
+            e.Graphics.DrawString($"PLAY {Chr(65 + _iPb)}   {playText}", fontBold, Brushes.Black, _xb1, _yb1)
+
+            ' 1-69 in rows of ten, then the Powerball 1-26 grid beside it, cells 24 x 17.
+            _yb1 += 18
+            _xb2 = _xb1 + 260
+            _yb2 = _yb1
+            For _iB1 = 1 To 69
+                _x = _xb1 + ((_iB1 - 1) Mod 10) * 24
+                _y = _yb1 + ((_iB1 - 1) \ 10) * 17
+                DrawSlipBox(e.Graphics, font, center, _x, _y, 22, 15, _iB1.ToString("00"), quickPickMain(_iPb) = 0 AndAlso _pbPrintNumbers(_iB1) = 1)
+            Next
+            For _iB2 = 1 To 26
+                _x = _xb2 + ((_iB2 - 1) Mod 10) * 24
+                _y = _yb2 + ((_iB2 - 1) \ 10) * 17
+                DrawSlipBox(e.Graphics, font, center, _x, _y, 22, 15, _iB2.ToString("00"), quickPickPb(_iPb) = 0 AndAlso _pbPrintNumbersPb(_iB2) = 1)
+            Next
+
+            ' The quick-pick boxes, main numbers and Powerball, under the Powerball grid.
+            _qpmw = 60
+            _qpw = 60
+            _xqpm = _xb2
+            _yqpm = _yb2 + 60
+            _xqpb = _xqpm + _qpmw + 10
+            _yqpb = _yqpm
+            DrawSlipBox(e.Graphics, font, center, _xqpm, _yqpm, _qpmw, 15, "QP", quickPickMain(_iPb) = 1)
+            DrawSlipBox(e.Graphics, font, center, _xqpb, _yqpb, _qpw, 15, "QP PB", quickPickPb(_iPb) = 1)
+        Next
+
+        ' Foot of the slip: Power Play and the multi-draw boxes 2, 4, 6, 8, 10, 16.
+        _xpp = e.MarginBounds.Left
+        _ypp = e.MarginBounds.Top + 40 + 5 * 160
+        DrawSlipBox(e.Graphics, font, center, _xpp, _ypp, 80, 15, "POWER PLAY", _pbPrintNumbersPp = 1)
+        _xbe = _xpp + 100
+        _ybe = _ypp
+        e.Graphics.DrawString("MULTI-DRAW", font, Brushes.Black, _xbe, _ybe + 2)
+        Dim draws() As String = {"", "2", "4", "6", "8", "10", "16"}
+        For _iBe = 1 To 6
+            DrawSlipBox(e.Graphics, font, center, _xbe + 40 + _iBe * 30, _ybe, 26, 15, draws(_iBe), _pbPrintNumbersMd(_iBe) = 1)
+        Next
+
+        If _iL1 < _lines.Length Then
+            _pgp += 1
+            e.HasMorePages = True
+        Else
+            _pgp = 1
+            e.HasMorePages = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' One box of the slip with its caption; a marked box is filled black with the caption in white.
+    ''' </summary>
+    Private Sub DrawSlipBox(g As Graphics, font As Font, format As StringFormat, x As Integer, y As Integer, width As Integer, height As Integer, caption As String, marked As Boolean)
+        Dim box As New Rectangle(x, y, width, height)
+        If marked Then
+            g.FillRectangle(Brushes.Black, box)
+            g.DrawString(caption, font, Brushes.White, box, format)
+        Else
+            g.DrawRectangle(Pens.Black, box)
+            g.DrawString(caption, font, Brushes.Black, box, format)
+        End If
     End Sub
 End Class
