@@ -11,6 +11,7 @@ Public Class TestModeAnswers
     ''' header is due.
     ''' </summary>
     Dim mRow As Integer = 0, newpage As Boolean = True
+    Private WithEvents printDocument As New PrintDocument()
 
 
     Private Sub TestModeAnswers_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -28,7 +29,15 @@ Public Class TestModeAnswers
             btnTMAClose.Enabled = True
         End Try
     End Sub
-    Private Sub BtnPrintTMA_Click(sender As Object, e As PrintPageEventArgs) Handles btnPrintTMA.Click
+    ''' <summary>
+    ''' Prints the grid from its first row on the default printer.
+    ''' </summary>
+    Private Sub BtnPrintTMA_Print(sender As Object, e As EventArgs) Handles btnPrintTMA.Click
+        mRow = 0
+        newpage = True
+        printDocument.Print()
+    End Sub
+    Private Sub BtnPrintTMA_Click(sender As Object, e As PrintPageEventArgs) Handles printDocument.PrintPage
         btnPrintTMA.Enabled = False
         Try
             Dim stringFormat As New StringFormat(StringFormatFlags.LineLimit)
