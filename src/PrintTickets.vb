@@ -714,12 +714,10 @@ Public Class PrintTickets
         PgbPrintPB.Refresh()
         LblPagesProgressBar.Refresh()
 
-        Dim font As New Font("Arial", 6)
-        Dim fontBold As New Font("Arial", 9, FontStyle.Bold)
         Dim center As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
         Dim quickPickMain() As Integer = {_pbPrintNumbersQpr1, _pbPrintNumbersQpr2, _pbPrintNumbersQpr3, _pbPrintNumbersQpr4, _pbPrintNumbersQpr5}
         Dim quickPickPb() As Integer = {_pbPrintNumbersQppbr1, _pbPrintNumbersQppbr2, _pbPrintNumbersQppbr3, _pbPrintNumbersQppbr4, _pbPrintNumbersQppbr5}
-        e.Graphics.DrawString($"PowerBall Filter System - {filterFile} - Slip {_pgp} of {_pgc}", fontBold, Brushes.Black, e.MarginBounds.Left, e.MarginBounds.Top)
+        DrawSlipText(e.Graphics, $"PowerBall Filter System - {filterFile} - Slip {_pgp} of {_pgc}", 9, FontStyle.Bold, Brushes.Black, New Rectangle(e.MarginBounds.Left, e.MarginBounds.Top, e.MarginBounds.Width, 20), New StringFormat)
 
         ' Plays A to E, 160 hundredths of an inch apart below the 40 high heading.
         For _iPb = 0 To 4
@@ -737,7 +735,7 @@ Public Class PrintTickets
                 Next
                 _iL1 += 1
             End If
-            e.Graphics.DrawString($"PLAY {Chr(65 + _iPb)}   {playText}", fontBold, Brushes.Black, _xb1, _yb1)
+            DrawSlipText(e.Graphics, $"PLAY {Chr(65 + _iPb)}   {playText}", 9, FontStyle.Bold, Brushes.Black, New Rectangle(_xb1, _yb1, e.MarginBounds.Width, 18), New StringFormat)
 
             ' 1-69 in rows of ten, then the Powerball 1-26 grid beside it, cells 24 x 17.
             _yb1 += 18
@@ -746,12 +744,12 @@ Public Class PrintTickets
             For _iB1 = 1 To 69
                 _x = _xb1 + ((_iB1 - 1) Mod 10) * 24
                 _y = _yb1 + ((_iB1 - 1) \ 10) * 17
-                DrawSlipBox(e.Graphics, font, center, _x, _y, 22, 15, _iB1.ToString("00"), quickPickMain(_iPb) = 0 AndAlso _pbPrintNumbers(_iB1) = 1)
+                DrawSlipBox(e.Graphics, center, _x, _y, 22, 15, _iB1.ToString("00"), quickPickMain(_iPb) = 0 AndAlso _pbPrintNumbers(_iB1) = 1)
             Next
             For _iB2 = 1 To 26
                 _x = _xb2 + ((_iB2 - 1) Mod 10) * 24
                 _y = _yb2 + ((_iB2 - 1) \ 10) * 17
-                DrawSlipBox(e.Graphics, font, center, _x, _y, 22, 15, _iB2.ToString("00"), quickPickPb(_iPb) = 0 AndAlso _pbPrintNumbersPb(_iB2) = 1)
+                DrawSlipBox(e.Graphics, center, _x, _y, 22, 15, _iB2.ToString("00"), quickPickPb(_iPb) = 0 AndAlso _pbPrintNumbersPb(_iB2) = 1)
             Next
 
             ' The quick-pick boxes, main numbers and Powerball, under the Powerball grid.
@@ -761,20 +759,20 @@ Public Class PrintTickets
             _yqpm = _yb2 + 60
             _xqpb = _xqpm + _qpmw + 10
             _yqpb = _yqpm
-            DrawSlipBox(e.Graphics, font, center, _xqpm, _yqpm, _qpmw, 15, "QP", quickPickMain(_iPb) = 1)
-            DrawSlipBox(e.Graphics, font, center, _xqpb, _yqpb, _qpw, 15, "QP PB", quickPickPb(_iPb) = 1)
+            DrawSlipBox(e.Graphics, center, _xqpm, _yqpm, _qpmw, 15, "QP", quickPickMain(_iPb) = 1)
+            DrawSlipBox(e.Graphics, center, _xqpb, _yqpb, _qpw, 15, "QP PB", quickPickPb(_iPb) = 1)
         Next
 
         ' Foot of the slip: Power Play and the multi-draw boxes 2, 4, 6, 8, 10, 16.
         _xpp = e.MarginBounds.Left
         _ypp = e.MarginBounds.Top + 40 + 5 * 160
-        DrawSlipBox(e.Graphics, font, center, _xpp, _ypp, 80, 15, "POWER PLAY", _pbPrintNumbersPp = 1)
+        DrawSlipBox(e.Graphics, center, _xpp, _ypp, 80, 15, "POWER PLAY", _pbPrintNumbersPp = 1)
         _xbe = _xpp + 100
         _ybe = _ypp
-        e.Graphics.DrawString("MULTI-DRAW", font, Brushes.Black, _xbe, _ybe + 2)
+        DrawSlipText(e.Graphics, "MULTI-DRAW", 6, FontStyle.Regular, Brushes.Black, New Rectangle(_xbe, _ybe, 60, 15), New StringFormat With {.LineAlignment = StringAlignment.Center})
         Dim draws() As String = {"", "2", "4", "6", "8", "10", "16"}
         For _iBe = 1 To 6
-            DrawSlipBox(e.Graphics, font, center, _xbe + 40 + _iBe * 30, _ybe, 26, 15, draws(_iBe), _pbPrintNumbersMd(_iBe) = 1)
+            DrawSlipBox(e.Graphics, center, _xbe + 40 + _iBe * 30, _ybe, 26, 15, draws(_iBe), _pbPrintNumbersMd(_iBe) = 1)
         Next
 
         If _iL1 < _lines.Length Then
@@ -789,14 +787,27 @@ Public Class PrintTickets
     ''' <summary>
     ''' One box of the slip with its caption; a marked box is filled black with the caption in white.
     ''' </summary>
-    Private Sub DrawSlipBox(g As Graphics, font As Font, format As StringFormat, x As Integer, y As Integer, width As Integer, height As Integer, caption As String, marked As Boolean)
+    Private Sub DrawSlipBox(g As Graphics, format As StringFormat, x As Integer, y As Integer, width As Integer, height As Integer, caption As String, marked As Boolean)
         Dim box As New Rectangle(x, y, width, height)
         If marked Then
             g.FillRectangle(Brushes.Black, box)
-            g.DrawString(caption, font, Brushes.White, box, format)
+            DrawSlipText(g, caption, 6, FontStyle.Regular, Brushes.White, box, format)
         Else
             g.DrawRectangle(Pens.Black, box)
-            g.DrawString(caption, font, Brushes.Black, box, format)
+            DrawSlipText(g, caption, 6, FontStyle.Regular, Brushes.Black, box, format)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Arial text of the given point size as a filled outline. Under Mono's printing DrawString
+    ''' places text in points whatever the page unit, while lines and boxes follow the page unit
+    ''' (hundredths of an inch), so captions would land outside their boxes; an outline is a shape
+    ''' and stays with them.
+    ''' </summary>
+    Private Sub DrawSlipText(g As Graphics, text As String, size As Single, style As FontStyle, brush As Brush, box As Rectangle, format As StringFormat)
+        Using outline As New Drawing2D.GraphicsPath
+            outline.AddString(text, New FontFamily("Arial"), style, size * 100 / 72, box, format)
+            g.FillPath(brush, outline)
+        End Using
     End Sub
 End Class

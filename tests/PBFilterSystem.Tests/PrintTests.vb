@@ -26,6 +26,8 @@ Public Class PrintTests
     End Function
 
     Private Shared Function OpenPrintTickets(ParamArray lines As String()) As PrintTickets
+        ' Mono prints and previews only through an installed printer (CUPS): .ci/run starts the PDF printer.
+        Assert.True(PrinterSettings.InstalledPrinters.Count > 0, "No printer: start cups with the PDF printer (README).")
         WriteData("Database/Filters/lotto_filter97.txt", lines)
         Dim form As New PrintTickets
         form.Show()
@@ -75,6 +77,24 @@ Public Class PrintTests
             Assert.False(Ball(pages(0), 0, 1))
             Assert.True(Ball(pages(0), 1, 6))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub PrintWithDialogPrintsAfterOk()
+        Dim pdfFolder As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim before As Integer = If(Directory.Exists(pdfFolder), Directory.GetFiles(pdfFolder).Length, 0)
+        Using form = OpenPrintTickets("01 12 23 34 45 06")
+            Answering(DialogResult.Cancel, Sub() form.BtnPrintWithDialog.PerformClick())
+            Assert.Equal("", form.LblPagesProgressBar.Text)
+            Answering(DialogResult.OK, Sub() form.BtnPrintWithDialog.PerformClick())
+            Assert.Equal("Page 1 of 1", form.LblPagesProgressBar.Text)
+        End Using
+        ' The PDF printer (cups-pdf) writes the job to ~/PDF.
+        Dim waited = Stopwatch.StartNew
+        Do Until (Directory.Exists(pdfFolder) AndAlso Directory.GetFiles(pdfFolder).Length > before) OrElse waited.ElapsedMilliseconds > 20000
+            Threading.Thread.Sleep(200)
+        Loop
+        Assert.True(Directory.GetFiles(pdfFolder).Length > before)
     End Sub
 
     <Fact>
