@@ -654,6 +654,7 @@ Partial Public Class FrmPBFS
         'dgvViewResultsM
         '
         Me.dgvViewResultsM.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
+        Me.dgvViewResultsM.AllowUserToAddRows = False
         Me.dgvViewResultsM.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvViewResultsM.Location = New System.Drawing.Point(16, 25)
         Me.dgvViewResultsM.Name = "dgvViewResultsM"

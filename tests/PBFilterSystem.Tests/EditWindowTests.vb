@@ -4,8 +4,8 @@ Public Class EditWindowTests
         WriteData("Database/Patterns/Patterns.txt", "Blue Grey Green Purple Red", "Yellow Green Purple Brown Red")
         Using editor As New frmEditPatternMatch()
             editor.Show()
-            editor.dgvPM.Rows(0).Cells(0).Value = "grey"
-            editor.btnSave.PerformClick()
+            editor.dgvPM.Rows(0).Cells(0).Value = "Grey"
+            Answering(DialogResult.OK, Sub() editor.btnSave.PerformClick())
         End Using
         Dim lines = ReadData("Database/Patterns/Patterns.txt").Where(Function(l) l.Trim() <> "").ToArray()
         Assert.Equal({"Grey Grey Green Purple Red", "Yellow Green Purple Brown Red"}, lines.Select(Function(l) l.Trim()).ToArray())
@@ -43,8 +43,7 @@ Public Class MainTabTests
     <Fact>
     Public Sub ViewResultsListsTheChosenFiltersLines()
         WriteData("Database/Filters/lotto_filter3.txt", "01 02 03 04 05 06", "07 08 09 10 11 12")
-        Dim main = PB_Filter_System.My.Forms.FrmPBFS
-        main.Show()
+        Dim main = MainWindowOn(0)
         main.cmbViewResults.Text = "lotto_filter3 - Created on today"
         main.btnViewResults.PerformClick()
         Dim limit = Date.Now.AddSeconds(20)
@@ -56,7 +55,7 @@ Public Class MainTabTests
 
     <Fact>
     Public Sub CloseSavesTheReturnToMainChoice()
-        Dim main = PB_Filter_System.My.Forms.FrmPBFS
+        Dim main = MainWindowOn(0)
         main.ckbMainReturn.Checked = True
         main.CmdClose_Click(Nothing, EventArgs.Empty)
         Assert.Equal("1", File.ReadAllText(IO.Path.Combine(AppDir, "Database/Other/RTMW.txt")))

@@ -5,17 +5,6 @@
 Public Class MainWindowTests
     Private Const CheckList As String = "Database/Filters/lotto_filter98.txt"
 
-    ''' <summary>The main window shown (its start-up work skipped, subscription granted) on a tab.</summary>
-    Private Shared Function MainOn(tab As Integer) As FrmPBFS
-        Dim main = PB_Filter_System.My.Forms.FrmPBFS
-        If Not main.Visible Then Splash_Load = True : main.Show()
-        expiredYN = "True"
-        main.SetActivationControls(True)
-        main.tabPBFS.SelectedIndex = tab
-        Application.DoEvents()
-        Return main
-    End Function
-
     ''' <summary>
     ''' Runs action while a timer answers the modal boxes it opens, in turn, with answers. Returns
     ''' how many boxes were answered.
@@ -41,7 +30,7 @@ Public Class MainWindowTests
     ''' </summary>
     Private Shared Function CheckWinningList() As FrmPBFS
         WriteData(CheckList, "05 12 23 40 50 07", "01 02 03 04 06 09")
-        Dim main = MainOn(0)
+        Dim main = MainWindowOn(0)
         main.lblWb1.Text = "5" : main.lblWb2.Text = "12" : main.lblWb3.Text = "23"
         main.lblWb4.Text = "34" : main.lblWb5.Text = "45" : main.lblPb.Text = "7" : main.lblPp.Text = "2"
         main.tabPBFS.SelectedIndex = 2
@@ -52,7 +41,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub CreateMasterDatabaseWritesAscendingLinesWithAPowerballInRange()
-        Dim main = MainOn(4)
+        Dim main = MainWindowOn(4)
         main.txtFirstNumberMaxMD.Text = "2" : main.txtSecondNumberMaxMD.Text = "4" : main.txtThirdNumberMaxMD.Text = "12"
         main.txtForthNumberMaxMD.Text = "21" : main.txtFifthNumberMaxMD.Text = "37" : main.txtPoweBallMaxMD.Text = "3"
         WriteData("Database/Filters/Smart_List.txt", "old")
@@ -80,7 +69,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub DefaultsRestoreTheSettingsNumberBoxes()
-        Dim main = MainOn(4)
+        Dim main = MainWindowOn(4)
         Dim boxes = {main.txtFirstNumberMinMD, main.txtSecondNumberMinMD, main.txtThirdNumberMinMD, main.txtForthNumberMinMD,
                      main.txtFifthNumberMinMD, main.txtFirstNumberMaxMD, main.txtSecondNumberMaxMD, main.txtThirdNumberMaxMD,
                      main.txtForthNumberMaxMD, main.txtFifthNumberMaxMD, main.txtPoweBallMaxMD}
@@ -147,7 +136,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub PrizeChartShowsAndHides()
-        Dim main = MainOn(2)
+        Dim main = MainWindowOn(2)
         Assert.False(main.Prize_Chart.Visible)
         Assert.Same(main.tabCheck_Results, main.Prize_Chart.Parent)
         Assert.Same(main.Prize_Chart, main.Button11.Parent)
@@ -167,7 +156,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub SelectResumeMakesTheNextRunReadThatList()
         WriteData(CheckList, "05 12 23 40 50 07")
-        Dim main = MainOn(4)
+        Dim main = MainWindowOn(4)
         FilterResumeClicked = False
         main.chkBoxMD.Checked = True
 

@@ -39,4 +39,15 @@ Public Module TestSupport
             action()
         End Using
     End Sub
+
+    ''' <summary>The main window shown (its start-up work skipped, subscription granted) on a tab.</summary>
+    Public Function MainWindowOn(tab As Integer) As FrmPBFS
+        Dim main = PB_Filter_System.My.Forms.FrmPBFS
+        If Not main.Visible Then Splash_Load = True : main.Show()
+        expiredYN = "True"
+        main.SetActivationControls(True)
+        main.tabPBFS.SelectedIndex = tab
+        Application.DoEvents()
+        Return main
+    End Function
 End Module
