@@ -749,9 +749,6 @@ Partial Public Class FrmPBFS
         Application.Restart()
     End Sub
     Public Sub BtnCreate_Click(sender As Object, e As EventArgs) Handles btnCreate.Click
-        ' The Alt-key map calls this directly, so a disabled button (a filter run, or no
-        ' subscription) stops it here.
-        If Not btnCreate.Enabled Then Exit Sub
         Dim master As New MasterDataBase
         master.CreateMasterDatabase()
     End Sub
@@ -772,8 +769,6 @@ Partial Public Class FrmPBFS
     End Sub
 
     Public Sub BtnCheck_Results_Start_Click(sender As Object, e As EventArgs) Handles btnCheck_Results_Start.Click
-        ' Called directly by the Alt-key map as well, so a disabled button stops it here.
-        If Not btnCheck_Results_Start.Enabled Then Exit Sub
         If String.IsNullOrEmpty(cmbFilter.Text) Then
             MsgBox("Select a filter to check.")
             Exit Sub

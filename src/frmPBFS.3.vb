@@ -370,19 +370,20 @@ Partial Public Class FrmPBFS
     ''' </summary>
     Public Sub FrmPBFS_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.Alt Then
-            ' Create a dictionary to map key codes to their corresponding actions
+            ' Create a dictionary to map key codes to their corresponding actions. A key whose
+            ' button the subscription check or a running filter disables acts only while it is enabled.
             Dim keyActions = New Dictionary(Of Keys, Action) From {
                 {Keys.F, Sub() BtnUpdatePB_Numbers_Click(Nothing, Nothing)},
                 {Keys.C, Sub() CmdClose_Click(Nothing, Nothing)},
                 {Keys.A, Sub() ChkAll_CheckedChanged(Nothing, Nothing)},
-                {Keys.S, Sub() CmdStartm_Click(Nothing, Nothing)},
-                {Keys.T, Sub() BtnCheck_Results_Start_Click(Nothing, Nothing)},
+                {Keys.S, Sub() If cmdStartm.Enabled Then CmdStartm_Click(Nothing, Nothing)},
+                {Keys.T, Sub() If btnCheck_Results_Start.Enabled Then BtnCheck_Results_Start_Click(Nothing, Nothing)},
                 {Keys.L, Sub() BtnCheck_Results_Close_Click(Nothing, Nothing)},
                 {Keys.D, Sub() CmdUpdateDB_Click(Nothing, Nothing)},
                 {Keys.E, Sub() BtnDefaults_Click(Nothing, Nothing)},
-                {Keys.R, Sub() BtnCreate_Click(Nothing, Nothing)},
-                {Keys.V, Sub() btnViewResults_Click(Nothing, Nothing)},
-                {Keys.U, Sub() BtnPause_Click(Nothing, Nothing)}
+                {Keys.R, Sub() If btnCreate.Enabled Then BtnCreate_Click(Nothing, Nothing)},
+                {Keys.V, Sub() If btnViewResults.Enabled Then btnViewResults_Click(Nothing, Nothing)},
+                {Keys.U, Sub() If btnPause.Enabled Then BtnPause_Click(Nothing, Nothing)}
             }
 
             ' Check if the key combination exists in the dictionary

@@ -100,7 +100,7 @@ Public Class MainWindowTests
         ' Without a subscription the Alt-key call (Alt+T) does not check either.
         main.cmbFilter.Text = "lotto_filter98"
         main.SetActivationControls(False)
-        main.BtnCheck_Results_Start_Click(Nothing, Nothing)
+        main.FrmPBFS_KeyDown(main, New KeyEventArgs(Keys.Alt Or Keys.T))
         Assert.Equal("0", main.lblTotalF.Text)
         main.SetActivationControls(True)
         DeleteData(CheckList)
