@@ -122,7 +122,7 @@ Public Class frmSetAnswersAIML
             'Update DataGridView TestModeAnswersAll with all 29 
             With TestModeAnswersAll.dgvTMAA
                 .DefaultCellStyle.Font = New Font("Arial", 10, FontStyle.Bold)
-                ' Rows are added after any rows already in the grid.
+                .Rows.Clear()
                 .ColumnCount = 29
                 For xx = 0 To 28
                     .Columns(xx).Name = "Filter " & (xx + 1)

@@ -87,7 +87,7 @@ Public Class AITests
         PB_Filter_System.My.Forms.SetAnswers.Show()
         Dim ml = PB_Filter_System.My.Forms.frmSetAnswersAIML
         ml.Show()
-        ml.btnTrainFromFile.PerformClick()
+        Answering(DialogResult.OK, Sub() ml.btnTrainFromFile.PerformClick())
 
         ' AllTestMode.txt holds one row per logged answer, 29 filters a row
         Dim rows = ReadData("Database/Previous/TestMode/AllTestMode.txt")

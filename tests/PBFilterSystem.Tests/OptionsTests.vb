@@ -219,6 +219,7 @@ Public Class OptionsTests
     <Fact>
     Public Sub AutoSetAnswersSavesTheCurrentDrawingOnce()
         Dim main = PB_Filter_System.My.Forms.FrmPBFS
+        main.Hide()   ' a hidden window's Start click does nothing: the run's answers are the SATM set here
         main.lblWb1.Text = "7" : main.lblWb2.Text = "14" : main.lblWb3.Text = "21" : main.lblWb4.Text = "28"
         main.lblWb5.Text = "35" : main.lblPb.Text = "9" : main.lblDd.Text = "12/14/2024" : main.Label11.Text = "$20"
         For n = 1 To 29 : mdlPublic.SATM(n) = CStr(n) : Next
