@@ -38,8 +38,8 @@ Public Class HotColdNeutralStats
     End Function
 
     ''' <summary>
-    ''' Parses lines of space-separated tokens whose last six tokens hold the Hot, Cold and Neutral
-    ''' fields.
+    ''' Parses lines of space-separated tokens whose last three tokens hold the Hot, Cold and
+    ''' Neutral fields ("Hot:h Cold:c Neutral:n", as filter 25 writes them).
     ''' </summary>
     Private Function ReadComparisonResults(filePath As String) As DataTable
         Dim dataTable As New DataTable()
@@ -69,19 +69,16 @@ Public Class HotColdNeutralStats
                 Console.WriteLine(part)
             Next
 
-            ' Nine tokens are needed so at least three remain for Numbers. With 9 tokens, tokens 0
-            ' to 2 form Numbers, and tokens 3, 5 and 7 are read as the counts.
+            ' Nine tokens are needed: the six numbers of the line, then the three counts.
             If parts.Length >= 9 Then
                 Try
                     ' Combine parts for "Numbers" (all parts before the "Hot:" portion)
-                    Dim numbers As String = String.Join(" ", parts.Take(parts.Length - 6))
+                    Dim numbers As String = String.Join(" ", parts.Take(parts.Length - 3))
 
                     ' Parse the portions before adding them
-                    Dim hotPart = parts(parts.Length - 6).Split(":"c)
-                    ' Only every other token of the last six is read; tokens 4, 6 and 8 of a
-                    ' nine-token line are never examined.
-                    Dim coldPart = parts(parts.Length - 4).Split(":"c)
-                    Dim neutralPart = parts(parts.Length - 2).Split(":"c)
+                    Dim hotPart = parts(parts.Length - 3).Split(":"c)
+                    Dim coldPart = parts(parts.Length - 2).Split(":"c)
+                    Dim neutralPart = parts(parts.Length - 1).Split(":"c)
 
                     If hotPart.Length > 1 AndAlso coldPart.Length > 1 AndAlso neutralPart.Length > 1 Then
                         Dim hot As Integer = 0

@@ -27,11 +27,6 @@ Public Class ServiceTests
         End Try
     End Sub
 
-    ''' <summary>Clicks a button of the hidden main window (PerformClick skips controls that cannot take focus).</summary>
-    Private Shared Sub Click(button As Button)
-        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(button, {EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub RefreshFillsTheLatestDrawing()
         Dim main = PB_Filter_System.My.Forms.FrmPBFS

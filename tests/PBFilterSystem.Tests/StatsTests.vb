@@ -22,3 +22,20 @@ Public Class StatsTests
         Assert.Equal(3, main.DgvHistory.Rows.Cast(Of DataGridViewRow)().Count(Function(r) r.Cells(0).Value IsNot Nothing))
     End Sub
 End Class
+
+Public Class HotColdNeutralStatsTests
+    <Fact>
+    Public Sub HotColdStatsShowFilter25sOutputs()
+        WriteData("Database/HotCold/ComparisonResults.txt", "01 02 03 04 05 06 Hot:2 Cold:1 Neutral:3")
+        For Each name In {"NumberPredictions", "NumberPredictionsHighScale", "NumberPredictionsScale", "NumberScaleResults"}
+            WriteData($"Database/HotCold/{name}.txt", "07: Hot: 1.50, Cold: 0.50, Neutral: 1.00")
+        Next
+        Dim main = MainWindowOn(5)
+        Click(main.btnHCNStats)
+        Dim stats = PB_Filter_System.My.Forms.HotColdNeutralStats
+        Dim row = stats.ComparisonResultsDataGridView.Rows(0)
+        Assert.Equal({"01 02 03 04 05 06", "2", "1", "3"}, row.Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value)).ToArray())
+        Assert.Equal("Hot: 1.50, Cold: 0.50, Neutral: 1.00", CStr(stats.NumberScaleResultsDataGridView.Rows(0).Cells(1).Value))
+        stats.Close()
+    End Sub
+End Class

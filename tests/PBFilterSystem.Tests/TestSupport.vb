@@ -50,4 +50,9 @@ Public Module TestSupport
         Application.DoEvents()
         Return main
     End Function
+
+    ''' <summary>Clicks a button as a person would, also where PerformClick skips it (a control that cannot take focus).</summary>
+    Public Sub Click(button As Button)
+        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(button, {EventArgs.Empty})
+    End Sub
 End Module
