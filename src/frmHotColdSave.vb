@@ -2,7 +2,7 @@ Imports System.IO
 
 Public Class frmHotColdSave
     Dim SavedYN As Boolean = False
-    Private ReadOnly fileName As String = String.Format("{0}/Database/HotCold/HotColdSave.txt", My.Application.Info.DirectoryPath)
+    Protected ReadOnly fileName As String = String.Format("{0}/Database/HotCold/HotColdSave.txt", My.Application.Info.DirectoryPath)
     Private Sub BtnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         ' Disabled so repeated clicks cannot start overlapping saves.
         btnSave.Enabled = False

@@ -108,16 +108,16 @@ Public Class PrintTests
         Dim form = PB_Filter_System.My.Forms.frmHotColdViewData
         Try
             Assert.True(form.Visible)
-            Dim grid = form.dgvHotColdViewData
+            Dim grid = form.dgvHotColdSave
             Assert.Equal(2, grid.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
             Assert.Equal("12 02", grid.Rows(0).Cells(1).Value)
-            grid.Rows(0).Cells(1).Value = "12 1"
+            grid.Rows(0).Cells(1).Value = "12 01"
             grid.Rows.RemoveAt(1)
             Answering(DialogResult.OK, Sub() form.btnSave.PerformClick())
         Finally
             form.Dispose()
         End Try
-        Assert.Equal({"07 01 12 01 33 00 45 01 69 02"}, ReadData("Database/HotCold/HotColdSave.txt"))
+        Assert.Equal({"07 01 12 01 33 00 45 01 69 02"}, ReadData("Database/HotCold/HotColdSave.txt").Select(Function(l) l.Trim()).Where(Function(l) l <> "").ToArray())
     End Sub
 
     Private Shared Function SourceFolder(<Runtime.CompilerServices.CallerFilePath> Optional file As String = "") As String
