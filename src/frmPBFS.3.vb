@@ -451,6 +451,8 @@ Partial Public Class FrmPBFS
         Dim nextWebsite As String = ServiceUrl("https://www.lotteryusa.com/powerball/")
         Dim nextR As StreamReader = New StreamReader(nextWc.OpenRead(nextWebsite))
         Dim nextStr As String = nextR.ReadToEnd 'storing the website source code into a string
+        ' Closed so the connection is freed (at most two stay open per host).
+        nextR.Close()
         Dim nextL() As String 'an array which will contain all the lines of the code
         nextL = nextStr.Split(Convert.ToChar(vbLf)) 'spliting the string into an array by lines
         For i = 0 To nextL.Length - 1 'going threw the code line by line to find what we need
@@ -469,6 +471,7 @@ Partial Public Class FrmPBFS
 
         Dim r As StreamReader = New StreamReader(webClient1.OpenRead(website))
         Dim str As String = r.ReadToEnd 'storing the website source code into a string
+        r.Close()
         Dim l() As String 'an array which will contain all the lines of the code
         l = str.Split(Convert.ToChar(vbLf)) 'spliting the string into an array by lines
 

@@ -16,6 +16,8 @@ Public Class LoginTests
         server = StandInServer.Start(Port, dataFolder)
         Environment.SetEnvironmentVariable("PBFS_SERVICE_URL", server.BaseUrl)
         Accounts.Create(dataFolder, "alice", "secret123", "alice@example.com")
+        ' The lottery pages the start-up work reads (latest and next drawing).
+        File.Copy(IO.Path.Combine(StandInServer.DefaultDataFolder(), "drawings.txt"), IO.Path.Combine(dataFolder, "drawings.txt"))
         For Each folder In {"Login", "Other", "Filters", "Answers/SAP"}
             Directory.CreateDirectory(IO.Path.Combine(AppDir, "Database", folder))
         Next
@@ -76,7 +78,6 @@ Public Class LoginTests
         WriteSettings(showSplash:=True)
         ' The latest drawing's date, which the Refresh button (the update's first step) shows.
         PB_Filter_System.My.Forms.FrmPBFS.lblDd.Text = "12/14/2026"
-        File.Copy(IO.Path.Combine(StandInServer.DefaultDataFolder(), "drawings.txt"), IO.Path.Combine(dataFolder, "drawings.txt"))
         Dim said = SignIn("alice", "secret123")
         Assert.Equal("Error: Database File Not Found (Running Update Database)", said(0))
         Dim main = PB_Filter_System.My.Forms.FrmPBFS
