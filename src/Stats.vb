@@ -802,7 +802,9 @@ B5:
             Splash_Intro.lblInfo.Text = "Calculating Stats (12 of 14)"
             Application.DoEvents()
             LoadFilter1 = frmLoginSettings.chkEnableFrequency.Checked
-            If LoadFilter1 = True Then
+            ' Until Create builds the master list, this grid and the p-value grid stay empty
+            ' instead of stopping the start.
+            If LoadFilter1 = True AndAlso File.Exists(My.Application.Info.DirectoryPath & "\Database\Filters\Smart_List.txt") Then
                 ' Each line of Smart_List.txt is split on single spaces, and field j goes to
                 ' position j + 1. Only positions 1 to 6 exist, so a seventh field throws
                 ' KeyNotFoundException. Convert.ToInt32 throws on a non-numeric or empty field,
@@ -855,7 +857,7 @@ B5:
             Splash_Intro.lblInfo.Text = "Calculating Stats (14 of 14)"
             Application.DoEvents()
             LoadFilter2 = frmLoginSettings.chkEnableProbabilityPval.Checked
-            If LoadFilter2 = True Then
+            If LoadFilter2 = True AndAlso File.Exists(My.Application.Info.DirectoryPath & "\Database\Filters\Smart_List.txt") Then
                 Dim dataRows As String() = File.ReadAllLines(My.Application.Info.DirectoryPath & "\Database\Filters\Smart_List.txt")
                 Dim NumbersByPosition As New Dictionary(Of Integer, List(Of Integer))
                 For i As Integer = 1 To 6

@@ -59,10 +59,12 @@ Public Class LoginTests
         Assert.False(main.lnkActivateMain.Visible)
     End Sub
 
-    <Fact(Skip:="Stats.GetUpdateStats does not run under Mono yet (the Stats tab's work)")>
+    <Fact>
     Public Sub WithTheSplashScreenLoginOpensTheMainWindowThroughTheSplash()
         LayOutHistory()
-        WriteSettings(showSplash:=True)
+        ' The frequency grid asked for before a master list exists is left empty.
+        DeleteData("Database/Filters/Smart_List.txt")
+        WriteSettings(showSplash:=True, frequency:=True)
         Dim login = PB_Filter_System.My.Forms.frmLogin
         Assert.Empty(SignIn("alice", "secret123"))
         Assert.True(login.IsDisposed)
@@ -244,11 +246,11 @@ Public Class LoginTests
         Return said
     End Function
 
-    Private Shared Sub WriteSettings(showSplash As Boolean)
+    Private Shared Sub WriteSettings(showSplash As Boolean, Optional frequency As Boolean = False)
         WriteData("Database/Login/checkbox_states.txt", $"chkShowSplashScreen:{showSplash}", "chkEnableCount:True",
                   "chkEnableBetweenLast:True", "chkEnableBetweenAverage:True", "chkEnableProbability:True",
                   "chkEnableProbabilityPval:False", "chkEnableHotCold:True", "chkEnablePairs:True",
-                  "chkEnableFrequency:False", "chkEnableHistory:True", "cmbLoadingImage:Loading Ball")
+                  $"chkEnableFrequency:{frequency}", "chkEnableHistory:True", "cmbLoadingImage:Loading Ball")
     End Sub
 
     ''' <summary>
