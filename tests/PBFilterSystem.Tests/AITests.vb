@@ -81,6 +81,8 @@ Public Class AITests
         DeleteData("Database/Previous/TestMode/AllTestMode.txt")
         ' Not the first run: the click trains (and marks the next click as a first run)
         PB_Filter_System.My.Settings.FirstRun = False
+        ' The grid's save is silent until a save has run (an earlier test's start-up sets it).
+        TMAASM = False
         PB_Filter_System.My.Settings.WindowSizeTraining = "3"
         PB_Filter_System.My.Settings.AnswerTrain = "Best Answers"
         PB_Filter_System.My.Forms.FrmPBFS.chkBoxTM.Checked = False

@@ -218,6 +218,8 @@ Public Class OptionsTests
     ''' </summary>
     <Fact>
     Public Sub AutoSetAnswersSavesTheCurrentDrawingOnce()
+        ' A main window an earlier test left shown would run the chain: a fresh one is not shown.
+        PB_Filter_System.My.Forms.FrmPBFS.Dispose()
         Dim main = PB_Filter_System.My.Forms.FrmPBFS
         main.lblWb1.Text = "7" : main.lblWb2.Text = "14" : main.lblWb3.Text = "21" : main.lblWb4.Text = "28"
         main.lblWb5.Text = "35" : main.lblPb.Text = "9" : main.lblDd.Text = "12/14/2024" : main.Label11.Text = "$20"

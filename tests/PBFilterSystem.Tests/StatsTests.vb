@@ -14,6 +14,11 @@ Public Class StatsTests
             box.Checked = True
         Next
         TabStats_Updated = False
+        ' A start-up in an earlier test leaves its stats run's totals (mdlPublic) and grid rows.
+        For Each totals In {FirstNumberTotal, SecondNumberTotal, ThirdNumberTotal, ForthNumberTotal, FifthNumberTotal}
+            Array.Clear(totals, 0, totals.Length)
+        Next
+        PB_Filter_System.My.Forms.FrmPBFS.Dispose()
         Dim main = PB_Filter_System.My.Forms.FrmPBFS
         Call New Stats().GetUpdateStats()
 
