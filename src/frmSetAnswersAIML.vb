@@ -122,7 +122,8 @@ Public Class frmSetAnswersAIML
             'Update DataGridView TestModeAnswersAll with all 29 
             With TestModeAnswersAll.dgvTMAA
                 .DefaultCellStyle.Font = New Font("Arial", 10, FontStyle.Bold)
-                ' Rows are added after any rows already in the grid.
+                ' Emptied first: the start-up's TestModeAnswersAllCode.dd has filled it already.
+                .Rows.Clear()
                 .ColumnCount = 29
                 For xx = 0 To 28
                     .Columns(xx).Name = "Filter " & (xx + 1)

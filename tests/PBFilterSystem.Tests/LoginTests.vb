@@ -22,6 +22,8 @@ Public Class LoginTests
             Directory.CreateDirectory(IO.Path.Combine(AppDir, "Database", folder))
         Next
         WriteSettings(showSplash:=False)
+        ' The program starts with no main window: one an earlier test left open is let go.
+        PB_Filter_System.My.Forms.FrmPBFS = Nothing
         username = Nothing
         expiredYN = Nothing
         Splash_Load = False
@@ -71,6 +73,24 @@ Public Class LoginTests
         Assert.False(PB_Filter_System.My.Forms.Splash_Intro.Visible)
         Assert.True(PB_Filter_System.My.Forms.FrmPBFS.Visible)
         Assert.False(PB_Filter_System.My.Forms.FrmPBFS.cmdStartm.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub TheFirstStartTrainsOnTheTestModeLogsAndKeepsTheSubscriptionCheck()
+        LayOutHistory()
+        PB_Filter_System.My.MySettings.Default.FirstRun = False
+        For n = 1 To 29
+            Dim filter = n
+            WriteData($"Database/Previous/TestMode/Filter{n}.txt", Enumerable.Range(0, 12).Select(Function(i) $"{filter + i Mod 3} 01 02 03 04 05").ToArray())
+        Next
+        SignIn("alice", "secret123")
+        Dim main = PB_Filter_System.My.Forms.FrmPBFS
+        ' One row per logged answer, though the start-up's own save came first.
+        Assert.Equal(12, ReadData("Database/Previous/TestMode/AllTestMode.txt").Length)
+        Assert.True(PB_Filter_System.My.MySettings.Default.FirstRun)
+        Assert.True(main.tabPBFS.Enabled)
+        Assert.False(main.cmdStartm.Enabled)
+        Assert.True(main.lnkActivateMain.Visible)
     End Sub
 
     <Fact>
