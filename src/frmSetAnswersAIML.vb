@@ -122,6 +122,7 @@ Public Class frmSetAnswersAIML
             'Update DataGridView TestModeAnswersAll with all 29 
             With TestModeAnswersAll.dgvTMAA
                 .DefaultCellStyle.Font = New Font("Arial", 10, FontStyle.Bold)
+                ' Emptied first: the start-up's TestModeAnswersAllCode.dd has filled it already.
                 .Rows.Clear()
                 .ColumnCount = 29
                 For xx = 0 To 28

@@ -16,10 +16,14 @@ Public Class LoginTests
         server = StandInServer.Start(Port, dataFolder)
         Environment.SetEnvironmentVariable("PBFS_SERVICE_URL", server.BaseUrl)
         Accounts.Create(dataFolder, "alice", "secret123", "alice@example.com")
+        ' The lottery pages the start-up work reads (latest and next drawing).
+        File.Copy(IO.Path.Combine(StandInServer.DefaultDataFolder(), "drawings.txt"), IO.Path.Combine(dataFolder, "drawings.txt"))
         For Each folder In {"Login", "Other", "Filters", "Answers/SAP"}
             Directory.CreateDirectory(IO.Path.Combine(AppDir, "Database", folder))
         Next
         WriteSettings(showSplash:=False)
+        ' The program starts with no main window: one an earlier test left open is let go.
+        PB_Filter_System.My.Forms.FrmPBFS = Nothing
         username = Nothing
         expiredYN = Nothing
         Splash_Load = False
@@ -57,10 +61,12 @@ Public Class LoginTests
         Assert.False(main.lnkActivateMain.Visible)
     End Sub
 
-    <Fact(Skip:="Stats.GetUpdateStats does not run under Mono yet (the Stats tab's work)")>
+    <Fact>
     Public Sub WithTheSplashScreenLoginOpensTheMainWindowThroughTheSplash()
         LayOutHistory()
-        WriteSettings(showSplash:=True)
+        ' The frequency grid asked for before a master list exists is left empty.
+        DeleteData("Database/Filters/Smart_List.txt")
+        WriteSettings(showSplash:=True, frequency:=True)
         Dim login = PB_Filter_System.My.Forms.frmLogin
         Assert.Empty(SignIn("alice", "secret123"))
         Assert.True(login.IsDisposed)
@@ -70,13 +76,30 @@ Public Class LoginTests
     End Sub
 
     <Fact>
+    Public Sub TheFirstStartTrainsOnTheTestModeLogsAndKeepsTheSubscriptionCheck()
+        LayOutHistory()
+        PB_Filter_System.My.MySettings.Default.FirstRun = False
+        For n = 1 To 29
+            Dim filter = n
+            WriteData($"Database/Previous/TestMode/Filter{n}.txt", Enumerable.Range(0, 12).Select(Function(i) $"{filter + i Mod 3} 01 02 03 04 05").ToArray())
+        Next
+        SignIn("alice", "secret123")
+        Dim main = PB_Filter_System.My.Forms.FrmPBFS
+        ' One row per logged answer, though the start-up's own save came first.
+        Assert.Equal(12, ReadData("Database/Previous/TestMode/AllTestMode.txt").Length)
+        Assert.True(PB_Filter_System.My.MySettings.Default.FirstRun)
+        Assert.True(main.tabPBFS.Enabled)
+        Assert.False(main.cmdStartm.Enabled)
+        Assert.True(main.lnkActivateMain.Visible)
+    End Sub
+
+    <Fact>
     Public Sub OnAFreshInstallTheSplashOpensTheMainWindowOnTheDatabaseUpdate()
         DeleteData("Database/PB_Drawings_Compare.txt")
         DeleteData("Database/PB_Drawings_Compare_Top.txt")
         WriteSettings(showSplash:=True)
         ' The latest drawing's date, which the Refresh button (the update's first step) shows.
         PB_Filter_System.My.Forms.FrmPBFS.lblDd.Text = "12/14/2026"
-        File.Copy(IO.Path.Combine(StandInServer.DefaultDataFolder(), "drawings.txt"), IO.Path.Combine(dataFolder, "drawings.txt"))
         Dim said = SignIn("alice", "secret123")
         Assert.Equal("Error: Database File Not Found (Running Update Database)", said(0))
         Dim main = PB_Filter_System.My.Forms.FrmPBFS
@@ -243,11 +266,11 @@ Public Class LoginTests
         Return said
     End Function
 
-    Private Shared Sub WriteSettings(showSplash As Boolean)
+    Private Shared Sub WriteSettings(showSplash As Boolean, Optional frequency As Boolean = False)
         WriteData("Database/Login/checkbox_states.txt", $"chkShowSplashScreen:{showSplash}", "chkEnableCount:True",
                   "chkEnableBetweenLast:True", "chkEnableBetweenAverage:True", "chkEnableProbability:True",
                   "chkEnableProbabilityPval:False", "chkEnableHotCold:True", "chkEnablePairs:True",
-                  "chkEnableFrequency:False", "chkEnableHistory:True", "cmbLoadingImage:Loading Ball")
+                  $"chkEnableFrequency:{frequency}", "chkEnableHistory:True", "cmbLoadingImage:Loading Ball")
     End Sub
 
     ''' <summary>
