@@ -113,6 +113,9 @@ Public Class SetAnswersViewStats
         End If
     End Sub
     Private Sub PrintCountPageHandler(sender As Object, e As PrintPageEventArgs)
+        ' Mono's printer draws text in points: with the page in points scaled by 0.72, one unit
+        ' stays 1/100 inch for text and shapes alike.
+        e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
         Dim font As New Font("Arial", 10)
         Dim brush As New SolidBrush(Color.Black)
 

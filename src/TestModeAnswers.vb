@@ -38,6 +38,9 @@ Public Class TestModeAnswers
         printDocument.Print()
     End Sub
     Private Sub BtnPrintTMA_Click(sender As Object, e As PrintPageEventArgs) Handles printDocument.PrintPage
+        ' Mono's printer draws text in points: with the page in points scaled by 0.72, one unit
+        ' stays 1/100 inch for text and shapes alike.
+        e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
         btnPrintTMA.Enabled = False
         Try
             Dim stringFormat As New StringFormat(StringFormatFlags.LineLimit)

@@ -144,6 +144,9 @@ Public Class frmBetweenLastSetAnswers
     ''' HasMorePages is never set, so everything is drawn on a single page.
     ''' </summary>
     Private Sub PrintBLSAPageHandler(sender As Object, e As PrintPageEventArgs)
+        ' Mono's printer draws text in points: with the page in points scaled by 0.72, one unit
+        ' stays 1/100 inch for text and shapes alike.
+        e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
         ' Define the font and brush for drawing text
         Dim printFont As New Font("Arial", 10)
         Dim printBrush As New SolidBrush(Color.Black)

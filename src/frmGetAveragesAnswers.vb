@@ -136,6 +136,9 @@ Public Class frmGetAveragesAnswers
     End Sub
 
     Private Sub PrintPageHandler(sender As Object, e As PrintPageEventArgs)
+        ' Mono's printer draws text in points: with the page in points scaled by 0.72, one unit
+        ' stays 1/100 inch for text and shapes alike.
+        e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
         Dim printFont As New Font("Arial", 10)
         Dim printBrush As New SolidBrush(Color.Black)
         Dim xPos As Integer = e.MarginBounds.Left

@@ -148,6 +148,9 @@ Public Class frmSetAnswersAverageAll
     End Sub
 
     Private Sub PrintPageHandler(sender As Object, e As Printing.PrintPageEventArgs)
+        ' Mono's printer draws text in points: with the page in points scaled by 0.72, one unit
+        ' stays 1/100 inch for text and shapes alike.
+        e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
         Dim font As New Font("Arial", 10)
         Dim startX As Integer = e.MarginBounds.Left
         Dim startY As Integer = e.MarginBounds.Top

@@ -128,6 +128,9 @@ Public Class frmSetAnswersFailedCount
     ''' Draws every row on one page.
     ''' </summary>
     Private Sub PrintDataGridView(sender As Object, e As PrintPageEventArgs)
+        ' Mono's printer draws text in points: with the page in points scaled by 0.72, one unit
+        ' stays 1/100 inch for text and shapes alike.
+        e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
         ' Define font and initial positions
         Dim font As New Font("Arial", 10)
         Dim yPos As Integer = e.MarginBounds.Top

@@ -614,6 +614,9 @@ Public Class frmTwoTwoNoRepeat
 
     ' PrintPage event, fired when Print() is called
     Private Sub printDocument_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles printDocument.PrintPage
+        ' Mono's printer draws text in points: with the page in points scaled by 0.72, one unit
+        ' stays 1/100 inch for text and shapes alike.
+        e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
         ' Everything is drawn on a single page because HasMorePages stays False. Rows below the
         ' bottom margin fall off the page.
         Dim font As New Font("Arial", 10)
