@@ -154,4 +154,45 @@ Partial Public Class FrmPBFS
         lblLoadingResults.Visible = True
         lblLoadingResults.Refresh()
     End Sub
+
+    ''' <summary>
+    ''' Save: the results grid to a text file of the user's choice (a header line, then one
+    ''' tab-separated line a row).
+    ''' </summary>
+    Private Sub BtnSaveResults_Click(sender As Object, e As EventArgs) Handles btnSaveResults.Click
+        Using saveFileDialog As New SaveFileDialog With {.Filter = "Text Files (*.txt)|*.txt", .FileName = _filterFile}
+            If saveFileDialog.ShowDialog() = DialogResult.OK Then
+                DataGridSaver.SaveDataGridToTextFile(dgvViewResultsM, saveFileDialog.FileName)
+            End If
+        End Using
+    End Sub
+
+    ' The next grid row to print; PrintPage goes on from it on each new page.
+    Private printResultsRow As Integer
+
+    Private Sub BtnPrintResults_Click(sender As Object, e As EventArgs) Handles btnPrintResults.Click
+        Using printDialog As New PrintDialog With {.Document = PrintDocument1}
+            If printDialog.ShowDialog() = DialogResult.OK Then
+                printResultsRow = 0
+                PrintDocument1.Print()
+            End If
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Print: the results grid, one line a row, as many pages as it takes.
+    ''' </summary>
+    Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        ' Mono's printer draws text in points: with the page in points scaled by 0.72, one unit
+        ' stays 1/100 inch for text and shapes alike.
+        e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
+        Dim top As Integer = e.MarginBounds.Top
+        While printResultsRow < dgvViewResultsM.Rows.Count AndAlso top + 20 <= e.MarginBounds.Bottom
+            Dim cells = dgvViewResultsM.Rows(printResultsRow).Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.FormattedValue))
+            e.Graphics.DrawString(String.Join("   ", cells), dgvViewResultsM.Font, Brushes.Black, e.MarginBounds.Left, top)
+            top += 20
+            printResultsRow += 1
+        End While
+        e.HasMorePages = printResultsRow < dgvViewResultsM.Rows.Count
+    End Sub
 End Class

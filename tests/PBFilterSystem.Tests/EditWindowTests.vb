@@ -51,6 +51,19 @@ Public Class MainTabTests
             Application.DoEvents()
         End While
         Assert.Equal(2, main.dgvViewResultsM.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+
+        ' Save writes the rows, tab-separated under a header; Print sends them to the PDF printer.
+        Dim saved = SavedAs(main.btnSaveResults)
+        Assert.Equal(3, saved.Length)
+        Assert.StartsWith("07" & vbTab & "08" & vbTab & "09", saved(2))
+        Dim pdfFolder As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim before As Integer = If(Directory.Exists(pdfFolder), Directory.GetFiles(pdfFolder).Length, 0)
+        Answering(DialogResult.OK, Sub() main.btnPrintResults.PerformClick())
+        Dim waited = Stopwatch.StartNew
+        Do Until (Directory.Exists(pdfFolder) AndAlso Directory.GetFiles(pdfFolder).Length > before) OrElse waited.ElapsedMilliseconds > 20000
+            Threading.Thread.Sleep(200)
+        Loop
+        Assert.True(Directory.GetFiles(pdfFolder).Length > before)
     End Sub
 
     <Fact>

@@ -40,29 +40,6 @@ Public Class OptionsTests
         Return answers.Select(Function(a) $"{a:000} 07 14 21 28 35 09 12/14/2024 $20").ToArray()
     End Function
 
-    ''' <summary>
-    ''' Runs a window's CSV save: the Save As box gets Csv as its file name, the boxes after it get OK.
-    ''' Returns the lines written.
-    ''' </summary>
-    Private Shared Function SavedCsv(save As Button) As String()
-        Dim csv = IO.Path.Combine(AppDir, "options.csv")
-        If File.Exists(csv) Then File.Delete(csv)
-        Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
-        Using t As New Timer With {.Interval = 200}
-            AddHandler t.Tick, Sub()
-                                   For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso Not before.Contains(f)).ToList()
-                                       Dim name = box.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                                       If name Is Nothing Then box.DialogResult = DialogResult.OK : Continue For
-                                       name.Text = csv
-                                       box.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
-                                   Next
-                               End Sub
-            t.Start()
-            save.PerformClick()
-        End Using
-        Return File.ReadAllLines(csv)
-    End Function
-
     <Fact>
     Public Sub OptionsWindowListsTheFilesAndItsListsShowThem()
         WriteData(Tm & "Filter3.txt", "12 01 02 03 04 05", "13 06 07 08 09 10")
@@ -109,13 +86,13 @@ Public Class OptionsTests
         Dim o = OpenOptions()
         o.btnSAStats.PerformClick()
         Assert.Equal({"1|5|2", "1|7|1", "2|5|1", "2|9|1"}, Grid(PB_Filter_System.My.Forms.SetAnswersViewStats.dgvViewStats))
-        Assert.Equal({"Filter,Answer,Count", "1,5,2"}, SavedCsv(PB_Filter_System.My.Forms.SetAnswersViewStats.btnSave).Take(2))
+        Assert.Equal({"Filter,Answer,Count", "1,5,2"}, SavedAs(PB_Filter_System.My.Forms.SetAnswersViewStats.btnSave).Take(2))
         o.btnSetAnswersPer.PerformClick()
         Assert.Equal({"1|5|2|0.07", "1|7|1|0.03", "2|5|1|0.03", "2|9|1|0.03"}, Grid(PB_Filter_System.My.Forms.frmGetAveragesAnswers.dgvGetAverageAnswer))
-        Assert.Equal({"Filter,Answer,Count,Average", "1,5,2,0.07"}, SavedCsv(PB_Filter_System.My.Forms.frmGetAveragesAnswers.btnSave).Take(2))
+        Assert.Equal({"Filter,Answer,Count,Average", "1,5,2,0.07"}, SavedAs(PB_Filter_System.My.Forms.frmGetAveragesAnswers.btnSave).Take(2))
         o.btnSABLV.PerformClick()
         Assert.Equal({"2|5|3|2|1", "1|7|1|1|1", "2|9|1|2|2"}, Grid(PB_Filter_System.My.Forms.frmBetweenLastSetAnswers.dgvBLSA))
-        Assert.Equal({"Filter,Answer,Count,Last Seen,Gap", "2,5,3,2,1"}, SavedCsv(PB_Filter_System.My.Forms.frmBetweenLastSetAnswers.btnSave).Take(2))
+        Assert.Equal({"Filter,Answer,Count,Last Seen,Gap", "2,5,3,2,1"}, SavedAs(PB_Filter_System.My.Forms.frmBetweenLastSetAnswers.btnSave).Take(2))
 
         ' Most common: 5 (3 times), 7, 9 -> one pair 5/7 into sAF1/sAF1b.
         o.btnUseMostCommonSA.PerformClick()
@@ -154,7 +131,7 @@ Public Class OptionsTests
         Assert.Equal({"2|033 to 034|050|07|14|21|28|35|09|12/14/2024 $20|0"}, Grid(PB_Filter_System.My.Forms.frmSetAnswersAllFailed.DgvSetAnswersAllFailed))
         o.btnSAFailedCount.PerformClick()
         Assert.Equal({"2|50|2"}, Grid(PB_Filter_System.My.Forms.frmSetAnswersFailedCount.dgvFailedCount))
-        Assert.Equal({"Filter,Answer,Failed Count", "2,50,2"}, SavedCsv(PB_Filter_System.My.Forms.frmSetAnswersFailedCount.btnSave))
+        Assert.Equal({"Filter,Answer,Failed Count", "2,50,2"}, SavedAs(PB_Filter_System.My.Forms.frmSetAnswersFailedCount.btnSave))
         o.btnSAFailedAverages.PerformClick()
         Dim fa = Grid(PB_Filter_System.My.Forms.frmSetAnswersFailedAverage.dgvFailedAverage)
         Assert.Equal(29, fa.Count)
@@ -164,7 +141,7 @@ Public Class OptionsTests
         Dim aa = Grid(PB_Filter_System.My.Forms.frmSetAnswersAverageAll.dgvAverageAll)
         Assert.Equal({"1|1|2|1", "2|1|1|1", "2|50|1|50", "3|1|1|1"}, aa.Take(4))
         Assert.Equal(30, aa.Count)
-        Assert.Equal({"Filter Group,Answer,Count,Average,", "1,1,2,1,"}, SavedCsv(PB_Filter_System.My.Forms.frmSetAnswersAverageAll.btnSave).Take(2))
+        Assert.Equal({"Filter Group,Answer,Count,Average,", "1,1,2,1,"}, SavedAs(PB_Filter_System.My.Forms.frmSetAnswersAverageAll.btnSave).Take(2))
     End Sub
 
     ''' <summary>An AllTestMode.txt line with value k at the reader's k-th column.</summary>

@@ -55,4 +55,28 @@ Public Module TestSupport
     Public Sub Click(button As Button)
         GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(button, {EventArgs.Empty})
     End Sub
+
+    ''' <summary>
+    ''' Runs a window's save: the Save As box gets a file of the test folder as its name, the boxes
+    ''' after it get OK.
+    ''' Returns the lines written.
+    ''' </summary>
+    Public Function SavedAs(save As Button) As String()
+        Dim csv = IO.Path.Combine(AppDir, "saved-as.txt")
+        If File.Exists(csv) Then File.Delete(csv)
+        Dim before As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso Not before.Contains(f)).ToList()
+                                       Dim name = box.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                       If name Is Nothing Then box.DialogResult = DialogResult.OK : Continue For
+                                       name.Text = csv
+                                       box.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
+                                   Next
+                               End Sub
+            t.Start()
+            save.PerformClick()
+        End Using
+        Return File.ReadAllLines(csv)
+    End Function
 End Module
