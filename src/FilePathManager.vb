@@ -32,7 +32,7 @@ Module FilePathManager
 
     Public ReadOnly Property SmartListTestFile As String
         Get
-            Return $"{FiltersDirectory}/Smart_List-Test.txt"
+            Return $"{FiltersDirectory}/Smart_List--(Test).txt"
         End Get
     End Property
 

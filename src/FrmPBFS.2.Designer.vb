@@ -724,7 +724,6 @@ Partial Class FrmPBFS
         '
         Me.Label3.AutoSize = True
         Me.Label3.BackColor = System.Drawing.Color.Transparent
-        Me.Label3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.Color.Black
         Me.Label3.Location = New System.Drawing.Point(770, 126)
@@ -1018,7 +1017,6 @@ Partial Class FrmPBFS
         '
         Me._Label6_8.AutoSize = True
         Me._Label6_8.BackColor = System.Drawing.Color.White
-        Me._Label6_8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me._Label6_8.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me._Label6_8.ForeColor = System.Drawing.Color.Black
         Me._Label6_8.Location = New System.Drawing.Point(770, 398)
@@ -1148,7 +1146,6 @@ Partial Class FrmPBFS
         '
         Me._Label6_7.AutoSize = True
         Me._Label6_7.BackColor = System.Drawing.Color.White
-        Me._Label6_7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me._Label6_7.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me._Label6_7.ForeColor = System.Drawing.Color.Black
         Me._Label6_7.Location = New System.Drawing.Point(770, 370)
@@ -1161,7 +1158,6 @@ Partial Class FrmPBFS
         '
         Me._Label6_6.AutoSize = True
         Me._Label6_6.BackColor = System.Drawing.Color.White
-        Me._Label6_6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me._Label6_6.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me._Label6_6.ForeColor = System.Drawing.Color.Black
         Me._Label6_6.Location = New System.Drawing.Point(770, 341)
@@ -1174,7 +1170,6 @@ Partial Class FrmPBFS
         '
         Me._Label6_5.AutoSize = True
         Me._Label6_5.BackColor = System.Drawing.Color.White
-        Me._Label6_5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me._Label6_5.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me._Label6_5.ForeColor = System.Drawing.Color.Black
         Me._Label6_5.Location = New System.Drawing.Point(770, 313)
@@ -1187,7 +1182,6 @@ Partial Class FrmPBFS
         '
         Me._Label6_4.AutoSize = True
         Me._Label6_4.BackColor = System.Drawing.Color.White
-        Me._Label6_4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me._Label6_4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me._Label6_4.ForeColor = System.Drawing.Color.Black
         Me._Label6_4.Location = New System.Drawing.Point(770, 284)
@@ -1200,7 +1194,6 @@ Partial Class FrmPBFS
         '
         Me._Label6_3.AutoSize = True
         Me._Label6_3.BackColor = System.Drawing.Color.White
-        Me._Label6_3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me._Label6_3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me._Label6_3.ForeColor = System.Drawing.Color.Black
         Me._Label6_3.Location = New System.Drawing.Point(770, 256)

@@ -121,7 +121,6 @@ Partial Class FrmPBFS
         '
         Me._Label8_3.AutoSize = True
         Me._Label8_3.BackColor = System.Drawing.Color.White
-        Me._Label8_3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me._Label8_3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me._Label8_3.ForeColor = System.Drawing.SystemColors.ControlText
         Me._Label8_3.Location = New System.Drawing.Point(13, 443)
@@ -134,7 +133,6 @@ Partial Class FrmPBFS
         '
         Me._Label8_2.AutoSize = True
         Me._Label8_2.BackColor = System.Drawing.Color.White
-        Me._Label8_2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me._Label8_2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me._Label8_2.ForeColor = System.Drawing.SystemColors.ControlText
         Me._Label8_2.Location = New System.Drawing.Point(13, 413)
@@ -147,7 +145,6 @@ Partial Class FrmPBFS
         '
         Me._Label8_1.AutoSize = True
         Me._Label8_1.BackColor = System.Drawing.Color.White
-        Me._Label8_1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me._Label8_1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me._Label8_1.ForeColor = System.Drawing.SystemColors.ControlText
         Me._Label8_1.Location = New System.Drawing.Point(13, 333)
@@ -160,7 +157,6 @@ Partial Class FrmPBFS
         '
         Me._Label8_0.AutoSize = True
         Me._Label8_0.BackColor = System.Drawing.Color.White
-        Me._Label8_0.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me._Label8_0.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me._Label8_0.ForeColor = System.Drawing.SystemColors.ControlText
         Me._Label8_0.Location = New System.Drawing.Point(16, 304)
@@ -173,7 +169,6 @@ Partial Class FrmPBFS
         '
         Me.Label14.AutoSize = True
         Me.Label14.BackColor = System.Drawing.Color.White
-        Me.Label14.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label14.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Label14.Location = New System.Drawing.Point(16, 225)
@@ -186,7 +181,6 @@ Partial Class FrmPBFS
         '
         Me._Label6_2.AutoSize = True
         Me._Label6_2.BackColor = System.Drawing.Color.White
-        Me._Label6_2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me._Label6_2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me._Label6_2.ForeColor = System.Drawing.Color.Black
         Me._Label6_2.Location = New System.Drawing.Point(770, 220)
@@ -199,7 +193,6 @@ Partial Class FrmPBFS
         '
         Me._Label6_1.AutoSize = True
         Me._Label6_1.BackColor = System.Drawing.Color.White
-        Me._Label6_1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me._Label6_1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me._Label6_1.ForeColor = System.Drawing.Color.Black
         Me._Label6_1.Location = New System.Drawing.Point(770, 192)
@@ -212,7 +205,6 @@ Partial Class FrmPBFS
         '
         Me._Label6_0.AutoSize = True
         Me._Label6_0.BackColor = System.Drawing.Color.White
-        Me._Label6_0.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me._Label6_0.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me._Label6_0.ForeColor = System.Drawing.Color.Black
         Me._Label6_0.Location = New System.Drawing.Point(770, 161)

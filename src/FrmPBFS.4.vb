@@ -418,7 +418,7 @@ Partial Public Class FrmPBFS
             SetAnswers.LoadData()
 
             Elapse_Time.Enabled = True
-            TestModeiCount = 0
+            TestModeiCount = 1
             TestModeiCount_T = 1
             Start_Total = 0
             Elapse_Time.Visible = False
@@ -501,7 +501,7 @@ Partial Public Class FrmPBFS
 
         ResultsSave = 0
         SavePlace = 0
-        TestModeiCount = 0
+        TestModeiCount = 1
         TestModeiCount_T = 1
         Start_Total = 0
         _matchKeepOld = 0
@@ -580,12 +580,11 @@ Partial Public Class FrmPBFS
     End Sub
 
     Public Shared Sub LinkLabel3_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles lnkActivatePBFS.LinkClicked
-        ' Process.Start with a URL opens it in the default browser.
-        System.Diagnostics.Process.Start(ServiceUrl("https://lottery-tools.example/payment.php?username=" & username))
+        OpenInBrowser(ServiceUrl("https://lottery-tools.example/payment.php?username=" & username))
     End Sub
 
     Public Shared Sub LnkActivateMain_LinkClicked(ByVal sender As Object, ByVal e As LinkLabelLinkClickedEventArgs) Handles lnkActivateMain.LinkClicked
-        System.Diagnostics.Process.Start(ServiceUrl("https://lottery-tools.example/payment.php?username=" & username))
+        OpenInBrowser(ServiceUrl("https://lottery-tools.example/payment.php?username=" & username))
     End Sub
 
 

@@ -20,13 +20,13 @@ Public Class Last15SecondPass
             DbCountl15Top("PB_Drawings_Compare_Top.txt")
             Dim iData(countTotal15T) As String
             Using R As New StreamReader(CKFT)
+                ' In test mode the lines before TestModeiCount_T are skipped once.
+                If Test_Mode = True Then
+                    For x = 1 To TestModeiCount_T - 1
+                        R.ReadLine()
+                    Next
+                End If
                 Do While R.Peek >= 0
-                    If Test_Mode = True Then
-                        Dim y As Integer = TestModeiCount_T - 1
-                        For x = 1 To y
-                            R.ReadLine()
-                        Next
-                    End If
                     l2 += 1
                     iData(l2) = R.ReadLine
                     For k As Integer = 0 To 4

@@ -10,4 +10,16 @@ Module MdlServiceUrl
         Dim address As New Uri(url)
         Return serviceBase.TrimEnd("/"c) & "/" & address.Host & address.PathAndQuery & address.Fragment
     End Function
+
+    ''' <summary>
+    ''' Opens a web page in the desktop's browser: Process.Start(url) on Windows; Mono cannot start
+    ''' a URL that way, so elsewhere the page goes to xdg-open.
+    ''' </summary>
+    Public Sub OpenInBrowser(ByVal url As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", url)
+        Else
+            Process.Start(url)
+        End If
+    End Sub
 End Module

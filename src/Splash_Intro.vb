@@ -57,11 +57,20 @@ Public Class Splash_Intro
         End If
 
 
+    End Sub
 
+    ''' <summary>
+    ''' The start-up work runs once the window is on screen (under Mono a form shows only after its
+    ''' Load handler returns).
+    ''' </summary>
+    Private Sub Splash_Intro_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         ' Show the form
         Me.Visible = True
         Splash_Load = True
         Reload_Stats.de()
+        ' Closed by the work already (the fresh install path): a DoEvents here would also take the
+        ' quit message of a restart asked for there, and keep this process running.
+        If IsDisposed Then Return
         ' DoEvents handles pending window messages so the form can paint before the ready check.
         Application.DoEvents()
         ' The splash closes only when the main form's label holds exactly this text; any other

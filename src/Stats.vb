@@ -32,10 +32,10 @@ Public Class Stats
             Using reader As New StreamReader(My.Application.Info.DirectoryPath & "\Database\Login\checkbox_states.txt")
                 While Not reader.EndOfStream
                     ' A line without a colon makes parts(1) throw IndexOutOfRangeException.
-                    ' Boolean.Parse accepts only True or False, ignoring case, and throws on
-                    ' anything else.
+                    ' Only True or False values are kept: the file also holds cmbLoadingImage.
                     Dim parts As String() = reader.ReadLine().Split(":"c)
-                    states(parts(0)) = Boolean.Parse(parts(1))
+                    Dim value As Boolean
+                    If Boolean.TryParse(parts(1), value) Then states(parts(0)) = value
                 End While
             End Using
         End If
@@ -77,6 +77,8 @@ Public Class Stats
         ' only ever added to. The method therefore relies on this flag, set only at the very end,
         ' to run once.
         If Not TabStats_Updated Then
+            ' Both start paths follow the saved stats options.
+            LoadCheckboxStates()
 
             Dim PBLineA As String() = New String(10000) {}
             Dim PBNumberA As String() = New String(7) {}
@@ -434,11 +436,11 @@ B1:
                 Next
                 FileClose(FileNumber)
 
-                ' The search starts at 2 while x restarts at 1, so Array2B(1) holds the first line
-                ' whose second field is 2. Array3B, Array4B and Array5B are shifted the same way,
-                ' by 2, 3 and 4.
+                ' The search starts at 2, the lowest number the second field can hold, and x with
+                ' it, so Array2B(n) holds the first line whose second field is n. Array3B, Array4B
+                ' and Array5B start at 3, 4 and 5 the same way.
                 AveragesDIV = 2
-                x = 1
+                x = 2
                 FrmPBFS.Label5.Text = "Please Wait... Calculating Stats (5 of 14)"
                 Splash_Intro.lblInfo.Text = "Calculating Stats (5 of 14)"
                 Application.DoEvents()
@@ -472,7 +474,7 @@ B2:
                 FileClose(FileNumber)
 
                 AveragesDIV = 3
-                x = 1
+                x = 3
                 FrmPBFS.Label5.Text = "Please Wait... Calculating Stats (6 of 14)"
                 Splash_Intro.lblInfo.Text = "Calculating Stats (6 of 14)"
                 Application.DoEvents()
@@ -505,7 +507,7 @@ B3:
                 FileClose(FileNumber)
 
                 AveragesDIV = 4
-                x = 1
+                x = 4
                 FrmPBFS.Label5.Text = "Please Wait... Calculating Stats (7 of 14)"
                 Splash_Intro.lblInfo.Text = "Calculating Stats (7 of 14)"
                 Application.DoEvents()
@@ -538,7 +540,7 @@ B4:
                 FileClose(FileNumber)
 
                 AveragesDIV = 5
-                x = 1
+                x = 5
                 FrmPBFS.Label5.Text = "Please Wait... Calculating Stats (8 of 14)"
                 Splash_Intro.lblInfo.Text = "Calculating Stats (8 of 14)"
                 Application.DoEvents()

@@ -14,7 +14,7 @@ Public Class frmRegister
         btnRegister.Enabled = False
 
         Try
-            Process.Start(ServiceUrl("https://app-portal.example/payment.php?username=" & username))
+            OpenInBrowser(ServiceUrl("https://app-portal.example/payment.php?username=" & username))
         Finally
             btnRegister.Enabled = True
         End Try
@@ -23,7 +23,7 @@ Public Class frmRegister
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         LinkLabel1.Enabled = False
         Try
-            Process.Start(ServiceUrl("https://app-portal.example/payment.php?username=" & username))
+            OpenInBrowser(ServiceUrl("https://app-portal.example/payment.php?username=" & username))
         Finally
             LinkLabel1.Enabled = True
         End Try

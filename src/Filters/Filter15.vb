@@ -655,7 +655,7 @@ Public Class Filter15
                             Dim testModePath As String = $"{My.Application.Info.DirectoryPath}/Database/Previous/TestMode/Filter15.txt"
 
                             Using writer As New System.IO.StreamWriter(testModePath, True)
-                                writer.Write(sF & " " & zB(1) & " " & zB(2) & " " & zB(3) & " " & zB(4) & " " & zB(5) & x & vbCrLf)
+                                writer.Write(sF & " " & zB(1) & " " & zB(2) & " " & zB(3) & " " & zB(4) & " " & zB(5) & vbCrLf)
                                 writer.Close()
                             End Using
 

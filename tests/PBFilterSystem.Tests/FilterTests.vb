@@ -11,11 +11,13 @@ Public Class FilterTests
     ''' <summary>
     ''' Lays out the history, the list and the answer ranges (filter, low, high), checks the
     ''' filters' boxes and starts the chain; normal mode reads Smart_List.txt, test mode
-    ''' Smart_List--(Test).txt.
+    ''' Smart_List--(Test).txt. With no list, the files already there are used.
     ''' </summary>
     Private Shared Sub RunChain(list As String(), testMode As Boolean, ParamArray ranges As Integer()())
-        WriteData("Database/PB_Drawings_Compare.txt", History)
-        WriteData(If(testMode, "Database/Filters/Smart_List--(Test).txt", "Database/Filters/Smart_List.txt"), list)
+        If list IsNot Nothing Then
+            WriteData("Database/PB_Drawings_Compare.txt", History)
+            WriteData(If(testMode, "Database/Filters/Smart_List--(Test).txt", "Database/Filters/Smart_List.txt"), list)
+        End If
         Directory.CreateDirectory(IO.Path.Combine(AppDir, "Database/Previous/TestMode/Failed"))
         Directory.CreateDirectory(IO.Path.Combine(AppDir, "Database/Answers/SAP"))
         For n As Integer = 1 To 3
@@ -122,15 +124,39 @@ Public Class FilterTests
     End Sub
 
     <Fact>
-    Public Sub TestModeWritesScoreAndFailedLogs()
-        ' Each line is scored against the drawings from its own place in the history on: the
-        ' first against all of them, the second from the second drawing on. Filter 28's scores and
-        ' check numbers have three digits.
-        RunChain({"03 14 41 50 60 07", "01 02 04 07 08 09"}, True, {2, 0, 34}, {28, 0, 236})
-        Assert.Equal({"33 03 14 41 50 60", "34 01 02 04 07 08"}, ReadData("Database/Previous/TestMode/Filter2.txt"))
-        Assert.Equal({"33 03 14 41 50 60 32"}, ReadData("Database/Previous/TestMode/Failed/Filter2.txt"))
-        Assert.Equal({"233 03 14 41 50 60", "236 01 02 04 07 08"}, ReadData("Database/Previous/TestMode/Filter28.txt"))
-        Assert.Equal({"233 03 14 41 50 60 006", "233 03 14 41 50 60 007", "233 03 14 41 50 60 236"}, ReadData("Database/Previous/TestMode/Failed/Filter28.txt"))
+    Public Sub TestModeScoresEachDrawingAgainstTheOneBeforeIt()
+        ' Smart_List--(Test) holds the history itself: record n is drawing n, scored against the
+        ' drawings from n + 1 on. Against itself the first would score 20 in filter 7, not 41.
+        ' Filter 28's scores and check numbers have three digits.
+        RunChain(History.Take(2).ToArray(), True, {7, 0, 41}, {28, 0, 236})
+        Assert.Equal({"41 12 23 34 45 56", "36 03 14 25 36 47"}, ReadData("Database/Previous/TestMode/Filter7.txt"))
+        Assert.Equal({4, 12, 20, 28, 36}.Select(Function(c) $"36 03 14 25 36 47 {c:00}"), ReadData("Database/Previous/TestMode/Failed/Filter7.txt"))
+        Assert.Equal({"236 12 23 34 45 56", "236 03 14 25 36 47"}, ReadData("Database/Previous/TestMode/Filter28.txt"))
         Assert.False(File.Exists(IO.Path.Combine(AppDir, "Database/Filters/lotto_filter1.txt")))
+        RunChain({"03 14 41 50 60 07"}, True, {28, 0, 236})
+        Assert.Equal({"234 03 14 41 50 60 001", "234 03 14 41 50 60 002"}, ReadData("Database/Previous/TestMode/Failed/Filter28.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub AfterAFreshUpdateFilters15And25RunToTheirEnds()
+        ' The seed's hot/cold list; filter 25 reads the test list Update Database writes.
+        File.Copy(RepoPath("src/Database/HotCold/HotColdSave.txt"), IO.Path.Combine(AppDir, "Database/HotCold/HotColdSave.txt"), True)
+        Dim server = ServiceStandIn.StandInServer.Start(8763)
+        Environment.SetEnvironmentVariable("PBFS_SERVICE_URL", server.BaseUrl)
+        Console.SetIn(New StringReader("")) ' filter 25 reads the console per row
+        Try
+            Dim main = PB_Filter_System.My.Forms.FrmPBFS
+            main.lblDd.Text = "12/14/2026"
+            Answering(DialogResult.No, Sub() Click(main.cmdUpdateDB))
+            Dim drawings = ReadData("Database/Filters/Smart_List--(Test).txt")
+            RunChain(Nothing, True, {15, 0, 99}, {25, 0, 99})
+            Assert.Equal(drawings.Select(Function(d) d.Substring(0, 14)), ReadData("Database/Previous/TestMode/Filter15.txt").Select(Function(l) l.Substring(l.IndexOf(" ") + 1)))
+            Assert.Equal(drawings.Length, ReadData("Database/Previous/TestMode/Filter25.txt").Length)
+            RunChain({drawings(0), drawings(1)}, False, {15, 0, 99}, {25, 0, 99})
+            Assert.Equal({drawings(0), drawings(1)}, ReadData("Database/Filters/lotto_filter2.txt"))
+        Finally
+            server.Stop()
+            Environment.SetEnvironmentVariable("PBFS_SERVICE_URL", Nothing)
+        End Try
     End Sub
 End Class

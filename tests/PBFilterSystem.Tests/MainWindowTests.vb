@@ -174,4 +174,14 @@ Public Class MainWindowTests
         main.chkBoxMD.Checked = False
         DeleteData(CheckList)
     End Sub
+
+    <Fact>
+    Public Sub ActivateAndRegisterOpenTheUsersPaymentPageInTheBrowser()
+        username = "bob"
+        Assert.Equal(ServiceUrl("https://lottery-tools.example/payment.php?username=bob"), HandedToXdgOpen(Sub() FrmPBFS.LnkActivateMain_LinkClicked(Nothing, Nothing)))
+        Using register As New frmRegister
+            register.Show()
+            Assert.Equal(ServiceUrl("https://app-portal.example/payment.php?username=bob"), HandedToXdgOpen(Sub() register.btnRegister.PerformClick()))
+        End Using
+    End Sub
 End Class

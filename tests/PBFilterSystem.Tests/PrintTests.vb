@@ -120,31 +120,9 @@ Public Class PrintTests
         Assert.Equal({"07 01 12 01 33 00 45 01 69 02"}, ReadData("Database/HotCold/HotColdSave.txt").Select(Function(l) l.Trim()).Where(Function(l) l <> "").ToArray())
     End Sub
 
-    Private Shared Function SourceFolder(<Runtime.CompilerServices.CallerFilePath> Optional file As String = "") As String
-        Return IO.Path.GetDirectoryName(file)
-    End Function
-
     <Fact>
     Public Sub EditTestDatabaseOpensTheFileThroughNotepadOnPath()
-        ' The repository's stubs/notepad/notepad.exe hands the file to xdg-open; a fake xdg-open
-        ' ahead of it on PATH records what it was given.
-        Dim repo As String = IO.Path.GetFullPath(IO.Path.Combine(SourceFolder(), "../.."))
-        Dim fake As String = IO.Path.Combine(IO.Path.GetTempPath(), "pbfs-xdg-open")
-        Directory.CreateDirectory(fake)
-        File.WriteAllText(IO.Path.Combine(fake, "xdg-open"), $"#!/bin/sh{vbLf}echo ""$*"" > ""{fake}/opened""{vbLf}")
-        Process.Start("chmod", $"+x ""{fake}/xdg-open""").WaitForExit()
-        DeleteData(IO.Path.Combine(fake, "opened"))
-        Dim oldPath As String = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", $"{fake}:{IO.Path.Combine(repo, "stubs/notepad")}:{oldPath}")
-        Try
-            FrmPBFS.LblEditTD_Click(Nothing, EventArgs.Empty)
-            Dim waited = Stopwatch.StartNew
-            Do Until File.Exists(IO.Path.Combine(fake, "opened")) OrElse waited.ElapsedMilliseconds > 10000
-                Threading.Thread.Sleep(100)
-            Loop
-        Finally
-            Environment.SetEnvironmentVariable("PATH", oldPath)
-        End Try
-        Assert.Equal($"{AppDir}/Database/Filters/Smart_List--(Test).txt", File.ReadAllText(IO.Path.Combine(fake, "opened")).Trim)
+        ' The repository's stubs/notepad/notepad.exe hands the file to xdg-open.
+        Assert.Equal($"{AppDir}/Database/Filters/Smart_List--(Test).txt", HandedToXdgOpen(Sub() FrmPBFS.LblEditTD_Click(Nothing, EventArgs.Empty)))
     End Sub
 End Class

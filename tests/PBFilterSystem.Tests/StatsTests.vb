@@ -8,11 +8,12 @@ Public Class StatsTests
     Public Sub StatsGridsHoldTheCountsOfTheHistory()
         WriteData("Database/PB_Drawings_Compare.txt", History)
         WriteData("Database/Filters/Smart_List.txt", "05 12 23 34 45 10", "07 13 25 36 47 11")
-        Dim settings = PB_Filter_System.My.Forms.frmLoginSettings
-        For Each box In {settings.chkEnableCount, settings.chkEnableBetweenLast, settings.chkEnableBetweenAverage, settings.chkEnableProbability,
-                         settings.chkEnableProbabilityPval, settings.chkEnableHotCold, settings.chkEnablePairs, settings.chkEnableFrequency, settings.chkEnableHistory}
-            box.Checked = True
-        Next
+        ' The saved options, every stage on but Pairs; the settings window's own boxes (the direct
+        ' path, where no splash loaded them) say otherwise.
+        WriteData("Database/Login/checkbox_states.txt", "chkShowSplashScreen:False", "chkEnableCount:True", "chkEnableBetweenLast:True",
+                  "chkEnableBetweenAverage:True", "chkEnableProbability:True", "chkEnableProbabilityPval:True", "chkEnableHotCold:True",
+                  "chkEnablePairs:False", "chkEnableFrequency:True", "chkEnableHistory:True", "cmbLoadingImage:Loading Ball")
+        PB_Filter_System.My.Forms.frmLoginSettings.chkEnablePairs.Checked = True
         TabStats_Updated = False
         ' A start-up in an earlier test leaves its stats run's totals (mdlPublic) and grid rows.
         For Each totals In {FirstNumberTotal, SecondNumberTotal, ThirdNumberTotal, ForthNumberTotal, FifthNumberTotal}
@@ -25,6 +26,10 @@ Public Class StatsTests
         Dim counts = main.DgvCounts.Rows.Cast(Of DataGridViewRow)().First(Function(r) Val(r.Cells(0).Value) = 5)
         Assert.Equal(2, CInt(Val(counts.Cells(1).Value)))
         Assert.Equal(3, main.DgvHistory.Rows.Cast(Of DataGridViewRow)().Count(Function(r) r.Cells(0).Value IsNot Nothing))
+        Assert.Empty(main.DgvPairs.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow))
+        ' Between Last: row n, column WBk holds the first drawing with n at place k.
+        Dim between = Function(n As Integer, k As Integer) CStr(main.DgvAverages.Rows(n - 1).Cells(k).Value)
+        Assert.Equal({"1", "3", "1", "2", "1", "2", "3"}, {between(5, 1), between(7, 1), between(12, 2), between(13, 2), between(23, 3), between(24, 3), between(25, 3)})
     End Sub
 End Class
 

@@ -79,4 +79,34 @@ Public Module TestSupport
         End Using
         Return File.ReadAllLines(csv)
     End Function
+
+    ''' <summary>A file of the repository, from its root.</summary>
+    Public Function RepoPath(relativePath As String, <Runtime.CompilerServices.CallerFilePath> Optional file As String = "") As String
+        Return IO.Path.GetFullPath(IO.Path.Combine(IO.Path.GetDirectoryName(file), "../..", relativePath))
+    End Function
+
+    ''' <summary>
+    ''' Runs action with a fake xdg-open first on PATH (and the repository's stubs/notepad after it);
+    ''' returns what the fake was handed, or Nothing when nothing came within 10 s.
+    ''' </summary>
+    Public Function HandedToXdgOpen(action As Action) As String
+        Dim fake As String = IO.Path.Combine(IO.Path.GetTempPath(), "pbfs-xdg-open")
+        Dim opened As String = IO.Path.Combine(fake, "opened")
+        Directory.CreateDirectory(fake)
+        File.WriteAllText(IO.Path.Combine(fake, "xdg-open"), $"#!/bin/sh{vbLf}echo ""$*"" > ""{opened}""{vbLf}")
+        Process.Start("chmod", $"+x ""{fake}/xdg-open""").WaitForExit()
+        If File.Exists(opened) Then File.Delete(opened)
+        Dim oldPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", $"{fake}:{RepoPath("stubs/notepad")}:{oldPath}")
+        Try
+            action()
+            Dim waited = Stopwatch.StartNew
+            Do Until File.Exists(opened) OrElse waited.ElapsedMilliseconds > 10000
+                Threading.Thread.Sleep(100)
+            Loop
+        Finally
+            Environment.SetEnvironmentVariable("PATH", oldPath)
+        End Try
+        Return If(File.Exists(opened), File.ReadAllText(opened).Trim, Nothing)
+    End Function
 End Module
