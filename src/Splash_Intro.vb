@@ -68,7 +68,7 @@ Public Class Splash_Intro
         Me.Visible = True
         Splash_Load = True
         Reload_Stats.de()
-        ' Closed by the work already (the fresh install path): a DoEvents here would also take the
+        ' The work closes the splash itself before it shows the main window: a DoEvents here would take the
         ' quit message of a restart asked for there, and keep this process running.
         If IsDisposed Then Return
         ' DoEvents handles pending window messages so the form can paint before the ready check.
