@@ -976,8 +976,8 @@ Public Class AutoCalculateAnswersCode
                                                      Next
                                                  Next
 
-                                                 ' Call the GetMostAndLeastLikelyNextNumbers function with the array of numbers
-                                                 Dim results = GetMostAndLeastLikelyNextNumbers(numbers.ToArray())
+                                                 ' Call the GetMostAndLeastLikelyNextNumbers function with the array of differences
+                                                 Dim results = GetMostAndLeastLikelyNextNumbers(differences.ToArray())
                                                  mostLikelyNumbersBetweenLast(i - 1) = results.Item1
                                                  secondMostLikelyNumbersBetweenLast(i - 1) = results.Item2
                                                  leastLikelyNumbersBetweenLast(i - 1) = results.Item3
@@ -1049,9 +1049,9 @@ Public Class AutoCalculateAnswersCode
                 ' Swap if the second most likely number is less than the most likely number
                 If mostLikelyNumbersAll(i) <= secondMostLikelyNumbersAll(i) Then
                     SetAnswersAI(i) = mostLikelyNumbersAll(i)
-                    SetAnswersbAI(i) = mostLikelyNumbersAll(i)
+                    SetAnswersbAI(i) = secondMostLikelyNumbersAll(i)
                 Else
-                    SetAnswersAI(i) = mostLikelyNumbersAll(i)
+                    SetAnswersAI(i) = secondMostLikelyNumbersAll(i)
                     SetAnswersbAI(i) = mostLikelyNumbersAll(i)
                 End If
             Next
@@ -1110,9 +1110,9 @@ Public Class AutoCalculateAnswersCode
                 ' Swap if the second most likely number is less than the most likely number
                 If mostLikelyNumbersLastTwo(i) <= secondMostLikelyNumbersLastTwo(i) Then
                     SetAnswersAI(i) = mostLikelyNumbersLastTwo(i)
-                    SetAnswersbAI(i) = mostLikelyNumbersLastTwo(i)
+                    SetAnswersbAI(i) = secondMostLikelyNumbersLastTwo(i)
                 Else
-                    SetAnswersAI(i) = mostLikelyNumbersLastTwo(i)
+                    SetAnswersAI(i) = secondMostLikelyNumbersLastTwo(i)
                     SetAnswersbAI(i) = mostLikelyNumbersLastTwo(i)
                 End If
             Next
@@ -1232,9 +1232,9 @@ Public Class AutoCalculateAnswersCode
                 ' Swap if the second most likely number is less than the most likely number
                 If mostLikelyNumbersBetweenLast(i) <= secondMostLikelyNumbersBetweenLast(i) Then
                     SetAnswersAI(i) = mostLikelyNumbersBetweenLast(i)
-                    SetAnswersbAI(i) = mostLikelyNumbersBetweenLast(i)
+                    SetAnswersbAI(i) = secondMostLikelyNumbersBetweenLast(i)
                 Else
-                    SetAnswersAI(i) = mostLikelyNumbersBetweenLast(i)
+                    SetAnswersAI(i) = secondMostLikelyNumbersBetweenLast(i)
                     SetAnswersbAI(i) = mostLikelyNumbersBetweenLast(i)
                 End If
             Next
