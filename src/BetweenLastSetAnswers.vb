@@ -7,7 +7,7 @@ Public Class BetweenLastSetAnswers
         Dim dvg As DataGridView = frmBetweenLastSetAnswers.dgvBLSA
 
         dvg.ColumnHeadersDefaultCellStyle.Font = New System.Drawing.Font("Arial", 10, FontStyle.Bold)
-        dvg.ColumnCount = 57
+        dvg.ColumnCount = 58
         dvg.Columns(0).Name = "Answer: (Filter 1)"
         dvg.Columns(1).Name = "Between:"
         dvg.Columns(2).Name = "Answer: (Filter 2)"
@@ -52,20 +52,20 @@ Public Class BetweenLastSetAnswers
         dvg.Columns(41).Name = "Between:"
         dvg.Columns(42).Name = "Answer: (Filter 22)"
         dvg.Columns(43).Name = "Between:"
-        dvg.Columns(43).Name = "Answer: (Filter 23)"
-        dvg.Columns(44).Name = "Between:"
-        dvg.Columns(45).Name = "Answer: (Filter 24)"
-        dvg.Columns(46).Name = "Between:"
-        dvg.Columns(47).Name = "Answer: (Filter 25)"
-        dvg.Columns(48).Name = "Between:"
-        dvg.Columns(49).Name = "Answer: (Filter 26)"
-        dvg.Columns(50).Name = "Between:"
-        dvg.Columns(51).Name = "Answer: (Filter 27)"
-        dvg.Columns(52).Name = "Between:"
-        dvg.Columns(53).Name = "Answer: (Filter 28)"
-        dvg.Columns(54).Name = "Between:"
-        dvg.Columns(55).Name = "Answer: (Filter 29)"
-        dvg.Columns(56).Name = "Between:"
+        dvg.Columns(44).Name = "Answer: (Filter 23)"
+        dvg.Columns(45).Name = "Between:"
+        dvg.Columns(46).Name = "Answer: (Filter 24)"
+        dvg.Columns(47).Name = "Between:"
+        dvg.Columns(48).Name = "Answer: (Filter 25)"
+        dvg.Columns(49).Name = "Between:"
+        dvg.Columns(50).Name = "Answer: (Filter 26)"
+        dvg.Columns(51).Name = "Between:"
+        dvg.Columns(52).Name = "Answer: (Filter 27)"
+        dvg.Columns(53).Name = "Between:"
+        dvg.Columns(54).Name = "Answer: (Filter 28)"
+        dvg.Columns(55).Name = "Between:"
+        dvg.Columns(56).Name = "Answer: (Filter 29)"
+        dvg.Columns(57).Name = "Between:"
 
         ' x is not declared here, so the loop leaves it at 12 for any other code that reads it.
         ' Index 0 of each array is never shown.
