@@ -44,15 +44,16 @@ Public Class CustomMessageBox
     End Sub
 
     Public Shared Function Show(text As String, title As String, buttons As MessageBoxButtons) As DialogResult
-        Dim msgBox As New CustomMessageBox()
-        msgBox.Text = title
-        msgBox.MessageText = text
+        Using msgBox As New CustomMessageBox()
+            msgBox.Text = title
+            msgBox.MessageText = text
 
-        ' Configure buttons based on the provided buttons parameter
-        msgBox.ConfigureButtons(buttons)
+            ' Configure buttons based on the provided buttons parameter
+            msgBox.ConfigureButtons(buttons)
 
-        msgBox.ShowDialog()
-        Return msgBox.DialogResult
+            msgBox.ShowDialog()
+            Return msgBox.DialogResult
+        End Using
     End Function
 
     ''' <summary>
