@@ -87,7 +87,6 @@ Public Class FilterHeader
                 If IO.File.Exists(FileDel) Then
                     IO.File.Delete(FileDel)
                 End If
-                End
             End If
         End If
     End Sub
