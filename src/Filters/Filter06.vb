@@ -674,7 +674,7 @@ Public Class Filter06
                                     If CInt(line) = x Then Save1(x) = Ft >= 0
                                     If CInt(line) = x Then Save1(x) = Draw22 >= 0
                                     If CInt(line) = x Then Save1(x) = ResFt >= 0
-                                    If CInt(line) = x Then Save1(x) = n1(x) >= 0
+                                    If CInt(line) = x AndAlso x <= UBound(n1) Then Save1(x) = n1(x) >= 0
 
                                     If CInt(line) = x Then Save1(x) = zCount >= 0
                                     If CInt(line) = x Then Save1(x) = Draw33 >= 0
@@ -685,12 +685,12 @@ Public Class Filter06
                                     If CInt(line) = x Then Save1(x) = A2 >= 0
                                     If CInt(line) = x Then Save1(x) = A3 >= 0
 
-                                    If CInt(line) = x Then Save1(x) = n5(x) >= 0
-                                    If CInt(line) = x Then Save1(x) = n3(x) >= 0
-                                    If CInt(line) = x Then Save1(x) = n7(x) >= 0
-                                    If CInt(line) = x Then Save1(x) = n9(x) >= 0
-                                    If CInt(line) = x Then Save1(x) = n11(x) >= 0
-                                    If CInt(line) = x Then Save1(x) = pc_1(x) >= 0
+                                    If CInt(line) = x AndAlso x <= UBound(n5) Then Save1(x) = n5(x) >= 0
+                                    If CInt(line) = x AndAlso x <= UBound(n3) Then Save1(x) = n3(x) >= 0
+                                    If CInt(line) = x AndAlso x <= UBound(n7) Then Save1(x) = n7(x) >= 0
+                                    If CInt(line) = x AndAlso x <= UBound(n9) Then Save1(x) = n9(x) >= 0
+                                    If CInt(line) = x AndAlso x <= UBound(n11) Then Save1(x) = n11(x) >= 0
+                                    If CInt(line) = x AndAlso x <= UBound(pc_1) Then Save1(x) = pc_1(x) >= 0
                                     If x = 34 Then Save1(34) = True
                                 Next
                             Next
