@@ -599,7 +599,7 @@ Public Class Filter09
                 End If
                 If Math.Abs(Val(SecondLastA(5)) - 2) = 2 AndAlso
                     Val(q(5)) = 2 Then
-                    BB(128) = 0
+                    BB(128) = 1
                 End If
                 ' Save1(x) True means rule x passed. BB only ever holds 0 or 1 here, so rules
                 ' tested with "<= 1" count as passed on every line. Only the "= 0" rules can lower
