@@ -236,16 +236,16 @@ Public Class Filter10
                     'Pairs
                     '======
                     If Math.Abs(Val(n(2)) + 10) = Val(BothLastA(2)) Then f(25) = 1 '2,12 & 3,13
-                    If Math.Abs(Val(n(2)) + 10) = Val(BothLastA(2)) Then f(25) = 1 '2,12 & 3,13
+                    If Math.Abs(Val(n(2)) - 10) = Val(BothLastA(2)) Then f(25) = 1 '2,12 & 3,13
 
                     If Math.Abs(Val(n(3)) + 10) = Val(BothLastA(3)) Then f(25) = 1 '4,14 & 5,15
-                    If Math.Abs(Val(n(3)) + 10) = Val(BothLastA(3)) Then f(25) = 1 '4,14 & 5,15
+                    If Math.Abs(Val(n(3)) - 10) = Val(BothLastA(3)) Then f(25) = 1 '4,14 & 5,15
 
                     If Math.Abs(Val(n(4)) + 10) = Val(BothLastA(4)) Then f(25) = 1 '5,16 & 6,18
                     If Math.Abs(Val(n(4)) - 10) = Val(BothLastA(4)) Then f(25) = 1 '5,16 & 6,18
 
                     If Math.Abs(Val(n(5)) + 10) = Val(BothLastA(5)) Then f(25) = 1 '8,18 & 7,17 & 6,16
-                    If Math.Abs(Val(n(5)) + 10) = Val(BothLastA(5)) Then f(25) = 1 '8,18 & 7,17 & 6,16
+                    If Math.Abs(Val(n(5)) - 10) = Val(BothLastA(5)) Then f(25) = 1 '8,18 & 7,17 & 6,16
 
                     '=============================================================================================================
 
@@ -596,6 +596,9 @@ Public Class Filter10
                         FrmPBFS.ChkFilter10.Checked = True
                         filterFile = SaveFilterFile
                         FrmPBFS.CmdStartm_Click(Nothing, EventArgs.Empty)
+                    Else
+                        .EnableControlsFR()
+                        filterFile = "Smart_List.txt"
                     End If
                 Else
                     .EnableControlsFR()
