@@ -1624,9 +1624,10 @@ Public Class Filter11
             GC.Collect()
             GC.WaitForPendingFinalizers()
             ' Matches remain, so move to the next pass number, which makes the next run read this
-            ' pass's output. The start handler is called directly, and lblDT is read again after
-            ' it returns.
-            If .lblDT.Text <> "0" Then
+            ' pass's output. The start handler is called directly, and lblDT is read once before
+            ' it is called.
+            Dim remainingAtEnd As String = .lblDT.Text
+            If remainingAtEnd <> "0" Then
                 If SaveACF = False Then
                     If Test_Mode = False Then
                         FilterNumber += 1
@@ -1644,7 +1645,7 @@ Public Class Filter11
             ' Auto-run with no survivors returns to the original list, lowers the bound sAF11 by
             ' one, stores it and starts again. This repeats until sAF11 reaches 0, where it stops
             ' without restarting.
-            If .lblDT.Text = "0" Then
+            If remainingAtEnd = "0" Then
                 If My.Settings.AutoRun = True Then
 
                     filterFile = SaveFilterFile
