@@ -350,7 +350,7 @@ Public Class Filter12
                             For Each item As String In array
                                 x = 1
                                 Do
-                                    If CInt(item) = x Then Save1(x) = CCon(x) >= 0
+                                    If CInt(item) = x AndAlso x <= UBound(CCon) Then Save1(x) = CCon(x) >= 0
                                     If CInt(item) = x Then Save1(x) = spt_p_eipt_v2 >= 0
                                     If CInt(item) = x Then Save1(x) = sptspt_p_eipt_v2 >= 0
                                     If CInt(item) = x Then Save1(x) = s_p_eipt_v1 >= 0
@@ -421,7 +421,7 @@ Public Class Filter12
 
                             x = x + 1
 
-                        Loop Until x > 9
+                        Loop Until x > 7
 
                         'END SAVE THE NUMBER WHICH FAILED TO FILE
 
