@@ -52,10 +52,10 @@ Namespace Filters
                     ' existing target, so any old lotto_filter30.txt is deleted first.
                     If File.Exists(DestinationFile) Then
 
-                        If File.Exists(SourceFile) Then
+                        If File.Exists(SourceFile) AndAlso Not String.Equals(SourceFile, DestinationFile, StringComparison.OrdinalIgnoreCase) Then
                             File.Delete(SourceFile)
                         End If
-                        Rename(DestinationFile, SourceFile)
+                        If Not String.Equals(SourceFile, DestinationFile, StringComparison.OrdinalIgnoreCase) Then Rename(DestinationFile, SourceFile)
                         filterFile = "lotto_filter30.txt"
 
                         DbCount(filterFile)
@@ -771,6 +771,9 @@ Namespace Filters
                             .ChkFilter13.Checked = True
                             filterFile = SaveFilterFile
                             .CmdStartm_Click(Nothing, EventArgs.Empty)
+                        Else
+                            .EnableControlsFR()
+                            filterFile = "Smart_List.txt"
                         End If
 
                     Else
