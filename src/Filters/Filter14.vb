@@ -272,6 +272,7 @@ Public Class Filter14
                             ' Convert the list to an array and remove duplicates
                             Dim matchingAnswers As String() = matchingAnswersList.Distinct().ToArray()
 
+                            x = 0
                             For Each answer As String In matchingAnswers
                                 x += 1
                                 If CInt(answer) = x Then
