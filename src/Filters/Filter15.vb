@@ -561,7 +561,7 @@ Public Class Filter15
                                 s = 1
                             End If
 
-                            If Val(zB(1)) = 30 AndAlso zC6 <> CInt(BAFL15_30(x)) Then
+                            If Val(zB(1)) = 30 AndAlso zC6 = CInt(BAFL15_30(x)) Then
                                 s = 1
                             End If
 
@@ -600,9 +600,9 @@ Public Class Filter15
                                 For Each failedNumber In distinctFailedNumbers
                                     x += 1
 
-                                    If CInt(failedNumber) = x Then Save1(x) = (zsC >= 0)
-                                    If CInt(failedNumber) = x Then Save1(x) = (zpC >= 0)
-                                    If CInt(failedNumber) = x Then Save1(x) = (s >= 0)
+                                    If CInt(failedNumber) = 1 Then Save1(1) = (zsC >= 0)
+                                    If CInt(failedNumber) = 2 Then Save1(2) = (zpC >= 0)
+                                    If CInt(failedNumber) = 3 Then Save1(3) = (s >= 0)
                                 Next
 
                             Catch ex As Exception
