@@ -321,9 +321,9 @@ Public Class Filter16
                                 Dim uniqueValues = valuesList.Distinct().ToArray()
 
                                 For Each Xcy In uniqueValues
-                                    x += 1 ' Increment x to check each value
-                                    If CInt(Xcy) = x Then Save1(x) = dspl >= 0
-                                    If CInt(Xcy) = x Then Save1(x) = fltdspl >= 0
+                                    x += 1 ' Increment x to count each value
+                                    If CInt(Xcy) = 1 Then Save1(1) = dspl >= 0
+                                    If CInt(Xcy) = 2 Then Save1(2) = fltdspl >= 0
 
                                 Next
 
