@@ -11,9 +11,8 @@ Public Class Filter25
     Inherits BaseFilter
     Public numberStr As String()
     ''' <summary>
-    ''' These totals are never reset inside CompareAndCount, so the Hot, Cold and Neutral values
-    ''' written for each line are running totals over every earlier line of the same instance, not
-    ''' counts for that line alone.
+    ''' CompareAndCount resets these totals for each line, so the Hot, Cold and Neutral values
+    ''' written for each line are counts for that line alone.
     ''' </summary>
     Private hotCount As Integer = 0
     Private coldCount As Integer = 0
@@ -69,9 +68,9 @@ Public Class Filter25
     End Function
     ''' <summary>
     ''' The constructor runs the whole filter: statistics files first, then the row loop, then
-    ''' chaining to the next filter. A failure in ProcessFiles is logged and ignored. The later
-    ''' steps then read whatever ComparisonResults.txt holds, and ReadFile throws if that file is
-    ''' gone.
+    ''' chaining to the next filter. A failure in ProcessFiles is logged, and an empty
+    ''' ComparisonResults.txt is created if none exists. The later steps then read whatever that
+    ''' file holds.
     ''' </summary>
     Public Sub New()
         MyBase.New(25)
@@ -80,6 +79,7 @@ Public Class Filter25
             Call ProcessFiles()
         Catch ex As Exception
             Console.WriteLine($"Unexpected error during processing: {ex.Message}")
+            CreateFileSafe($"{My.Application.Info.DirectoryPath}/Database/HotCold/ComparisonResults.txt")
         End Try
         UpdateProgress(2, 6, "Calculating Stats...", FrmPBFS)
         ' Each Calculate step deletes and rewrites NumberScaleResults.txt, so only the last
@@ -634,6 +634,7 @@ Public Class Filter25
         For Each line As String In lines
             Dim parts() As String = line.Split(" "c) ' Assuming numbers are separated by spaces
             If parts.Length >= 5 Then ' Ensure there are at least 5 numbers
+                hotCount = 0 : coldCount = 0 : neutralCount = 0
                 For i As Integer = 0 To 4 ' Iterate through the first five numbers in the line
                     Dim number As String = parts(i).PadLeft(2, "0"c) ' Pad the number to a two-digit format
                     If data.ContainsKey(number) Then ' Check against the HotColdSave data
@@ -725,8 +726,7 @@ Public Class Filter25
     ''' <summary>
     ''' Reads the last 25 lines of ComparisonResults.txt. For each of the first five numbers on a
     ''' line, it bumps that number's hot, cold or neutral tally when the line's total is above zero.
-    ''' Because those totals accumulate, once a total is above zero it stays above zero for every
-    ''' later line.
+    ''' Those totals count that line alone.
     ''' </summary>
     Private Sub CalculateScaleWithStatuses()
         Dim comparisonFile As String = $"{My.Application.Info.DirectoryPath}/Database/HotCold/ComparisonResults.txt"
