@@ -114,6 +114,7 @@ Public Class Filter26
             FrmPBFS.Label5.Text = "Finished..."
             FrmPBFS.lblMatch.Text = "..."
 
+            FrmPBFS.Label50.Visible = True
             FrmPBFS.WaitC26.Visible = False
             FrmPBFS.picCheck26.Visible = True
             FrmPBFS.EnableControlsFR()
