@@ -278,6 +278,7 @@ Public Class Filter27
                                 If x = 2 Then yF = "02"
                                 If x > 2 Then yF = x
                                 ' sF pads the pass count the same way. Example: 1 becomes "01".
+                                If Skip_Total = 0 Then sF = "00"
                                 If Skip_Total = 1 Then sF = "01"
                                 If Skip_Total = 2 Then sF = "02"
                                 If Skip_Total > 2 Then sF = Skip_Total
@@ -289,6 +290,7 @@ Public Class Filter27
                             End If
                         Next
 
+                        If Skip_Total = 0 Then sF = "00"
                         If Skip_Total = 1 Then sF = "01"
                         If Skip_Total = 2 Then sF = "02"
                         If Skip_Total > 2 Then sF = Skip_Total
