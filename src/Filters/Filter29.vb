@@ -46,7 +46,7 @@ Public Class Filter29
 
                 If File.Exists(P1) Then File.Delete(P1)
 
-                Rename(filterFile, P1)
+                Rename(Fp1, P1)
 
                 DbCount(filterFile)
 
@@ -262,7 +262,7 @@ Public Class Filter29
                                                                   My.Application.Info.DirectoryPath))
                 While sr.Peek() >= 0
                     LineNumber += 1
-                    DrawP(LineNumber) = sr.ReadLine()
+                    sC(LineNumber) = sr.ReadLine()
 
                     C1(LineNumber) = Mid(sC(LineNumber), 1, 2)
                     C2(LineNumber) = Mid(sC(LineNumber), 4, 2)
