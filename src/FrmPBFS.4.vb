@@ -224,9 +224,9 @@ Partial Public Class FrmPBFS
 
         Dim filePath As String = $"{My.Application.Info.DirectoryPath}/Database/Answers/{FilterFileSAP}"
 
-        ' False overwrites, so this file holds only the latest answer written.
-        Using sw As New StreamWriter(filePath, False)
-            sw.Write($"{answer} {lblWb1.Text} {lblWb2.Text} {lblWb3.Text} {lblWb4.Text} {lblWb5.Text} {lblPb.Text} {lblDd.Text}")
+        ' True appends, so this file holds one line for each answer written.
+        Using sw As New StreamWriter(filePath, True)
+            sw.WriteLine($"{answer} {lblWb1.Text} {lblWb2.Text} {lblWb3.Text} {lblWb4.Text} {lblWb5.Text} {lblPb.Text} {lblDd.Text}")
             sw.Close()
         End Using
 
@@ -234,7 +234,7 @@ Partial Public Class FrmPBFS
         Dim galAFPathResults As String = $"{My.Application.Info.DirectoryPath}/Database/Answers/SAP.txt"
         ' True appends, so SAP.txt grows with every call and every run.
         Using sw As New StreamWriter(galAFPathResults, True)
-            sw.Write($"{answer} {lblWb1.Text} {lblWb2.Text} {lblWb3.Text} {lblWb4.Text} {lblWb5.Text} {lblPb.Text} {lblDd.Text}")
+            sw.WriteLine($"{answer} {lblWb1.Text} {lblWb2.Text} {lblWb3.Text} {lblWb4.Text} {lblWb5.Text} {lblPb.Text} {lblDd.Text}")
             sw.Close()
         End Using
 
