@@ -12,13 +12,9 @@ Module NextNumber
             End If
         Next
 
-        ' Max takes the largest key, so for the sample sequence it is 34 and the result is 30.
-        Dim maxCount As Integer = countMap.Keys.Max()
-        If maxCount <> 34 Then
-            Return 34
-        Else
-            Return 30
-        End If
+        ' The most frequent number is predicted; a tie goes to the one seen first in the sequence.
+        Dim maxCount As Integer = countMap.Values.Max()
+        Return sequence.First(Function(n) countMap(n) = maxCount)
     End Function
 
     Sub Main()
