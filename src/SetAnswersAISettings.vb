@@ -45,9 +45,9 @@ Public Class SetAnswersAISettings
     ''' Needs an item selected in cmbCustomCriteria; btnApply_Click checks this before calling.
     ''' </summary>
     Public Function GetSelectedCustomCriteria() As (Criteria As String, Value As Integer?, MaxValue As Integer?)
-        ' Check if the selected item is "Custom Range"
-        If cmbCustomCriteria.SelectedItem.ToString() = "Custom Range" Then
-            ' Retrieve the minimum and maximum values for "Custom Range"
+        ' Check if the selected item is "Custom Range" or "Between Last"
+        If cmbCustomCriteria.SelectedItem.ToString() = "Custom Range" OrElse cmbCustomCriteria.SelectedItem.ToString() = "Between Last" Then
+            ' Retrieve the minimum and maximum values for "Custom Range" or "Between Last"
             Dim minValue As Integer? = Convert.ToInt32(numCriteriaValueMin.Value)
             ' With the default 0 and 100 this returns ("Custom Range", 0, 100).
             Dim maxValue As Integer? = Convert.ToInt32(numCriteriaValueMax.Value)
@@ -56,7 +56,7 @@ Public Class SetAnswersAISettings
         Else
             ' For other criteria, use a single value or return Nothing for unused parameters
             Dim value As Integer? = Convert.ToInt32(numCriteriaValue.Value) ' Handles nullable types properly
-            ' "Between Last" also takes this branch, so its Min/Max boxes are not returned here.
+            ' Only single-value criteria take this branch; the Min/Max boxes are not returned here.
             Return (cmbCustomCriteria.SelectedItem.ToString(), value, Nothing) ' Max value not used for other criteria
         End If
     End Function
