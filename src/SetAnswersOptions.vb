@@ -154,6 +154,7 @@ Public Class SetAnswersOptions
         Dim saTM6(mdlPublic.CountTotalPrevious - 1) As String
 
         ' Load file data
+        TestModeAnswers.dgvTMA.Rows.Clear()
         Try
             Using sr As StreamReader = New StreamReader(filePath)
                 ' Starts at -1 so the first line lands at index 0. The guard below stops reading
@@ -636,10 +637,14 @@ Public Class SetAnswersOptions
     ''' Each box's handler clears the other, so at most one of the two stays checked.
     ''' </summary>
     Public Sub ckBoxAutoSetAnswers_CheckedChanged(sender As Object, e As EventArgs) Handles ckBoxAutoSetAnswersCycle.CheckedChanged
-        ckBoxAutoSetAnswersCount.CheckState = CheckState.Unchecked
+        If ckBoxAutoSetAnswersCycle.Checked Then
+            ckBoxAutoSetAnswersCount.CheckState = CheckState.Unchecked
+        End If
     End Sub
     Public Sub ckBoxAutoSetAnswersCount_CheckedChanged(sender As Object, e As EventArgs) Handles ckBoxAutoSetAnswersCount.CheckedChanged
-        ckBoxAutoSetAnswersCycle.CheckState = CheckState.Unchecked
+        If ckBoxAutoSetAnswersCount.Checked Then
+            ckBoxAutoSetAnswersCycle.CheckState = CheckState.Unchecked
+        End If
     End Sub
     Public Sub btnUseMostCommonSA_Click(sender As Object, e As EventArgs) Handles btnUseMostCommonSA.Click
         btnUseMostCommonSA.Enabled = False
@@ -693,7 +698,7 @@ Public Class SetAnswersOptions
                 Dim secondAnswer As String = mostCommonAnswers(i + 1).Key
 
                 ' Ensure the answers are in the correct order (first < second)
-                If CInt(firstAnswer) > CInt(secondAnswer) Then
+                If Val(firstAnswer) > Val(secondAnswer) Then
                     Dim temp As String = firstAnswer
                     firstAnswer = secondAnswer
                     secondAnswer = temp
@@ -797,6 +802,10 @@ Public Class SetAnswersOptions
                     samcf3.Add(parts(4))
                     samcf4.Add(parts(5))
                     samcf5.Add(parts(6))
+                Else
+                    i = i - 1
+                    xu = xu - 1
+                    Continue While
                 End If
 
                 ' DETERMAIN FAILED SET ANSWERS TO USE BASD ON FILTER NO.
