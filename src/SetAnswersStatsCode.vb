@@ -109,9 +109,9 @@ Public Class SetAnswersStatsCode
 
                 Dim xx As Integer
 
-                xx = 0
+                xx = 1
 
-                ' Reads indexes 0 through 1724 inclusive.
+                ' Reads indexes 1 through 1724 inclusive.
                 Do Until xx > 1724
                     ' Val reads only the leading number of each entry, so text such as "1x" counts
                     ' as 1. Text with no leading number counts as 0, which this position tallies
@@ -967,7 +967,7 @@ Public Class SetAnswersStatsCode
                         ElseIf y = 317 Then
                             y21(4) = "317"
                             tots21(4) += 1
-                            astbds20(y) = tots21(4)
+                            astbds21(4) = tots21(4)
                         ElseIf y = 318 Then
                             y21(5) = "318"
                             tots21(5) += 1
