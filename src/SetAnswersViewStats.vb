@@ -7,6 +7,8 @@ Imports Microsoft.ML
 Imports Microsoft.WindowsAPICodePack.Shell
 
 Public Class SetAnswersViewStats
+    Private printRowIndex As Integer
+
     Private Sub SetAnswersViewStats_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Keyed by answer text, then by filter number, holding how many lines gave that answer.
         ' Two "Yes" lines in Filter3.txt give answerCounts("Yes")(3) = 2.
@@ -87,7 +89,11 @@ Public Class SetAnswersViewStats
                 If Not row.IsNewRow Then
                     For Each cell As DataGridViewCell In row.Cells
                         ' A cell with no value becomes an empty field.
-                        csvContent.Append(cell.Value?.ToString() & ",")
+                        Dim value As String = If(cell.Value?.ToString(), "")
+                        If value.IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+                            value = """" & value.Replace("""", """""") & """"
+                        End If
+                        csvContent.Append(value & ",")
                     Next
                     csvContent.Length -= 1
                     csvContent.AppendLine()
@@ -109,6 +115,7 @@ Public Class SetAnswersViewStats
         printDialog.Document = printDoc
 
         If printDialog.ShowDialog() = DialogResult.OK Then
+            printRowIndex = 0
             printDoc.Print()
         End If
     End Sub
@@ -131,7 +138,12 @@ Public Class SetAnswersViewStats
         y += 20
 
         For Each row As DataGridViewRow In dgvViewStats.Rows
-            If Not row.IsNewRow Then
+            If Not row.IsNewRow AndAlso row.Index >= printRowIndex Then
+                If y + 20 > e.MarginBounds.Bottom AndAlso y > e.MarginBounds.Top + 20 Then
+                    printRowIndex = row.Index
+                    e.HasMorePages = True
+                    Exit For
+                End If
                 x = e.MarginBounds.Left
                 For Each cell As DataGridViewCell In row.Cells
                     e.Graphics.DrawString(cell.Value?.ToString(), font, brush, x, y)
@@ -140,6 +152,9 @@ Public Class SetAnswersViewStats
                 y += 20
             End If
         Next
+
+        font.Dispose()
+        brush.Dispose()
     End Sub
     Private Sub btnSASClose_Click(sender As Object, e As EventArgs) Handles btnSASClose.Click
         ' Hiding keeps this instance alive. Load does not run again when it is shown later, so the
