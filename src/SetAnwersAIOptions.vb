@@ -121,11 +121,12 @@ Public Class SetAnwersAIOptions
     End Sub
 
     Private Sub btnSettings_Click(sender As Object, e As EventArgs) Handles btnSettings.Click
-        Dim settingsForm As New SetAnswersAISettings()
-        ' Cancel keeps the criteria chosen earlier.
-        If settingsForm.ShowDialog() = DialogResult.OK Then
-            SelectedCriteria = settingsForm.SelectedCriteria
-        End If
+        Using settingsForm As New SetAnswersAISettings()
+            ' Cancel keeps the criteria chosen earlier.
+            If settingsForm.ShowDialog() = DialogResult.OK Then
+                SelectedCriteria = settingsForm.SelectedCriteria
+            End If
+        End Using
     End Sub
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
