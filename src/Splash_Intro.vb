@@ -19,12 +19,12 @@ Public Class Splash_Intro
         ' layout must come after that call; 1 is the 439-pixel layout and 2 the 500-pixel one.
         If mediaShow = 1 Then
             Me.AxWindowsMediaPlayer1.Size = New Size(439, 440)
-            Me.lblInfo.Location = New Point(7, 585)
+            Me.lblInfo.Location = New Point(7, 439 - 25)
         End If
         If mediaShow = 2 Then
             Me.AxWindowsMediaPlayer1.Size = New Size(500, 500)
             Me.lblInfo.TextAlign = ContentAlignment.MiddleCenter
-            Me.lblInfo.Location = New Point(7, 700)
+            Me.lblInfo.Location = New Point(7, 499 - 25)
         End If
         AutoScaleDimensions = New SizeF(8.0!, 20.0!)
         AutoScaleMode = AutoScaleMode.Font
@@ -77,8 +77,10 @@ Public Class Splash_Intro
         ' text leaves it open.
         If FrmPBFS.Label5.Text = "Select Filters To Run... (Ready)" Then
             Me.Visible = False
-            Me.Close()
-            Me.Dispose()
+            Me.BeginInvoke(New MethodInvoker(Sub()
+                                                 Me.Close()
+                                                 Me.Dispose()
+                                             End Sub))
         End If
 
     End Sub
