@@ -86,7 +86,7 @@ Public Class frmChangeHotColdNeut
             If IsNumeric(txtBox1.Text) Then
                 ' There is only an upper bound of 69 here. Each field that fails shows its own
                 ' message box and turns light blue until a successful save resets it to white.
-                If CInt(txtBox1.Text) <= 69 Then
+                If CDbl(txtBox1.Text) <= 69 Then
                     number1 = 1
                 Else
                     MessageBox.Show("Please Enter Valid Number", "Error", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -95,7 +95,7 @@ Public Class frmChangeHotColdNeut
 
             End If
             If IsNumeric(txtBox2.Text) Then
-                If CInt(txtBox2.Text) <= 69 Then
+                If CDbl(txtBox2.Text) <= 69 Then
                     number2 = 1
                 Else
                     MessageBox.Show("Please Enter Valid Number", "Error", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -103,7 +103,7 @@ Public Class frmChangeHotColdNeut
                 End If
             End If
             If IsNumeric(txtBox3.Text) Then
-                If CInt(txtBox3.Text) <= 69 Then
+                If CDbl(txtBox3.Text) <= 69 Then
                     number3 = 1
                 Else
                     MessageBox.Show("Please Enter Valid Number", "Error", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -111,7 +111,7 @@ Public Class frmChangeHotColdNeut
                 End If
             End If
             If IsNumeric(txtBox4.Text) Then
-                If CInt(txtBox4.Text) <= 69 Then
+                If CDbl(txtBox4.Text) <= 69 Then
                     number4 = 1
                 Else
                     MessageBox.Show("Please Enter Valid Number", "Error", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -119,7 +119,7 @@ Public Class frmChangeHotColdNeut
                 End If
             End If
             If IsNumeric(txtBox5.Text) Then
-                If CInt(txtBox5.Text) <= 69 Then
+                If CDbl(txtBox5.Text) <= 69 Then
                     number5 = 1
                 Else
                     MessageBox.Show("Please Enter Valid Number", "Error", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -128,7 +128,7 @@ Public Class frmChangeHotColdNeut
             End If
             If IsNumeric(txbHCN1.Text) Then
                 ' Codes must be below 3, which matches the 0, 1 and 2 in the key label.
-                If CInt(txbHCN1.Text) < 3 Then
+                If CDbl(txbHCN1.Text) < 3 Then
                     HCNNumber1 = 1
                 Else
                     MessageBox.Show("Please Enter Valid Number", "Error", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -136,7 +136,7 @@ Public Class frmChangeHotColdNeut
                 End If
             End If
             If IsNumeric(txbHCN2.Text) Then
-                If CInt(txbHCN2.Text) < 3 Then
+                If CDbl(txbHCN2.Text) < 3 Then
                     HCNNumber2 = 1
                 Else
                     MessageBox.Show("Please Enter Valid Number", "Error", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -144,7 +144,7 @@ Public Class frmChangeHotColdNeut
                 End If
             End If
             If IsNumeric(txbHCN3.Text) Then
-                If CInt(txbHCN3.Text) < 3 Then
+                If CDbl(txbHCN3.Text) < 3 Then
                     HCNNumber3 = 1
                 Else
                     MessageBox.Show("Please Enter Valid Number", "Error", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -152,7 +152,7 @@ Public Class frmChangeHotColdNeut
                 End If
             End If
             If IsNumeric(txbHCN4.Text) Then
-                If CInt(txbHCN4.Text) < 3 Then
+                If CDbl(txbHCN4.Text) < 3 Then
                     HCNNumber4 = 1
                 Else
                     MessageBox.Show("Please Enter Valid Number", "Error", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -160,7 +160,7 @@ Public Class frmChangeHotColdNeut
                 End If
             End If
             If IsNumeric(txbHCN5.Text) Then
-                If CInt(txbHCN5.Text) < 3 Then
+                If CDbl(txbHCN5.Text) < 3 Then
                     HCNNumber5 = 1
                 Else
                     MessageBox.Show("Please Enter Valid Number", "Error", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -175,34 +175,34 @@ Public Class frmChangeHotColdNeut
                 ' Pads single digits to two characters, so 7 becomes "07" and code 1 becomes "01".
                 ' This keeps saved lines in the fixed "NN CC" pair layout.
                 If Val(txtBox1.Text) < 10 Then
-                    txtBox1.Text = "0" & txtBox1.Text
+                    txtBox1.Text = txtBox1.Text.PadLeft(2, "0"c)
                 End If
                 If Val(txtBox2.Text) < 10 Then
-                    txtBox2.Text = "0" & txtBox2.Text
+                    txtBox2.Text = txtBox2.Text.PadLeft(2, "0"c)
                 End If
                 If Val(txtBox3.Text) < 10 Then
-                    txtBox3.Text = "0" & txtBox3.Text
+                    txtBox3.Text = txtBox3.Text.PadLeft(2, "0"c)
                 End If
                 If Val(txtBox4.Text) < 10 Then
-                    txtBox4.Text = "0" & txtBox4.Text
+                    txtBox4.Text = txtBox4.Text.PadLeft(2, "0"c)
                 End If
                 If Val(txtBox5.Text) < 10 Then
-                    txtBox5.Text = "0" & txtBox5.Text
+                    txtBox5.Text = txtBox5.Text.PadLeft(2, "0"c)
                 End If
                 If Val(txbHCN1.Text) < 10 Then
-                    txbHCN1.Text = "0" & txbHCN1.Text
+                    txbHCN1.Text = txbHCN1.Text.PadLeft(2, "0"c)
                 End If
                 If Val(txbHCN2.Text) < 10 Then
-                    txbHCN2.Text = "0" & txbHCN2.Text
+                    txbHCN2.Text = txbHCN2.Text.PadLeft(2, "0"c)
                 End If
                 If Val(txbHCN3.Text) < 10 Then
-                    txbHCN3.Text = "0" & txbHCN3.Text
+                    txbHCN3.Text = txbHCN3.Text.PadLeft(2, "0"c)
                 End If
                 If Val(txbHCN4.Text) < 10 Then
-                    txbHCN4.Text = "0" & txbHCN4.Text
+                    txbHCN4.Text = txbHCN4.Text.PadLeft(2, "0"c)
                 End If
                 If Val(txbHCN5.Text) < 10 Then
-                    txbHCN5.Text = "0" & txbHCN5.Text
+                    txbHCN5.Text = txbHCN5.Text.PadLeft(2, "0"c)
                 End If
 
                 If Not File.Exists(Path) Then
