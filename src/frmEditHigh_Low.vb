@@ -101,16 +101,21 @@ Public Class frmEditHigh_Low
         Dim integerValue As Integer
         Dim result As Integer = 0
 
+        If dgvHighLow.Rows(e.RowIndex).IsNewRow AndAlso String.IsNullOrEmpty(newValue) Then
+            Return
+        End If
+
         If Not Integer.TryParse(newValue, result) Then
             dgvHighLow.Rows(e.RowIndex).ErrorText = "Input must be a number."
             e.Cancel = True
             Return
         End If
 
+        dgvHighLow.Rows(e.RowIndex).ErrorText = String.Empty
         integerValue = Integer.Parse(e.FormattedValue.ToString())
 
         Select Case columnHeader
-            Case "High From", "Low From"
+            Case "High From", "High To"
                 If integerValue < 1 OrElse integerValue > 67 Then
                     dgvHighLow.Rows(e.RowIndex).ErrorText = "Value must be between 1 and 67."
                     e.Cancel = True
@@ -120,7 +125,7 @@ Public Class frmEditHigh_Low
                     dgvHighLow.Rows(e.RowIndex).ErrorText = "Value must be between 2 and 68."
                     e.Cancel = True
                 End If
-            Case "Low To"
+            Case "Low From", "Low To"
                 If integerValue < 3 OrElse integerValue > 69 Then
                     dgvHighLow.Rows(e.RowIndex).ErrorText = "Value must be between 3 and 69."
                     e.Cancel = True
