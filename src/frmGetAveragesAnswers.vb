@@ -164,6 +164,8 @@ Public Class frmGetAveragesAnswers
                 yPos += 20
             End If
         Next
+        printFont.Dispose()
+        printBrush.Dispose()
     End Sub
 #End Region
 
