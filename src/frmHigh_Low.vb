@@ -27,11 +27,6 @@ Public Class frmHigh_Low
     End Sub
 
     Private Sub BtnSaveAddNew_Click(sender As Object, e As EventArgs) Handles btnSaveAddNew.Click
-        ' Deleting first means the append below leaves a file holding only this one line.
-        If File.Exists(FileHL) Then
-            File.Delete(FileHL)
-        End If
-
         ' Finally re-enables the button even after an error.
         btnSaveAddNew.Enabled = False
         Try
@@ -51,6 +46,10 @@ Public Class frmHigh_Low
 
             ' Order is high, mid, low "from" then low, mid, high "to"; e.g. 50,30,1,20,45,69.
             Dim data As String = $"{highFrom},{midFrom},{lowFrom},{lowTo},{midTo},{highTo}"
+            ' Deleting first means the append below leaves a file holding only this one line.
+            If File.Exists(FileHL) Then
+                File.Delete(FileHL)
+            End If
             File.AppendAllText(FileHL, data & Environment.NewLine)
 
             MsgBox("Data Saved")
