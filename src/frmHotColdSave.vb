@@ -40,6 +40,7 @@ Public Class frmHotColdSave
                 Next
                 ' ' Add a row separator
                 data.AppendLine()
+                CharCount = 0
             Next
             ' ' Check if file exists if not then create it
             If Not IO.File.Exists(fileName) Then
