@@ -24,7 +24,7 @@ Public Class frmLoginSettings
         {"chkEnablePairs", chkEnablePairs.Checked.ToString()},
         {"chkEnableFrequency", chkEnableFrequency.Checked.ToString()},
         {"chkEnableHistory", chkEnableHistory.Checked.ToString()},
-        {"cmbLoadingImage", cmbLoadingImage.SelectedItem.ToString()}
+        {"cmbLoadingImage", If(cmbLoadingImage.SelectedItem, GetDefaultCheckboxStates()("cmbLoadingImage")).ToString()}
     }
 
         ' The whole file is rewritten on each save. StreamWriter does not create the
