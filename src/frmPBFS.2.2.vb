@@ -260,6 +260,8 @@ Partial Public Class frmPBFS
         ' fails.
         myReader = New StreamReader(myWClient2.OpenRead(mSsite))
         strResult = myReader.ReadToEnd()
+        myReader.Close()
+        myWClient2.Dispose()
         ' Lines are split on LF only, so a trailing CR can remain. The later Trim calls remove it,
         ' but the next-drawing text is taken untrimmed.
         Fields = strResult.Split(Convert.ToChar(Chr(10)))
@@ -278,6 +280,8 @@ Partial Public Class frmPBFS
         Dim mSsite3 = "https://www.texaslottery.com/export/sites/lottery/Games/Powerball/index.html#LastDraw"
         myReader3 = New StreamReader(myWclient3.OpenRead(mSsite3))
         strResult3 = myReader3.ReadToEnd()
+        myReader3.Close()
+        myWclient3.Dispose()
         Fields3 = strResult3.Split(Convert.ToChar(Chr(10)))
         ' Balls are stored from index 1, and only 1 to 5 reach labels.
         Dim NUM(10000) As String
@@ -363,7 +367,7 @@ Partial Public Class frmPBFS
     Sub PicBackRight_Click(ByVal sender As Object, ByVal e As EventArgs) Handles picBackRight.Click
         Dim MyTabs As Integer = tabPBFS.TabPages.Count
         If tabPBFS.SelectedIndex <> MyTabs Then
-            If MyTabs < 8 Then tabPBFS.SelectedIndex = tabPBFS.SelectedIndex + 1
+            If tabPBFS.SelectedIndex < MyTabs - 1 Then tabPBFS.SelectedIndex = tabPBFS.SelectedIndex + 1
         End If
         MonthClendar_Drraw_Date.Visible = False
         Prize_Chart.Visible = False
@@ -391,6 +395,7 @@ Partial Public Class frmPBFS
         gViewResults.Visible = False
     End Sub
     Sub TabSetings_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tabSetings.Click
+        CmbResume.Items.Clear()
         x = 0
         Do
             ' This probes lotto_filter0 to lotto_filter100 inclusive.
@@ -461,7 +466,9 @@ Partial Public Class frmPBFS
         lblPerSecond.Text = $"Calculations Second: ({Start_Total})"
 
         ' Calculate Calculate_Total and Remain_Time
-        Calculate_Total = Val(End_Total / Start_Total)
+        If Start_Total > 0 Then
+            Calculate_Total = Val(End_Total / Start_Total)
+        End If
         ' Remaining seconds are the gap divided by the per-second rate. For example, 7500 / 300
         ' gives 25.
         Remain_Time = Calculate_Total
@@ -640,7 +647,7 @@ Partial Public Class frmPBFS
         ' Save to SAP.txt file
         Dim sapFilePath = $"{My.Application.Info.DirectoryPath}/Database/Answers/SAP.txt"
         Using StreamSap As New StreamWriter(sapFilePath, True)
-            StreamSap.Write($"{answer} {lblWb1.Text} {lblWb2.Text} {lblWb3.Text} {lblWb4.Text} {lblWb5.Text} {lblPb.Text} {lblDd.Text}")
+            StreamSap.WriteLine($"{answer} {lblWb1.Text} {lblWb2.Text} {lblWb3.Text} {lblWb4.Text} {lblWb5.Text} {lblPb.Text} {lblDd.Text}")
             StreamSap.Close()
         End Using
     End Sub
