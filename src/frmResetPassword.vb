@@ -25,11 +25,10 @@ Public Class frmResetPassword
                 req.ContentType = "application/x-www-form-urlencoded"
                 req.ContentLength = data.Length
 
-                Using stream As Stream = req.GetRequestStream()
-                    stream.Write(data, 0, data.Length)
-                End Using
-
                 Try
+                    Using stream As Stream = req.GetRequestStream()
+                        stream.Write(data, 0, data.Length)
+                    End Using
 
                     Using response As HttpWebResponse = req.GetResponse()
                         Using sr As New StreamReader(response.GetResponseStream())
