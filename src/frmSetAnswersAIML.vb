@@ -323,74 +323,73 @@ Public Class frmSetAnswersAIML
 
         'Set AF1 through AF29 with predicted values
         For i As Integer = 1 To 29
-            ' Takes the last 29 predictions. For Count 100, i = 1 to 29 maps to indices 71 to 99.
+            ' Takes the aggregated value for filter i from predictedValues.
             ' Math.Round on a Double rounds halves to even, so 2.5 becomes 2 and 3.5 becomes 4.
-            ' With fewer than 29 predictions the index goes negative; the exception is caught
-            ' below and sA(i) keeps its old value.
-            Dim currentPredictionIndex = predictionsAll.Count - 29 + (i - 1) ' Adjust this index based on your prediction array structure
+            ' A filter with no predictions has no entry; the lookup throws, the exception is
+            ' caught below and sA(i) keeps its old value.
 
             Try
                 Select Case i
                     Case 1
-                        sA(1) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(1) = Math.Round(predictedValues(i)).ToString
                     Case 2
-                        sA(2) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(2) = Math.Round(predictedValues(i)).ToString
                     Case 3
-                        sA(3) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(3) = Math.Round(predictedValues(i)).ToString
                     Case 4
-                        sA(4) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(4) = Math.Round(predictedValues(i)).ToString
                     Case 5
-                        sA(5) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(5) = Math.Round(predictedValues(i)).ToString
                     Case 6
-                        sA(6) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(6) = Math.Round(predictedValues(i)).ToString
                     Case 7
-                        sA(7) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(7) = Math.Round(predictedValues(i)).ToString
                     Case 8
-                        sA(8) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(8) = Math.Round(predictedValues(i)).ToString
                     Case 9
-                        sA(9) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(9) = Math.Round(predictedValues(i)).ToString
                     Case 10
-                        sA(10) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(10) = Math.Round(predictedValues(i)).ToString
                     Case 11
-                        sA(11) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(11) = Math.Round(predictedValues(i)).ToString
                     Case 12
-                        sA(12) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(12) = Math.Round(predictedValues(i)).ToString
                     Case 13
-                        sA(13) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(13) = Math.Round(predictedValues(i)).ToString
                     Case 14
-                        sA(14) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(14) = Math.Round(predictedValues(i)).ToString
                     Case 15
-                        sA(15) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(15) = Math.Round(predictedValues(i)).ToString
                     Case 16
-                        sA(16) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(16) = Math.Round(predictedValues(i)).ToString
                     Case 17
-                        sA(17) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(17) = Math.Round(predictedValues(i)).ToString
                     Case 18
-                        sA(18) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(18) = Math.Round(predictedValues(i)).ToString
                     Case 19
-                        sA(19) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(19) = Math.Round(predictedValues(i)).ToString
                     Case 20
-                        sA(20) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(20) = Math.Round(predictedValues(i)).ToString
                     Case 21
-                        sA(21) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(21) = Math.Round(predictedValues(i)).ToString
                     Case 22
-                        sA(22) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(22) = Math.Round(predictedValues(i)).ToString
                     Case 23
-                        sA(23) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(23) = Math.Round(predictedValues(i)).ToString
                     Case 24
-                        sA(24) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(24) = Math.Round(predictedValues(i)).ToString
                     Case 25
-                        sA(25) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(25) = Math.Round(predictedValues(i)).ToString
                     Case 26
-                        sA(26) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(26) = Math.Round(predictedValues(i)).ToString
                     Case 27
-                        sA(27) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(27) = Math.Round(predictedValues(i)).ToString
                     Case 28
-                        sA(28) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(28) = Math.Round(predictedValues(i)).ToString
                     Case 29
-                        sA(29) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sA(29) = Math.Round(predictedValues(i)).ToString
                 End Select
-                Console.WriteLine($"Rounded and updated Textbox sAF{i} with value: {Math.Round(predictionsAll(currentPredictionIndex))}")
+                Console.WriteLine($"Rounded and updated Textbox sAF{i} with value: {Math.Round(predictedValues(i))}")
             Catch ex As Exception
                 Console.WriteLine($"Error updating Textbox sAF{i}: {ex.Message}")
             End Try
@@ -401,70 +400,69 @@ Public Class frmSetAnswersAIML
         For i As Integer = 1 To 29
             ' Uses the same indices and values as the sA loop, so sA and sAb receive identical
             ' predictions.
-            Dim currentPredictionIndex = predictionsAll.Count - 29 + (i - 1) ' Adjust this index based on your prediction array structure
 
             Try
                 Select Case i
                     Case 1
-                        sAb(1) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(1) = Math.Round(predictedValues(i)).ToString
                     Case 2
-                        sAb(2) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(2) = Math.Round(predictedValues(i)).ToString
                     Case 3
-                        sAb(3) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(3) = Math.Round(predictedValues(i)).ToString
                     Case 4
-                        sAb(4) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(4) = Math.Round(predictedValues(i)).ToString
                     Case 5
-                        sAb(5) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(5) = Math.Round(predictedValues(i)).ToString
                     Case 6
-                        sAb(6) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(6) = Math.Round(predictedValues(i)).ToString
                     Case 7
-                        sAb(7) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(7) = Math.Round(predictedValues(i)).ToString
                     Case 8
-                        sAb(8) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(8) = Math.Round(predictedValues(i)).ToString
                     Case 9
-                        sAb(9) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(9) = Math.Round(predictedValues(i)).ToString
                     Case 10
-                        sAb(10) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(10) = Math.Round(predictedValues(i)).ToString
                     Case 11
-                        sAb(11) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(11) = Math.Round(predictedValues(i)).ToString
                     Case 12
-                        sAb(12) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(12) = Math.Round(predictedValues(i)).ToString
                     Case 13
-                        sAb(13) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(13) = Math.Round(predictedValues(i)).ToString
                     Case 14
-                        sAb(14) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(14) = Math.Round(predictedValues(i)).ToString
                     Case 15
-                        sAb(15) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(15) = Math.Round(predictedValues(i)).ToString
                     Case 16
-                        sAb(16) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(16) = Math.Round(predictedValues(i)).ToString
                     Case 17
-                        sAb(17) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(17) = Math.Round(predictedValues(i)).ToString
                     Case 18
-                        sAb(18) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(18) = Math.Round(predictedValues(i)).ToString
                     Case 19
-                        sAb(19) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(19) = Math.Round(predictedValues(i)).ToString
                     Case 20
-                        sAb(20) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(20) = Math.Round(predictedValues(i)).ToString
                     Case 21
-                        sAb(21) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(21) = Math.Round(predictedValues(i)).ToString
                     Case 22
-                        sAb(22) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(22) = Math.Round(predictedValues(i)).ToString
                     Case 23
-                        sAb(23) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(23) = Math.Round(predictedValues(i)).ToString
                     Case 24
-                        sAb(24) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(24) = Math.Round(predictedValues(i)).ToString
                     Case 25
-                        sAb(25) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(25) = Math.Round(predictedValues(i)).ToString
                     Case 26
-                        sAb(26) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(26) = Math.Round(predictedValues(i)).ToString
                     Case 27
-                        sAb(27) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(27) = Math.Round(predictedValues(i)).ToString
                     Case 28
-                        sAb(28) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(28) = Math.Round(predictedValues(i)).ToString
                     Case 29
-                        sAb(29) = Math.Round(predictionsAll(currentPredictionIndex)).ToString
+                        sAb(29) = Math.Round(predictedValues(i)).ToString
                 End Select
-                Console.WriteLine($"Rounded and updated Textbox sAF{i}b with value: {Math.Round(predictionsAll(currentPredictionIndex))}")
+                Console.WriteLine($"Rounded and updated Textbox sAF{i}b with value: {Math.Round(predictedValues(i))}")
             Catch ex As Exception
                 Console.WriteLine($"Error updating Textbox sAF{i}b: {ex.Message}")
             End Try
