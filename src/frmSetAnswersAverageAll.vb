@@ -3,6 +3,7 @@ Imports System.IO
 
 Public Class frmSetAnswersAverageAll
     Private printDoc As New PrintDocument()
+    Private printRowIndex As Integer = 0
 
     Private Sub frmSetAnswersAverageAll_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim set1Arr() As Integer = {1, 33, 21, 12, 33, 99, 40, 12, 128, 31, 12, 7,
@@ -136,7 +137,9 @@ Public Class frmSetAnswersAverageAll
     End Sub
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
+        RemoveHandler printDoc.PrintPage, AddressOf PrintPageHandler
         AddHandler printDoc.PrintPage, AddressOf PrintPageHandler
+        printRowIndex = 0
 
         Dim printDialog As New PrintDialog With {
             .Document = printDoc
@@ -166,8 +169,15 @@ Public Class frmSetAnswersAverageAll
         ' Print rows
         startY += lineHeight
         startX = e.MarginBounds.Left
-        For Each row As DataGridViewRow In dgvAverageAll.Rows
+        For i As Integer = printRowIndex To dgvAverageAll.Rows.Count - 1
+            Dim row As DataGridViewRow = dgvAverageAll.Rows(i)
             If Not row.IsNewRow Then
+                If startY + lineHeight > e.MarginBounds.Bottom Then
+                    printRowIndex = i
+                    e.HasMorePages = True
+                    font.Dispose()
+                    Return
+                End If
                 For Each cell As DataGridViewCell In row.Cells
                     e.Graphics.DrawString(cell.Value.ToString(), font, Brushes.Black, startX, startY)
                     startX += 100 ' Adjust width as needed
@@ -176,5 +186,7 @@ Public Class frmSetAnswersAverageAll
                 startX = e.MarginBounds.Left
             End If
         Next
+        printRowIndex = 0
+        font.Dispose()
     End Sub
 End Class
