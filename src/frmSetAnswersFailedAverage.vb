@@ -232,10 +232,14 @@ Public Class frmSetAnswersFailedAverage
         Loop
 
         ' xIX is an Integer, so the quotient is rounded to a whole number.
-        xIX = FindMax(i, 29) / FindMin(i, 29)
+        If i > 0 Then
+            xIX = FindMax(i, 29) / FindMin(i, 29)
+        End If
         x = 1
         Do
-            ColorAverage(x) = Math.Round(FindMax(xIX, Average(x)) / FindMin(xIX, Average(x)), 3)
+            If Average(x) > 0 Then
+                ColorAverage(x) = Math.Round(FindMax(xIX, Average(x)) / FindMin(xIX, Average(x)), 3)
+            End If
             x += 1
             If x > 29 Then
                 Exit Do
