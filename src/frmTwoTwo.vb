@@ -10,6 +10,7 @@ Imports System.Text
 Public Class frmTwoTwo
     Private WithEvents printDocument As New PrintDocument()
     Private ReadOnly printDialog As New PrintDialog()
+    Private printRowIndex As Integer = 0
     ''' <summary>
     ''' Save target. File.WriteAllText replaces the whole file on every save, so no earlier content
     ''' is kept.
@@ -200,10 +201,10 @@ Public Class frmTwoTwo
                     f22(22) = Val(SecondsAnswer(22)) & Val(SecondsAnswer(23))
                     f23(23) = Val(SecondsAnswer(23)) & Val(SecondsAnswer(24))
                     f24(24) = Val(SecondsAnswer(24)) & Val(SecondsAnswer(25))
-                    f25(25) = Val(SecondsAnswer(25)) & Val(SecondsAnswer(26))
                     f25(25) = Val(SecondsAnswer(26)) & Val(SecondsAnswer(27))
                     f25(25) = Val(SecondsAnswer(27)) & Val(SecondsAnswer(28))
                     f25(25) = Val(SecondsAnswer(28)) & Val(SecondsAnswer(29))
+                    f25(25) = Val(SecondsAnswer(25)) & Val(SecondsAnswer(26))
 
                     ' The fs strings keep a space between the two values and are only shown in the
                     ' grid. They never equal a setPair value, so they must not be used for
@@ -232,10 +233,10 @@ Public Class frmTwoTwo
                     fs22(i) = Val(SecondsAnswer(22)) & " " & Val(SecondsAnswer(23))
                     fs23(i) = Val(SecondsAnswer(23)) & " " & Val(SecondsAnswer(24))
                     fs24(i) = Val(SecondsAnswer(24)) & " " & Val(SecondsAnswer(25))
-                    fs25(i) = Val(SecondsAnswer(25)) & " " & Val(SecondsAnswer(26))
                     fs25(i) = Val(SecondsAnswer(26)) & " " & Val(SecondsAnswer(27))
                     fs25(i) = Val(SecondsAnswer(27)) & " " & Val(SecondsAnswer(28))
                     fs25(i) = Val(SecondsAnswer(28)) & " " & Val(SecondsAnswer(29))
+                    fs25(i) = Val(SecondsAnswer(25)) & " " & Val(SecondsAnswer(26))
 
                     'Digits 1&2 Sets
                     For x = 1 To dbCount
@@ -274,12 +275,12 @@ Public Class frmTwoTwo
                     ' This block runs once per line and rewrites the same column names each time.
                     With dgvMCABS
                         .ColumnHeadersDefaultCellStyle.Font = New Font("Arial", 10, FontStyle.Bold)
-                        .ColumnCount = 46
+                        .ColumnCount = 50
                         Dim columnHeaders = New String() {"Filters: ", "Answers: "}
                         Dim SetCount As Integer = 1
                         ' Even columns are named by set, odd columns "Answers: ". j = 0 gives
-                        ' "Filters: (1-2)", j = 2 gives "Filters: (2-3)", up to "Filters: (23-24)"
-                        ' at j = 44.
+                        ' "Filters: (1-2)", j = 2 gives "Filters: (2-3)", up to "Filters: (25-26)"
+                        ' at j = 48.
                         For j As Integer = 0 To .ColumnCount - 1
                             If j Mod 2 = 0 Then
                                 .Columns(j).Name = columnHeaders(0) & String.Format("({0}-{1})", SetCount, SetCount + 1)
@@ -300,8 +301,7 @@ Public Class frmTwoTwo
                                         CStr(pairCount19(i)), fs19(i), CStr(pairCount20(i)), fs20(i), CStr(pairCount21(i)), fs21(i),
                                         CStr(pairCount22(i)), fs22(i), CStr(pairCount23(i)), fs23(i), CStr(pairCount24(i)), fs24(i),
                                         CStr(pairCount25(i)), fs25(i)}
-                    ' Only the 46 columns' values: Windows drops the rest, Mono throws.
-                    dgvMCABS.Rows.Add(na.Take(dgvMCABS.ColumnCount).ToArray())
+                    dgvMCABS.Rows.Add(na)
                 End While
             End Using
             ' Styles are applied once, after all rows exist.
@@ -384,6 +384,7 @@ Public Class frmTwoTwo
             ' Printing only starts if the user accepts the dialog.
             If printDialog.ShowDialog() = DialogResult.OK Then
                 printDocument.DocumentName = "PowerBall Filter System (Answers by Sets)"
+                printRowIndex = 0
                 printDocument.Print()
             End If
         Finally
@@ -392,8 +393,8 @@ Public Class frmTwoTwo
     End Sub
 
     ''' <summary>
-    ''' HasMorePages is never set, so the document is always a single page. Every row is drawn on
-    ''' it, starting at the top margin.
+    ''' Rows that do not fit above the bottom margin continue on the next page, which starts again
+    ''' at the top margin with the column headers.
     ''' </summary>
     Private Sub printDocument_PrintPage(sender As Object, e As PrintPageEventArgs) Handles printDocument.PrintPage
         ' Mono's printer draws text in points: with the page in points scaled by 0.72, one unit
@@ -421,6 +422,14 @@ Public Class frmTwoTwo
 
         'Printing rows
         For Each row As DataGridViewRow In dgvMCABS.Rows
+            If row.Index < printRowIndex Then Continue For
+            If y + font.Height > PrintPosition.Bottom AndAlso row.Index > printRowIndex Then
+                printRowIndex = row.Index
+                e.HasMorePages = True
+                font.Dispose()
+                brush.Dispose()
+                Exit Sub
+            End If
             For Each cell As DataGridViewCell In row.Cells
                 If cell.Value IsNot Nothing Then
                     e.Graphics.DrawString(cell.Value.ToString(), font, brush, x, y)
@@ -430,6 +439,9 @@ Public Class frmTwoTwo
             y += font.Height
             x = PrintPosition.Left
         Next
+        printRowIndex = 0
+        font.Dispose()
+        brush.Dispose()
     End Sub
 
     Private Sub btnSort_Click(sender As Object, e As EventArgs) Handles btnSort.Click
