@@ -14,6 +14,7 @@ Module mdlElapsedTime
         ' Continuously update the elapsed time
         While True
             UpdateElapsedTime()
+            Application.DoEvents()
             Thread.Sleep(1000) ' Wait for 1 second before updating again
         End While
     End Sub
