@@ -74,13 +74,15 @@ Public Class ForgotPassword
         body &= "This link will expire in 24 hours." & vbCrLf & vbCrLf
         body &= "If you did not request a password reset, please ignore this email." & vbCrLf
 
-        Dim message As New MailMessage(senderEmail, email, subject, body)
-        message.IsBodyHtml = False
-        ' Configure your SMTP client and send the email
-        Dim smtpClient As New SmtpClient("app.example", 465)
-        smtpClient.Credentials = New Net.NetworkCredential("noreply@app.example", "<SMTP_PASSWORD>")
-        smtpClient.EnableSsl = True
-        smtpClient.Send(message)
+        Using message As New MailMessage(senderEmail, email, subject, body)
+            message.IsBodyHtml = False
+            ' Configure your SMTP client and send the email
+            Using smtpClient As New SmtpClient("app.example", 465)
+                smtpClient.Credentials = New Net.NetworkCredential("noreply@app.example", "<SMTP_PASSWORD>")
+                smtpClient.EnableSsl = True
+                smtpClient.Send(message)
+            End Using
+        End Using
     End Sub
 
 End Class
