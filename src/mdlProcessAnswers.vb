@@ -29,6 +29,8 @@ Module mdlProcessAnswers
                 Console.WriteLine(String.Format("Processed file {0}.", fileName))
             Catch ex As IO.IOException
                 Console.WriteLine(String.Format("Error reading file {0}: {1}", fileName, ex.Message))
+            Catch ex As FormatException
+                Console.WriteLine(String.Format("Error reading file {0}: {1}", fileName, ex.Message))
             End Try
 
             ' Increment counter and update file name
