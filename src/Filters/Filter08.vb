@@ -424,8 +424,8 @@ Public Class Filter08
                                 If x = 9 Then : yF = "09" : End If
                                 If x > 9 Then : yF = x : End If
 
-                                ' A Skip_Total of 0 matches no branch, so sF keeps the value from
-                                ' the previous line.
+                                ' A Skip_Total of 0 is written as "00".
+                                If Skip_Total = 0 Then : sF = "00" : End If
                                 If Skip_Total = 1 Then : sF = "01" : End If
                                 If Skip_Total = 2 Then : sF = "02" : End If
                                 If Skip_Total = 3 Then : sF = "03" : End If
@@ -447,6 +447,7 @@ Public Class Filter08
                                 End Using
                             End If
                         Next
+                        If Skip_Total = 0 Then : sF = "00" : End If
                         If Skip_Total = 1 Then : sF = "01" : End If
                         If Skip_Total = 2 Then : sF = "02" : End If
                         If Skip_Total = 3 Then : sF = "03" : End If

@@ -802,6 +802,7 @@ Public Class Filter09
                             If x > 99 Then
                                 yF = x
                             End If
+                            If Skip_Total = 0 Then sF = "00"
                             If Skip_Total = 1 Then
                                 sF = "01"
                             End If
@@ -841,6 +842,7 @@ Public Class Filter09
                             End Using
                         End If
                     Next
+                    If Skip_Total = 0 Then sF = "00"
                     If Skip_Total = 1 Then
                         sF = "01"
                     End If

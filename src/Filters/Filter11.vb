@@ -1300,8 +1300,8 @@ Public Class Filter11
                                 yF = CStr(x)
                             End If
 
-                            ' No branch covers a Skip_Total of 0, so sF then keeps the value from
-                            ' the previous write.
+                            ' A Skip_Total of 0 is written as "00".
+                            If Skip_Total = 0 Then sF = "00"
                             If Skip_Total = 1 Then
                                 sF = "01"
                             End If
@@ -1353,6 +1353,7 @@ Public Class Filter11
 
                     Next x
 
+                    If Skip_Total = 0 Then sF = "00"
                     If Skip_Total = 1 Then
                         sF = "01"
                     End If

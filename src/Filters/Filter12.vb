@@ -392,8 +392,8 @@ Public Class Filter12
                                 If x = 9 Then yF = "09"
                                 If x > 9 Then yF = x
 
-                                ' When Skip_Total is 0 none of these match, and sF keeps the value
-                                ' it held before.
+                                ' A Skip_Total of 0 is written as "00".
+                                If Skip_Total = 0 Then sF = "00"
                                 If Skip_Total = 1 Then sF = "01"
                                 If Skip_Total = 2 Then sF = "02"
                                 If Skip_Total = 3 Then sF = "03"
@@ -426,6 +426,7 @@ Public Class Filter12
                         'END SAVE THE NUMBER WHICH FAILED TO FILE
 
                         'BEGIN SAVE THE NUMBER WHICH HAS A PASS VALUE TO FILE
+                        If Skip_Total = 0 Then sF = "00"
                         If Skip_Total = 1 Then sF = "01"
                         If Skip_Total = 2 Then sF = "02"
                         If Skip_Total = 3 Then sF = "03"

@@ -446,6 +446,7 @@ Namespace Filters
                                         yF = x
                                     End If
 
+                                    If (Skip_Total = 0) Then sF = "00"
                                     If (Skip_Total = 1) Then
                                         sF = "01"
                                     End If
@@ -488,6 +489,7 @@ Namespace Filters
 
                             Next
 
+                            If (Skip_Total = 0) Then sF = "00"
                             If (Skip_Total = 1) Then
                                 sF = "01"
                             End If

@@ -307,6 +307,7 @@ visjon:
                         If Save1(x) = False Then
                             If x = 1 Then yF = "01"
                             If x > 1 Then yF = x
+                            If Skip_Total = 0 Then sF = "00"
                             If Skip_Total = 1 Then sF = "01"
                             If Skip_Total > 1 Then sF = Skip_Total
                             Dim fAF As String = [String].Format("{0}/Database/Previous/TestMode/Failed/Filter14.txt", My.Application.Info.DirectoryPath)
@@ -319,6 +320,7 @@ visjon:
                         x += 1
                         If x <= 1 Then GoTo visjon
 
+                        If Skip_Total = 0 Then sF = "00"
                         If Skip_Total = 1 Then sF = "01"
                         If Skip_Total > 1 Then sF = Skip_Total
 

@@ -626,8 +626,8 @@ Public Class Filter15
                                 If Not Save1(x) AndAlso x = 3 Then yF = "03"
                                 If Not Save1(x) AndAlso x > 3 Then yF = CStr(x)
 
-                                ' These only assign sF when f is 1 or more. When f is 0, sF keeps
-                                ' whatever value it held before.
+                                ' These assign sF only for a failed check; an f of 0 is written as "00".
+                                If Not Save1(x) AndAlso f = 0 Then sF = "00"
                                 If Not Save1(x) AndAlso f = 1 Then sF = "01"
                                 If Not Save1(x) AndAlso f = 2 Then sF = "02"
                                 If Not Save1(x) AndAlso f = 3 Then sF = "03"
@@ -647,6 +647,7 @@ Public Class Filter15
                                 End If
                             Next x
 
+                            If f = 0 Then sF = "00"
                             If f = 1 Then sF = "01"
                             If f = 2 Then sF = "02"
                             If f = 3 Then sF = "03"

@@ -346,6 +346,7 @@ Public Class Filter16
                                     If x = 2 Then yF = "02"
                                     If x > 2 Then yF = x
 
+                                    If Skip_Total = 0 Then sF = "00"
                                     If Skip_Total = 1 Then sF = "01"
                                     If Skip_Total = 2 Then sF = "02"
                                     If Skip_Total > 2 Then sF = Skip_Total
@@ -358,6 +359,7 @@ Public Class Filter16
                                 End If
                             Next
 
+                            If Skip_Total = 0 Then sF = "00"
                             If Skip_Total = 1 Then sF = "01"
                             If Skip_Total = 2 Then sF = "02"
                             If Skip_Total > 2 Then sF = Skip_Total

@@ -230,9 +230,10 @@ OrElse (Odd = 5 AndAlso Even = 0) OrElse (Odd = 0 AndAlso Even = 5) OrElse (Odd 
                             For x = 1 To 1
                                 If Save1(x) = False Then
                                     ' A single pass is padded to "01"; larger values are written
-                                    ' unpadded, and a value of 0 leaves the previous sF in place.
+                                    ' unpadded, and a value of 0 is written as "00".
                                     If x = 1 Then yF = "01"
                                     If x > 1 Then yF = x
+                                    If Skip_Total = 0 Then sF = "00"
                                     If Skip_Total = 1 Then sF = "01"
                                     If Skip_Total > 1 Then sF = Skip_Total
                                     Dim fileTest As String = String.Format("{0}/Database/Previous/TestMode/Failed/Filter18.txt", My.Application.Info.DirectoryPath)
@@ -242,6 +243,7 @@ OrElse (Odd = 5 AndAlso Even = 0) OrElse (Odd = 0 AndAlso Even = 5) OrElse (Odd 
                                     End Using
                                 End If
                             Next x
+                            If Skip_Total = 0 Then sF = "00"
                             If Skip_Total = 1 Then sF = "01"
                             If Skip_Total > 1 Then sF = Skip_Total
                             Dim fileTrue As String = String.Format("{0}/Database/Previous/TestMode/Filter18.txt", My.Application.Info.DirectoryPath)

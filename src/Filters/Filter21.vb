@@ -840,6 +840,7 @@ Public Class Filter21
                                     If x > 99 Then yF = x
                                     ' sF pads Skip_Total to two digits below 10, so 7 becomes
                                     ' "07"; 300 is written as "300".
+                                    If Skip_Total = 0 Then sF = "00"
                                     If Skip_Total = 1 Then sF = "01"
                                     If Skip_Total = 2 Then sF = "02"
                                     If Skip_Total = 3 Then sF = "03"
@@ -865,6 +866,7 @@ Public Class Filter21
                                     End Using
                                 End If
                             Next
+                            If Skip_Total = 0 Then sF = "00"
                             If Skip_Total = 1 Then sF = "01"
                             If Skip_Total = 2 Then sF = "02"
                             If Skip_Total = 3 Then sF = "03"

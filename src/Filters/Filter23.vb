@@ -1222,6 +1222,7 @@ Namespace Filters
                                     If mdlPublic.x > 9 Then
                                         mdlPublic.yF = mdlPublic.x
                                     End If
+                                    If mdlPublic.Skip_Total = 0 Then mdlPublic.sF = "00"
                                     If mdlPublic.Skip_Total = 1 Then
                                         mdlPublic.sF = "01"
                                     End If
@@ -1267,6 +1268,7 @@ Namespace Filters
                                 mdlPublic.x = mdlPublic.x + 1
                             Loop Until mdlPublic.x > 24
 
+                            If mdlPublic.Skip_Total = 0 Then mdlPublic.sF = "00"
                             If mdlPublic.Skip_Total = 1 Then
                                 mdlPublic.sF = "01"
                             End If

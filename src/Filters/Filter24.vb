@@ -374,6 +374,7 @@ Public Class Filter24
 
                                     If x > 3 Then yF = CInt(x)
 
+                                    If Skip_Total = 0 Then sF = "00"
                                     If Skip_Total = 1 Then sF = "01"
                                     If Skip_Total = 2 Then sF = "02"
                                     If Skip_Total = 3 Then sF = "03"
@@ -390,6 +391,7 @@ Public Class Filter24
                                 x += 1
                             Loop While x <= 3
 
+                            If Skip_Total = 0 Then sF = "00"
                             If Skip_Total = 1 Then sF = "01"
                             If Skip_Total = 2 Then sF = "02"
                             If Skip_Total = 3 Then sF = "03"

@@ -390,6 +390,7 @@ Public Class Filter25
                                 If x = 3 Then yF = "03"
                                 If x = 4 Then yF = "04"
                                 If x > 4 Then yF = x
+                                If Skip_Total = 0 Then sF = "00"
                                 If Skip_Total = 1 Then sF = "01"
                                 If Skip_Total = 2 Then sF = "02"
                                 If Skip_Total = 3 Then sF = "03"
@@ -403,6 +404,7 @@ Public Class Filter25
                             End If
                             x += 1
                         Loop Until x > 4
+                        If Skip_Total = 0 Then sF = "00"
                         If Skip_Total = 1 Then sF = "01"
                         If Skip_Total = 2 Then sF = "02"
                         If Skip_Total = 3 Then sF = "03"

@@ -497,6 +497,7 @@ Public Class Filter26
                             If x = 9 Then yF = "09"
                             If x > 9 Then yF = x
 
+                            If Skip_Total = 0 Then sF = "00"
                             If Skip_Total = 1 Then sF = "01"
                             If Skip_Total = 2 Then sF = "02"
                             If Skip_Total = 3 Then sF = "03"
@@ -519,6 +520,7 @@ Public Class Filter26
                         End If
                     Next x
 
+                    If Skip_Total = 0 Then sF = "00"
                     If Skip_Total = 1 Then sF = "01"
                     If Skip_Total = 2 Then sF = "02"
                     If Skip_Total = 3 Then sF = "03"

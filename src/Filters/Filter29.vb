@@ -673,8 +673,8 @@ String.Format("{0}{1}",
                                 If x = 9 Then yF = "09"
                                 If x >= 10 Then yF = x
 
-                                ' With Skip_Total 0 none of these lines assign, so sF keeps its
-                                ' previous value.
+                                ' A Skip_Total of 0 is written as "00".
+                                If Skip_Total = 0 Then sF = "00"
                                 If Skip_Total = 1 Then sF = "01"
                                 If Skip_Total = 2 Then sF = "02"
                                 If Skip_Total = 3 Then sF = "03"
@@ -705,6 +705,7 @@ String.Format("{0}{1}",
                             x += 1
                         End While
 
+                        If Skip_Total = 0 Then sF = "00"
                         If Skip_Total = 1 Then sF = "01"
                         If Skip_Total = 2 Then sF = "02"
                         If Skip_Total = 3 Then sF = "03"
