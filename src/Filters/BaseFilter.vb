@@ -422,6 +422,9 @@ Public MustInherit Class BaseFilter
                         File.WriteAllText(System.IO.Path.Combine(dataPath, "Database", "Answers", $"sAf{Number}.txt"), CStr(decrementedValue))
                         chkFilter.Checked = True
                         .CmdStartm_Click(Nothing, EventArgs.Empty)
+                    Else
+                        .EnableControlsFR()
+                        filterFile = "Smart_List.txt"
                     End If
                 Else
                     .EnableControlsFR()

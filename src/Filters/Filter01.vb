@@ -665,6 +665,9 @@ Public Class Filter01
                         FrmPBFS.ChkFilter1.Checked = True
                         filterFile = SaveFilterFile
                         FrmPBFS.CmdStartm_Click(Nothing, EventArgs.Empty)
+                    Else
+                        .EnableControlsFR()
+                        filterFile = "Smart_List.txt"
                     End If
                 Else
                     .EnableControlsFR()

@@ -585,6 +585,8 @@ Public Class Filter08
                         Using sW As New StreamWriter(filePath2, True) : sW.Write(Count) : End Using
                         FrmPBFS.ChkFilter8.Checked = True : filterFile = SaveFilterFile
                         FrmPBFS.CmdStartm_Click(Nothing, EventArgs.Empty)
+                    Else
+                        .EnableControlsFR() : filterFile = "Smart_List.txt"
                     End If
                 Else
                     .EnableControlsFR() : filterFile = "Smart_List.txt"

@@ -1228,6 +1228,8 @@ Public Class Filter09
                 If My.Settings.AutoRun = True Then
                     filterFile = SaveFilterFile
                     If CInt(My.Forms.SetAnswers.sAF9.Text) = 0 Then
+                        .EnableControlsFR()
+                        filterFile = "Smart_List.txt"
                         Exit Sub
                     End If
                     Dim sAf9 As Integer = CInt(My.Forms.SetAnswers.sAF9.Text)

@@ -1681,6 +1681,9 @@ Public Class Filter11
 
                         FrmPBFS.CmdStartm_Click(Nothing, EventArgs.Empty)
 
+                    Else
+                        .EnableControlsFR()
+                        filterFile = "Smart_List.txt"
                     End If
 
                 Else

@@ -526,6 +526,9 @@ visjon:
 
                         filterFile = SaveFilterFile
                         FrmPBFS.CmdStartm_Click(Nothing, System.EventArgs.Empty)
+                    Else
+                        .EnableControlsFR()
+                        filterFile = "Smart_List.txt"
                     End If
 
                 Else

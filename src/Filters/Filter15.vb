@@ -900,6 +900,9 @@ Public Class Filter15
                     FrmPBFS.ChkFilter15.Checked = True
                     filterFile = SaveFilterFile
                     FrmPBFS.CmdStartm_Click(Nothing, System.EventArgs.Empty)
+                Else
+                    .EnableControlsFR()
+                    filterFile = "Smart_List.txt"
                 End If
             Else
                 ' When no lines remain and auto-run is off, control returns to the user and the

@@ -585,6 +585,9 @@ Public Class Filter16
                         filterFile = SaveFilterFile
                         .CmdStartm_Click(Nothing, EventArgs.Empty)
 
+                    Else
+                        .EnableControlsFR()
+                        filterFile = "Smart_List.txt"
                     End If
 
                 Else

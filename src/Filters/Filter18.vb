@@ -388,6 +388,9 @@ OrElse (Odd = 5 AndAlso Even = 0) OrElse (Odd = 0 AndAlso Even = 5) OrElse (Odd 
                         FrmPBFS.ChkFilter18.Checked = True
                         FilterFile = SaveFilterFile
                         FrmPBFS.CmdStartm_Click(Nothing, EventArgs.Empty)
+                    Else
+                        .EnableControlsFR()
+                        FilterFile = "Smart_List.txt"
                     End If
                 Else
                     .EnableControlsFR()

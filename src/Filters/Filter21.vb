@@ -1272,6 +1272,9 @@ Public Class Filter21
                         FrmPBFS.ChkFilter21.Checked = True
                         filterFile = SaveFilterFile
                         FrmPBFS.CmdStartm_Click(Nothing, EventArgs.Empty)
+                    Else
+                        .EnableControlsFR()
+                        filterFile = "Smart_List.txt"
                     End If
 
                 Else

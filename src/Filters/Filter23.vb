@@ -1642,6 +1642,9 @@ Namespace Filters
                             .ChkFilter23.Checked = True
                             mdlPublic.filterFile = mdlPublic.SaveFilterFile
                             .CmdStartm_Click(Nothing, EventArgs.Empty)
+                        Else
+                            .EnableControlsFR()
+                            mdlPublic.filterFile = "Smart_List.txt"
                         End If
                     Else
                         ' Without AutoRun the chain stops here and the input goes back to

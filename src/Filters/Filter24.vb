@@ -603,6 +603,9 @@ Public Class Filter24
 
                         FrmPBFS.CmdStartm_Click(Nothing, System.EventArgs.Empty)
 
+                    Else
+                        .EnableControlsFR()
+                        filterFile = "Smart_List.txt"
                     End If
                 Else
                     .EnableControlsFR()

@@ -590,6 +590,9 @@ Public Class Filter25
                         End Using
                         FrmPBFS.ChkFilter25.Checked = True : filterFile = SaveFilterFile
                         FrmPBFS.CmdStartm_Click(Nothing, EventArgs.Empty)
+                    Else
+                        .EnableControlsFR()
+                        filterFile = "Smart_List.txt"
                     End If
                 Else
                     .EnableControlsFR()

@@ -473,6 +473,9 @@ Public Class Filter27
                         .ChkFilter27.Checked = True
                         filterFile = SaveFilterFile
                         .CmdStartm_Click(Nothing, EventArgs.Empty)
+                    Else
+                        .EnableControlsFR()
+                        filterFile = "Smart_List.txt"
                     End If
                 Else
                     .EnableControlsFR()

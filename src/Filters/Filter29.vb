@@ -1037,6 +1037,8 @@ String.Format("{0}{1}",
 
                         If Af29 = Nothing Then
 
+                            .EnableControlsFR()
+                            filterFile = "Smart_List.txt"
                             Exit Sub
 
                         Else
