@@ -402,7 +402,8 @@ Public MustInherit Class BaseFilter
 
             ' Records remain: the next checked filter starts at once. In ACF and test modes the
             ' chain always moves on.
-            If .lblDT.Text <> "0" AndAlso SaveACF = False AndAlso Test_Mode = False Then
+            Dim remainingAtEnd As String = .lblDT.Text
+            If remainingAtEnd <> "0" AndAlso SaveACF = False AndAlso Test_Mode = False Then
                 FilterNumber += 1
                 .CmdStartm_Click(Nothing, EventArgs.Empty)
             End If
@@ -411,7 +412,7 @@ Public MustInherit Class BaseFilter
                 .CmdStartm_Click(Nothing, EventArgs.Empty)
             End If
 
-            If .lblDT.Text = "0" Then
+            If remainingAtEnd = "0" Then
                 If My.Settings.AutoRun = True Then
                     filterFile = SaveFilterFile
                     ' Nothing kept with AutoRun on: the lower bound drops by one, is saved, and the

@@ -619,7 +619,8 @@ Public Class Filter01
 
             ' Normal mode starts the next filter only while rows remain. SaveACF and Test mode
             ' always call CmdStartm_Click again, below.
-            Select Case .lblDT.Text
+            Dim remainingAtEnd As String = .lblDT.Text
+            Select Case remainingAtEnd
                 Case "0"
 
                 Case Else
@@ -639,7 +640,7 @@ Public Class Filter01
             ' AutoRun with no rows left lowers the lower bound by one, stores it in sAf1.txt, and
             ' reruns from the original file. Example: sAF1=2 is saved as 1 and the run is
             ' repeated. Once sAF1 is 0, nothing more is started.
-            If .lblDT.Text = "0" Then
+            If remainingAtEnd = "0" Then
                 If My.Settings.AutoRun = True Then
                     filterFile = SaveFilterFile
 

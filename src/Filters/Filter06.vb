@@ -1030,7 +1030,8 @@ Public Class Filter06
 
             ' These two conditions never hold together, so at most one of them starts the next
             ' pass. A normal run chains only while lines remain. ACF and test runs always chain.
-            If Not .lblDT.Text = "0" AndAlso Not SaveACF AndAlso Not Test_Mode Then
+            Dim remainingAtEnd As String = .lblDT.Text
+            If Not remainingAtEnd = "0" AndAlso Not SaveACF AndAlso Not Test_Mode Then
                 FilterNumber += 1
                 .CmdStartm_Click(Nothing, EventArgs.Empty)
             End If
@@ -1043,7 +1044,7 @@ Public Class Filter06
             ' With AutoRun and no lines left, the lower bound in sAF6 drops by one and is stored
             ' in sAf6.txt, and the scan restarts from the original list. For example, 60 becomes
             ' 59. The chain stops once the bound reaches 0.
-            If .lblDT.Text = "0" Then
+            If remainingAtEnd = "0" Then
                 If My.Settings.AutoRun = True Then 'Coding Added On 5/3/2020
                     filterFile = SaveFilterFile
                     If CInt(SetAnswers.sAF6.Text) <> 0 Then

@@ -568,13 +568,14 @@ Public Class Filter08
             GC.Collect() : GC.WaitForPendingFinalizers()
             ' The chain continues by moving to the next filter number and calling the start
             ' handler again. In a normal run this happens only when some line matched.
-            If .lblDT.Text <> "0" AndAlso SaveACF = False AndAlso Test_Mode = False Then : FilterNumber += 1 : .CmdStartm_Click(Nothing, EventArgs.Empty) : End If
+            Dim remainingAtEnd As String = .lblDT.Text
+            If remainingAtEnd <> "0" AndAlso SaveACF = False AndAlso Test_Mode = False Then : FilterNumber += 1 : .CmdStartm_Click(Nothing, EventArgs.Empty) : End If
             If SaveACF OrElse Test_Mode Then : FilterNumber += 1 : .CmdStartm_Click(Nothing, EventArgs.Empty) : End If
 
             ' AutoRun with no match lowers the lower answer bound by one, saves it, and restarts
             ' from the original file. For example, 10 becomes 9. This repeats until the bound
             ' reaches 0.
-            If .lblDT.Text = "0" Then
+            If remainingAtEnd = "0" Then
                 If My.Settings.AutoRun Then
                     filterFile = SaveFilterFile
                     If CInt(SetAnswers.sAF8.Text) <> 0 Then

@@ -1213,7 +1213,8 @@ Public Class Filter09
             ' The next filter is started by calling CmdStartm_Click directly from inside this
             ' constructor. Each step in the chain therefore runs nested in the one before it. This
             ' branch and the one below exclude each other through SaveACF and Test_Mode.
-            If .lblDT.Text <> "0" AndAlso SaveACF = False AndAlso Test_Mode = False Then
+            Dim remainingAtEnd As String = .lblDT.Text
+            If remainingAtEnd <> "0" AndAlso SaveACF = False AndAlso Test_Mode = False Then
                 FilterNumber += 1
                 .CmdStartm_Click(Nothing, EventArgs.Empty)
             End If
@@ -1224,7 +1225,7 @@ Public Class Filter09
             ' When AutoRun is on and nothing is left, the lower bound sAF9 is lowered by one,
             ' saved, and the run restarts from the original file. The loop stops once sAF9 is
             ' already 0. For example, 5 becomes 4.
-            If .lblDT.Text = "0" Then
+            If remainingAtEnd = "0" Then
                 If My.Settings.AutoRun = True Then
                     filterFile = SaveFilterFile
                     If CInt(My.Forms.SetAnswers.sAF9.Text) = 0 Then

@@ -559,7 +559,8 @@ Public Class Filter10
             GC.WaitForPendingFinalizers()
 
             ' Some lines survived, so the next filter is started with FilterNumber advanced.
-            If .lblDT.Text <> "0" AndAlso SaveACF = False AndAlso Test_Mode = False Then
+            Dim remainingAtEnd As String = .lblDT.Text
+            If remainingAtEnd <> "0" AndAlso SaveACF = False AndAlso Test_Mode = False Then
                 FilterNumber += 1
                 .CmdStartm_Click(Nothing, EventArgs.Empty)
             End If
@@ -570,7 +571,7 @@ Public Class Filter10
                 .CmdStartm_Click(Nothing, EventArgs.Empty)
             End If
 
-            If .lblDT.Text = "0" Then
+            If remainingAtEnd = "0" Then
                 If My.Settings.AutoRun = True Then
                     filterFile = SaveFilterFile
 

@@ -639,7 +639,8 @@ Public Class Filter12
 
             ' Normal runs chain to the next filter only while lines remain. Test and ACF runs
             ' below always chain.
-            If .lblDT.Text <> "0" Then
+            Dim remainingAtEnd As String = .lblDT.Text
+            If remainingAtEnd <> "0" Then
                 If SaveACF = False Then
                     If Test_Mode = False Then
                         FilterNumber = FilterNumber + 1
@@ -656,7 +657,7 @@ Public Class Filter12
             ' In AutoRun with no survivors, the lower bound drops by one, is stored in sAf12.txt
             ' and the original input is run again. This stops once sAF12 reaches 0; for example, 4
             ' becomes 3.
-            If .lblDT.Text = "0" Then
+            If remainingAtEnd = "0" Then
                 If My.Settings.AutoRun = True Then
 
                     filterFile = SaveFilterFile

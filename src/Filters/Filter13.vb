@@ -733,7 +733,8 @@ Namespace Filters
 
                 ' Draws survived, so a normal run moves to the next step. SaveACF and test runs
                 ' always advance, and the two blocks never both run.
-                If .lblDT.Text <> "0" Then
+                Dim remainingAtEnd As String = .lblDT.Text
+                If remainingAtEnd <> "0" Then
 
                     If (SaveACF = False) And (Test_Mode = False) Then
                         FilterNumber += 1
@@ -750,7 +751,7 @@ Namespace Filters
                 ' Nothing survived under AutoRun. The lower bound drops by one, for example 14 to
                 ' 13, is saved to sAf13.txt, and the step restarts on its original input. Retries
                 ' stop once the bound reaches 0.
-                If .lblDT.Text = "0" Then
+                If remainingAtEnd = "0" Then
 
                     If My.Settings.AutoRun = True Then
 

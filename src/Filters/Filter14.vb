@@ -485,7 +485,8 @@ visjon:
             ' A nonzero remaining count advances the chain by starting the next filter. This
             ' branch and the next never both fire, because this one excludes SaveACF and test
             ' mode.
-            If Not .lblDT.Text = "0" AndAlso Not SaveACF AndAlso Not Test_Mode Then
+            Dim remainingAtEnd As String = .lblDT.Text
+            If Not remainingAtEnd = "0" AndAlso Not SaveACF AndAlso Not Test_Mode Then
                 FilterNumber += 1
 
                 .CmdStartm_Click(Nothing, System.EventArgs.Empty)
@@ -498,7 +499,7 @@ visjon:
                 .CmdStartm_Click(Nothing, System.EventArgs.Empty)
             End If
 
-            If .lblDT.Text = "0" Then
+            If remainingAtEnd = "0" Then
 
                 ' In AutoRun, when no draw passed, the lower answer bound is lowered by one and
                 ' the run restarts on the original input. For example, 3 becomes 2. The sAf14.txt

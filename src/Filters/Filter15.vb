@@ -862,7 +862,8 @@ Public Class Filter15
             GC.WaitForPendingFinalizers()
 
             ' Start next filter. ((START))
-            If .lblDT.Text <> "0" AndAlso Not SaveACF AndAlso Not Test_Mode Then
+            Dim remainingAtEnd As String = .lblDT.Text
+            If remainingAtEnd <> "0" AndAlso Not SaveACF AndAlso Not Test_Mode Then
                 FilterNumber += 1
                 .CmdStartm_Click(Nothing, System.EventArgs.Empty)
             End If
@@ -874,7 +875,7 @@ Public Class Filter15
             End If
 
             ' Auto run with Smart List 
-            If .lblDT.Text = "0" AndAlso My.Settings.AutoRun Then
+            If remainingAtEnd = "0" AndAlso My.Settings.AutoRun Then
                 filterFile = SaveFilterFile
                 ' Perform integer subtraction
                 If CInt(SetAnswers.sAF15.Text) <> 0 Then
@@ -907,7 +908,7 @@ Public Class Filter15
             Else
                 ' When no lines remain and auto-run is off, control returns to the user and the
                 ' selection goes back to the default list.
-                If .lblDT.Text = "0" Then
+                If remainingAtEnd = "0" Then
                     .EnableControlsFR()
                     filterFile = "Smart_List.txt"
                 End If

@@ -542,7 +542,8 @@ Public Class Filter16
 
             ' In a normal run the next filter starts only while rows remain. In save or test mode
             ' it always starts.
-            If .lblDT.Text <> "0" Then
+            Dim remainingAtEnd As String = .lblDT.Text
+            If remainingAtEnd <> "0" Then
                 If SaveACF = False Then
                     If Test_Mode = False Then
                         FilterNumber += 1
@@ -555,7 +556,7 @@ Public Class Filter16
                 .CmdStartm_Click(Nothing, EventArgs.Empty)
             End If
 
-            If .lblDT.Text = "0" Then
+            If remainingAtEnd = "0" Then
 
                 ' In AutoRun the lower limit drops by one, is saved, and the run restarts from the
                 ' original file until the limit reaches 0. For example, 3 becomes 2.

@@ -355,7 +355,8 @@ OrElse (Odd = 5 AndAlso Even = 0) OrElse (Odd = 0 AndAlso Even = 5) OrElse (Odd 
             ' Reclaims the released arrays' memory before the next filter starts.
             GC.Collect()
             GC.WaitForPendingFinalizers()
-            If Not FrmPBFS.lblDT.Text = "0" AndAlso SaveACF = False AndAlso Test_Mode = False Then
+            Dim remainingAtEnd As String = FrmPBFS.lblDT.Text
+            If Not remainingAtEnd = "0" AndAlso SaveACF = False AndAlso Test_Mode = False Then
                 FilterNumber = FilterNumber + 1
                 ' The handler is called directly, so whatever it starts completes before this
                 ' method continues.
@@ -367,7 +368,7 @@ OrElse (Odd = 5 AndAlso Even = 0) OrElse (Odd = 0 AndAlso Even = 5) OrElse (Odd 
                 FrmPBFS.CmdStartm_Click(Nothing, EventArgs.Empty)
             End If
             ' Continue AutoRun.
-            If FrmPBFS.lblDT.Text = "0" Then
+            If remainingAtEnd = "0" Then
                 If My.Settings.AutoRun = True Then
                     ' SaveFilterFile holds the name resolved before any resume or renumbering.
                     FilterFile = SaveFilterFile

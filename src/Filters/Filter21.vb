@@ -1235,7 +1235,8 @@ Public Class Filter21
             GC.WaitForPendingFinalizers()
             ' The chain moves on to the next filter while combinations remain. FilterNumber goes
             ' up before the call so the next step's file numbering follows on from this one.
-            If .lblDT.Text <> "0" Then
+            Dim remainingAtEnd As String = .lblDT.Text
+            If remainingAtEnd <> "0" Then
                 If SaveACF = False AndAlso Test_Mode = False Then
                     FilterNumber += 1
                     .CmdStartm_Click(Nothing, EventArgs.Empty)
@@ -1251,7 +1252,7 @@ Public Class Filter21
             ' This is the AutoRun retry. When nothing is left, the lower bound sAF21 drops by one,
             ' is saved, and the run restarts from the starting file. 290 becomes 289, and so on;
             ' the retry stops once the lower bound is 0.
-            If .lblDT.Text = "0" Then
+            If remainingAtEnd = "0" Then
                 If My.Settings.AutoRun = True Then
                     filterFile = SaveFilterFile
                     If CInt(SetAnswers.sAF21.Text) <> 0 Then

@@ -1593,7 +1593,8 @@ Namespace Filters
                 ' While lines survive in normal mode, the next stage starts at once with
                 ' FilterNumber one higher. Through the naming rule above, it then reads this
                 ' stage's output.
-                If .lblDT.Text <> "0" Then
+                Dim remainingAtEnd As String = .lblDT.Text
+                If remainingAtEnd <> "0" Then
                     If mdlPublic.SaveACF = False Then
                         If mdlPublic.Test_Mode = False Then
                             mdlPublic.FilterNumber += 1
@@ -1610,7 +1611,7 @@ Namespace Filters
                     .CmdStartm_Click(Nothing, EventArgs.Empty)
                 End If
 
-                If .lblDT.Text = "0" Then
+                If remainingAtEnd = "0" Then
 
                     If My.Settings.AutoRun = True Then
                         ' With AutoRun and no survivors, the run restarts from the original input

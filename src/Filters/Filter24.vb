@@ -564,7 +564,8 @@ Public Class Filter24
 
             ' In normal mode the chain continues only while rows remain. In ACF or test mode it
             ' always continues.
-            If FrmPBFS.lblDT.Text <> "0" AndAlso Not SaveACF AndAlso Not (Test_Mode = True) Then
+            Dim remainingAtEnd As String = FrmPBFS.lblDT.Text
+            If remainingAtEnd <> "0" AndAlso Not SaveACF AndAlso Not (Test_Mode = True) Then
                 FilterNumber += 1
                 FrmPBFS.CmdStartm_Click(Nothing, System.EventArgs.Empty)
             End If
@@ -576,7 +577,7 @@ Public Class Filter24
 
 
             ' Now test if a new install is taking place
-            If FrmPBFS.lblDT.Text = "0" Then
+            If remainingAtEnd = "0" Then
                 If My.Settings.AutoRun = True Then
                     filterFile = SaveFilterFile
 

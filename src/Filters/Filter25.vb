@@ -565,13 +565,14 @@ Public Class Filter25
             ' In a single-line If, every statement after Then is conditional, including the one
             ' after the colon. FilterNumber therefore only advances when the next filter is
             ' started.
-            If Not .lblDT.Text = "0" AndAlso SaveACF = False AndAlso Test_Mode = False Then FilterNumber += 1 : .CmdStartm_Click(Nothing, EventArgs.Empty)
+            Dim remainingAtEnd As String = .lblDT.Text
+            If Not remainingAtEnd = "0" AndAlso SaveACF = False AndAlso Test_Mode = False Then FilterNumber += 1 : .CmdStartm_Click(Nothing, EventArgs.Empty)
             If SaveACF = True OrElse Test_Mode = True Then FilterNumber += 1 : .CmdStartm_Click(Nothing, EventArgs.Empty)
             ' A count of "0" means no row survived. With AutoRun, the lower answer bound drops by
             ' one (e.g. 3 becomes 2), is written to sAf25.txt, and the filter reruns on
             ' SaveFilterFile. This repeats only while the bound is not 0. Without AutoRun, the
             ' controls are re-enabled and the source resets to Smart_List.txt.
-            If .lblDT.Text = "0" Then
+            If remainingAtEnd = "0" Then
                 If My.Settings.AutoRun = True Then
                     filterFile = SaveFilterFile
                     If Not CInt(SetAnswers.sAF25.Text) = 0 Then

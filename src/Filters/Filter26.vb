@@ -748,7 +748,8 @@ Public Class Filter26
             GC.WaitForPendingFinalizers()
             '--------------------------------------------------
             ' - Start Next Filter -
-            If .lblDT.Text <> "0" And SaveACF = False AndAlso Test_Mode = False Then
+            Dim remainingAtEnd As String = .lblDT.Text
+            If remainingAtEnd <> "0" And SaveACF = False AndAlso Test_Mode = False Then
 
                 ' The next filter reads the file this run has just written.
                 FilterNumber += 1
@@ -766,7 +767,7 @@ Public Class Filter26
                 .CmdStartm_Click(Nothing, EventArgs.Empty)
             End If
             '----------------------------------------------------
-            If .lblDT.Text = "0" Then
+            If remainingAtEnd = "0" Then
                 '-----------------------------------------------
                 If My.Settings.AutoRun Then
                     filterFile = SaveFilterFile

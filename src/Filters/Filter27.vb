@@ -436,7 +436,8 @@ Public Class Filter27
 
             ' When records remain, the next filter number starts at once by calling the start
             ' handler again.
-            If .lblDT.Text <> "0" Then
+            Dim remainingAtEnd As String = .lblDT.Text
+            If remainingAtEnd <> "0" Then
                 If SaveACF = False Then
                     If Test_Mode = False Then
                         FilterNumber += 1
@@ -450,7 +451,7 @@ Public Class Filter27
                 .CmdStartm_Click(Nothing, EventArgs.Empty)
             End If
 
-            If .lblDT.Text = "0" Then
+            If remainingAtEnd = "0" Then
                 If My.Settings.AutoRun = True Then
                     filterFile = SaveFilterFile
                     ' With AutoRun on and nothing kept, the lower bound drops by one and the run

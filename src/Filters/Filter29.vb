@@ -1002,7 +1002,8 @@ String.Format("{0}{1}",
 
             ' The next step starts from inside this constructor, so it runs before this one
             ' returns.
-            If .lblDT.Text <> "0" AndAlso SaveACF = False AndAlso Test_Mode = False Then
+            Dim remainingAtEnd As String = .lblDT.Text
+            If remainingAtEnd <> "0" AndAlso SaveACF = False AndAlso Test_Mode = False Then
 
                 FilterNumber += 1 : .CmdStartm_Click(Nothing, EventArgs.Empty)
 
@@ -1026,7 +1027,7 @@ String.Format("{0}{1}",
 
                 ' In AutoRun mode with everything rejected, the lower bound is relaxed by one and
                 ' the run repeats. For example, 22 becomes 21, and reaching 0 stops.
-                If .lblDT.Text = "0" Then
+                If remainingAtEnd = "0" Then
 
                     If My.Settings.AutoRun = True Then
 
