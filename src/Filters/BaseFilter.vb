@@ -145,8 +145,8 @@ Public MustInherit Class BaseFilter
             FilterNumber = 1
             FilterFileSave = "lotto_filter1.txt"
             If File.Exists(lottoFilterFile) Then
-                If File.Exists(filterFile30) Then File.Delete(filterFile30)
-                Rename(lottoFilterFile, filterFile30)
+                If File.Exists(filterFile30) AndAlso Not String.Equals(lottoFilterFile, filterFile30, StringComparison.OrdinalIgnoreCase) Then File.Delete(filterFile30)
+                If Not String.Equals(lottoFilterFile, filterFile30, StringComparison.OrdinalIgnoreCase) Then Rename(lottoFilterFile, filterFile30)
                 filterFile = "lotto_filter30.txt"
                 DbCount(filterFile)
                 FileLength = CInt(CountTotal)

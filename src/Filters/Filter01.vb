@@ -47,12 +47,12 @@ Public Class Filter01
             FilterFileSave = "lotto_filter1.txt"
             If File.Exists(FilterNumberOld) = True Then
 
-                If File.Exists(FilePatternsOld) = True Then
+                If File.Exists(FilePatternsOld) = True AndAlso Not String.Equals(FilterNumberOld, FilePatternsOld, StringComparison.OrdinalIgnoreCase) Then
                     ' Rename fails if the target exists, so any older copy is deleted first.
                     File.Delete(FilePatternsOld)
                 End If
 
-                Rename(FilterNumberOld, FilePatternsOld)
+                If Not String.Equals(FilterNumberOld, FilePatternsOld, StringComparison.OrdinalIgnoreCase) Then Rename(FilterNumberOld, FilePatternsOld)
                 filterFile = "lotto_filter30.txt"
 
                 DbCount(filterFile)

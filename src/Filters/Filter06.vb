@@ -41,8 +41,8 @@ Public Class Filter06
             If File.Exists(ResumeNew) Then
 
                 ' Rename raises if the target already exists, so the old copy is deleted first.
-                If File.Exists(ResumeOld) Then File.Delete(ResumeOld)
-                Rename(ResumeNew, ResumeOld)
+                If File.Exists(ResumeOld) AndAlso Not String.Equals(ResumeNew, ResumeOld, StringComparison.OrdinalIgnoreCase) Then File.Delete(ResumeOld)
+                If Not String.Equals(ResumeNew, ResumeOld, StringComparison.OrdinalIgnoreCase) Then Rename(ResumeNew, ResumeOld)
                 filterFile = "lotto_filter30.txt"
                 Call DbCount(filterFile)
                 FileLength = CInt(CountTotal)

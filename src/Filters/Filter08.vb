@@ -30,8 +30,8 @@ Public Class Filter08
             FilterFileSave = "lotto_filter1.txt"
             If IO.File.Exists(FilePath) Then
                 ' Rename raises an error if the target exists, so any older copy is removed first.
-                If IO.File.Exists(FilePathName) Then : IO.File.Delete(FilePathName) : End If
-                Rename(FilePath, FilePathName)
+                If IO.File.Exists(FilePathName) AndAlso Not String.Equals(FilePath, FilePathName, StringComparison.OrdinalIgnoreCase) Then : IO.File.Delete(FilePathName) : End If
+                If Not String.Equals(FilePath, FilePathName, StringComparison.OrdinalIgnoreCase) Then Rename(FilePath, FilePathName)
                 filterFile = "lotto_filter30.txt"
 
                 'Check Database Count

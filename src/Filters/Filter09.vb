@@ -35,10 +35,10 @@ Public Class Filter09
             FilterFileSave = "lotto_filter1.txt"
             If File.Exists(filterFilePath) Then
                 ' Rename does not overwrite, so an existing lotto_filter30.txt is removed first.
-                If File.Exists(filterFileRename) Then
+                If File.Exists(filterFileRename) AndAlso Not String.Equals(filterFilePath, filterFileRename, StringComparison.OrdinalIgnoreCase) Then
                     File.Delete(filterFileRename)
                 End If
-                Rename(filterFilePath, filterFileRename)
+                If Not String.Equals(filterFilePath, filterFileRename, StringComparison.OrdinalIgnoreCase) Then Rename(filterFilePath, filterFileRename)
                 filterFile = "lotto_filter30.txt"
                 DbCount(filterFile)
                 FileLength = CountTotal

@@ -35,10 +35,10 @@ Public Class Filter10
             If IO.File.Exists(CurrentF) Then
                 ' Rename does not replace an existing target, so any old lotto_filter30.txt is
                 ' deleted first.
-                If IO.File.Exists(Last) Then
+                If IO.File.Exists(Last) AndAlso Not String.Equals(CurrentF, Last, StringComparison.OrdinalIgnoreCase) Then
                     IO.File.Delete(Last)
                 End If
-                Rename(CurrentF, Last)
+                If Not String.Equals(CurrentF, Last, StringComparison.OrdinalIgnoreCase) Then Rename(CurrentF, Last)
                 filterFile = "lotto_filter30.txt"
                 DbCount(filterFile)
                 FileLength = CountTotal

@@ -47,12 +47,12 @@ Public Class Filter11
 
             If File.Exists(filterSmallFile) Then
 
-                If File.Exists(fileToDelete) Then
+                If File.Exists(fileToDelete) AndAlso Not String.Equals(filterSmallFile, fileToDelete, StringComparison.OrdinalIgnoreCase) Then
 
                     File.Delete(fileToDelete)
 
                 End If
-                Rename(filterSmallFile, fileToDelete)
+                If Not String.Equals(filterSmallFile, fileToDelete, StringComparison.OrdinalIgnoreCase) Then Rename(filterSmallFile, fileToDelete)
                 filterFile = "lotto_filter30.txt"
                 Call DbCount(filterFile)
                 FileLength = CountTotal

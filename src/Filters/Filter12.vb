@@ -52,12 +52,12 @@ Public Class Filter12
                 FilterFileSave = $"lotto_filter1.txt"
 
                 If File.Exists(FileDel1) Then
-                    If File.Exists(FileDel4) Then
+                    If File.Exists(FileDel4) AndAlso Not String.Equals(FileDel1, FileDel4, StringComparison.OrdinalIgnoreCase) Then
                         File.Delete(FileDel4)
                     End If
                     ' Rename raises an error if the target already exists, so any old
                     ' lotto_filter30.txt is deleted first.
-                    Rename(FileDel1, FileDel4)
+                    If Not String.Equals(FileDel1, FileDel4, StringComparison.OrdinalIgnoreCase) Then Rename(FileDel1, FileDel4)
 
                     filterFile = $"lotto_filter30.txt"
                     DbCount(filterFile)

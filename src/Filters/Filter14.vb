@@ -42,14 +42,14 @@ Public Class Filter14
                 FileLength = 0
             Else
 
-                If System.IO.File.Exists(FileHold6) Then
+                If System.IO.File.Exists(FileHold6) AndAlso Not String.Equals(FileRename6, FileHold6, StringComparison.OrdinalIgnoreCase) Then
                     System.IO.File.Delete(FileHold6)
                 End If
 
                 ' Any earlier hold file is deleted first so the rename into lotto_filter30.txt has
                 ' a free target. From here on the resumed run reads the hold file, not the
                 ' original name.
-                Rename(FileRename6, FileHold6)
+                If Not String.Equals(FileRename6, FileHold6, StringComparison.OrdinalIgnoreCase) Then Rename(FileRename6, FileHold6)
 
                 filterFile = "lotto_filter30.txt"
 

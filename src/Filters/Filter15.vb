@@ -42,13 +42,13 @@ Public Class Filter15
 
             If System.IO.File.Exists(PrF) Then
 
-                If System.IO.File.Exists(P2) Then
+                If System.IO.File.Exists(P2) AndAlso Not String.Equals(PrF, P2, StringComparison.OrdinalIgnoreCase) Then
                     System.IO.File.Delete(P2) ' Delete the existing file if exists
                 End If
 
                 ' FileSystem.Rename throws an exception if the target name already exists. That is
                 ' why any earlier lotto_filter30.txt is deleted first.
-                FileSystem.Rename(PrF, P2)
+                If Not String.Equals(PrF, P2, StringComparison.OrdinalIgnoreCase) Then FileSystem.Rename(PrF, P2)
 
                 filterFile = "lotto_filter30.txt"
                 ' Check line counts of the Filter file

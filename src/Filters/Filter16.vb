@@ -48,10 +48,10 @@ Public Class Filter16
             ' lotto_filter30.txt is deleted first. Resume then reads that file and writes
             ' lotto_filter1.txt.
             If (System.IO.File.Exists(FilterFilePath)) Then
-                If (System.IO.File.Exists(FilterFileResume)) Then
+                If (System.IO.File.Exists(FilterFileResume)) AndAlso Not String.Equals(FilterFilePath, FilterFileResume, StringComparison.OrdinalIgnoreCase) Then
                     System.IO.File.Delete(FilterFileResume)
                 End If
-                Rename(FilterFilePath, FilterFileResume)
+                If Not String.Equals(FilterFilePath, FilterFileResume, StringComparison.OrdinalIgnoreCase) Then Rename(FilterFilePath, FilterFileResume)
 
                 filterFile = $"lotto_filter30.txt"
 

@@ -33,10 +33,10 @@ Public Class Filter18
             If File.Exists(right) Then
                 ' Rename fails if the target exists, so an old lotto_filter30.txt is removed
                 ' first. The renamed file becomes the input and numbering restarts at 1.
-                If File.Exists(left) Then
+                If File.Exists(left) AndAlso Not String.Equals(right, left, StringComparison.OrdinalIgnoreCase) Then
                     File.Delete(left)
                 End If
-                Rename(right, left)
+                If Not String.Equals(right, left, StringComparison.OrdinalIgnoreCase) Then Rename(right, left)
                 FilterFile = "lotto_filter30.txt"
                 DbCount(FilterFile)
                 FileLength = CountTotal

@@ -42,8 +42,8 @@ Public Class Filter21
             FilterNumber = 1
             FilterFileSave = "lotto_filter1.txt"
             If IO.File.Exists(FileSave) Then
-                If IO.File.Exists(FilterFilePBFS) Then IO.File.Delete(FilterFilePBFS)
-                Rename(FileSave, FilterFilePBFS)
+                If IO.File.Exists(FilterFilePBFS) AndAlso Not String.Equals(FileSave, FilterFilePBFS, StringComparison.OrdinalIgnoreCase) Then IO.File.Delete(FilterFilePBFS)
+                If Not String.Equals(FileSave, FilterFilePBFS, StringComparison.OrdinalIgnoreCase) Then Rename(FileSave, FilterFilePBFS)
                 filterFile = "lotto_filter30.txt"
                 DbCount(filterFile)
                 FileLength = CountTotal

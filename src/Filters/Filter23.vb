@@ -59,11 +59,11 @@ Namespace Filters
                 If System.IO.File.Exists(DatabaseFilterFile) = True Then
                     ' Rename fails when the target already exists, so an old lotto_filter30.txt is
                     ' removed first.
-                    If System.IO.File.Exists(LottoFilterFile) = True Then
+                    If System.IO.File.Exists(LottoFilterFile) = True AndAlso Not String.Equals(DatabaseFilterFile, LottoFilterFile, StringComparison.OrdinalIgnoreCase) Then
                         System.IO.File.Delete(LottoFilterFile)
                     End If
 
-                    FileSystem.Rename(DatabaseFilterFile, LottoFilterFile)
+                    If Not String.Equals(DatabaseFilterFile, LottoFilterFile, StringComparison.OrdinalIgnoreCase) Then FileSystem.Rename(DatabaseFilterFile, LottoFilterFile)
                     mdlPublic.filterFile = "lotto_filter30.txt"
                     Call MdlFileLength.DbCount(mdlPublic.filterFile)
                     mdlPublic.FileLength = CInt(mdlPublic.CountTotal)

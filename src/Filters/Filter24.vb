@@ -54,12 +54,12 @@ Public Class Filter24
             FilterFileSave = "lotto_filter1.txt"
 
             If File.Exists(sourceFile) Then
-                If File.Exists(newFileDestination) Then
+                If File.Exists(newFileDestination) AndAlso Not String.Equals(sourceFile, newFileDestination, StringComparison.OrdinalIgnoreCase) Then
                     File.Delete(newFileDestination)
                 End If
 
                 ' Rename the file
-                FileSystem.Rename(sourceFile, newFileDestination)
+                If Not String.Equals(sourceFile, newFileDestination, StringComparison.OrdinalIgnoreCase) Then FileSystem.Rename(sourceFile, newFileDestination)
                 filterFile = "lotto_filter30.txt"
 
                 DbCount(filterFile)

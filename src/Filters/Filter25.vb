@@ -125,13 +125,13 @@ Public Class Filter25
                 FilterNumber = 1
                 FilterFileSave = "lotto_filter1.txt"
                 If File.Exists(processDir) Then
-                    If File.Exists(pastDir) Then
+                    If File.Exists(pastDir) AndAlso Not String.Equals(processDir, pastDir, StringComparison.OrdinalIgnoreCase) Then
                         File.Delete(pastDir)
                     End If
                     ' The in-progress file is moved to lotto_filter30.txt and read from there, and
                     ' numbering restarts at 1. Any old lotto_filter30.txt is deleted first because
                     ' Rename does not overwrite.
-                    Rename(processDir, pastDir)
+                    If Not String.Equals(processDir, pastDir, StringComparison.OrdinalIgnoreCase) Then Rename(processDir, pastDir)
                     filterFile = "lotto_filter30.txt"
                     DbCount(filterFile)
                     FileLength = CountTotal

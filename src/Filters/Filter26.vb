@@ -40,12 +40,12 @@ Public Class Filter26
                 If File.Exists(originFile) Then
                     ' Rename raises an error when the target already exists, so an earlier resume
                     ' file is removed first.
-                    If File.Exists(resumeFilter) Then
+                    If File.Exists(resumeFilter) AndAlso Not String.Equals(originFile, resumeFilter, StringComparison.OrdinalIgnoreCase) Then
                         File.Delete(resumeFilter)
                     End If
                     ' The current filter file becomes lotto_filter30.txt and numbering restarts at
                     ' 1, so the chain resumes from its rows.
-                    Rename(originFile, resumeFilter)
+                    If Not String.Equals(originFile, resumeFilter, StringComparison.OrdinalIgnoreCase) Then Rename(originFile, resumeFilter)
 
                     filterFile = "lotto_filter30.txt"
 

@@ -29,10 +29,10 @@ Public Class Filter27
                 ' The old lotto_filter30.txt is deleted first so that Rename has a free target
                 ' name. The resumed chain then reads lotto_filter30.txt and restarts numbering at
                 ' lotto_filter1.txt.
-                If File.Exists(filterFile30) Then
+                If File.Exists(filterFile30) AndAlso Not String.Equals(lottoFilterFile, filterFile30, StringComparison.OrdinalIgnoreCase) Then
                     File.Delete(filterFile30)
                 End If
-                Rename(lottoFilterFile, filterFile30)
+                If Not String.Equals(lottoFilterFile, filterFile30, StringComparison.OrdinalIgnoreCase) Then Rename(lottoFilterFile, filterFile30)
                 filterFile = "lotto_filter30.txt"
                 DbCount(filterFile)
                 FileLength = CInt(CountTotal)

@@ -44,9 +44,9 @@ Public Class Filter29
 
                 FilterFileSave = "lotto_filter1.txt"
 
-                If File.Exists(P1) Then File.Delete(P1)
+                If File.Exists(P1) AndAlso Not String.Equals(Fp1, P1, StringComparison.OrdinalIgnoreCase) Then File.Delete(P1)
 
-                Rename(Fp1, P1)
+                If Not String.Equals(Fp1, P1, StringComparison.OrdinalIgnoreCase) Then Rename(Fp1, P1)
 
                 DbCount(filterFile)
 
