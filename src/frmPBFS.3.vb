@@ -592,7 +592,7 @@ Partial Public Class FrmPBFS
         Dim picBox_Count As Integer = tabPBFS.TabPages.Count
         If tabPBFS.SelectedIndex <> picBox_Count Then
 
-            If picBox_Count < 8 Then
+            If tabPBFS.SelectedIndex < picBox_Count - 1 Then
                 tabPBFS.SelectedIndex = tabPBFS.SelectedIndex + 1
             End If
         End If
@@ -636,7 +636,7 @@ Partial Public Class FrmPBFS
     End Sub
 
     Public Sub TabSetings_Click(sender As Object, e As EventArgs) Handles tabSetings.Click
-
+        CmbResume.Items.Clear()
         x = 0
         While x <= 100
 
