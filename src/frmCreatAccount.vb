@@ -38,11 +38,11 @@ Public Class frmCreatAccount
                     ' Byte count, not character count: "é" is one character but two UTF-8 bytes.
                     request.ContentLength = byteArray.Length
 
-                    Using dataStream As Stream = request.GetRequestStream()
-                        dataStream.Write(byteArray, 0, byteArray.Length)
-                    End Using
-
                     Try
+                        Using dataStream As Stream = request.GetRequestStream()
+                            dataStream.Write(byteArray, 0, byteArray.Length)
+                        End Using
+
                         Using response As HttpWebResponse = DirectCast(request.GetResponse(), HttpWebResponse)
                             Using reader As New StreamReader(response.GetResponseStream())
                                 Dim json As JObject = JObject.Parse(reader.ReadToEnd())
