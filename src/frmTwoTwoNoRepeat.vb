@@ -12,6 +12,7 @@ Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 Public Class frmTwoTwoNoRepeat
     ' Initialize PrintDocument object
     Private WithEvents printDocument As New PrintDocument()
+    Private printRowIndex As Integer = 0
 
     ' Initialize PrintDialog object
     Private ReadOnly printDialog As New PrintDialog()
@@ -605,6 +606,7 @@ Public Class frmTwoTwoNoRepeat
                 printDocument.DocumentName = "PowerBall Filter System (Answers by Sets No Repeats)"
 
                 ' Start printing process
+                printRowIndex = 0
                 printDocument.Print()
             End If
         Finally
@@ -617,8 +619,8 @@ Public Class frmTwoTwoNoRepeat
         ' Mono's printer draws text in points: with the page in points scaled by 0.72, one unit
         ' stays 1/100 inch for text and shapes alike.
         e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
-        ' Everything is drawn on a single page because HasMorePages stays False. Rows below the
-        ' bottom margin fall off the page.
+        ' Rows that do not fit above the bottom margin continue on the next page, below the
+        ' column headers again.
         Dim font As New Font("Arial", 10)
         Dim brush As New SolidBrush(Color.Black)
 
@@ -646,6 +648,14 @@ Public Class frmTwoTwoNoRepeat
 
         ' Print rows and cells
         For Each row As DataGridViewRow In dgvMCABSNR.Rows
+            If row.Index < printRowIndex Then Continue For
+            If y + font.Height > bounds.Bottom AndAlso row.Index > printRowIndex Then
+                printRowIndex = row.Index
+                e.HasMorePages = True
+                font.Dispose()
+                brush.Dispose()
+                Exit Sub
+            End If
             For Each cell As DataGridViewCell In row.Cells
                 ' x advances only after a non-empty cell. An empty cell therefore takes no width,
                 ' and the cells after it are drawn further left than their columns.
@@ -658,6 +668,9 @@ Public Class frmTwoTwoNoRepeat
             y += font.Height
             x = bounds.Left
         Next row
+        printRowIndex = 0
+        font.Dispose()
+        brush.Dispose()
     End Sub
 
 End Class
