@@ -176,6 +176,8 @@ Public Class frmBetweenLastSetAnswers
                 yPos += 20 ' Move to the next line
             End If
         Next
+        printFont.Dispose()
+        printBrush.Dispose()
     End Sub
 
     Private Sub btnBLClose_Click(sender As Object, e As EventArgs) Handles btnBLClose.Click

@@ -6,6 +6,8 @@ Imports System.Text
 ''' lists each count with its average over the 29 filters.
 ''' </summary>
 Public Class frmGetAveragesAnswers
+    Private printRowIndex As Integer
+
     Private Sub frmGetAveragesAnswers_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Dictionary to store answers and their count for each filter
         Dim answersByFilter As New Dictionary(Of String, Dictionary(Of Int32, Int32))()
@@ -126,11 +128,11 @@ Public Class frmGetAveragesAnswers
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
         Dim printDocument As New PrintDocument()
-        ' The handler never sets HasMorePages, so all output goes onto one page.
         AddHandler printDocument.PrintPage, AddressOf PrintPageHandler
         Dim printDialog As New PrintDialog()
         printDialog.Document = printDocument
         If printDialog.ShowDialog() = DialogResult.OK Then
+            printRowIndex = 0
             printDocument.Print()
         End If
     End Sub
@@ -155,7 +157,12 @@ Public Class frmGetAveragesAnswers
 
         ' Print rows
         For Each row As DataGridViewRow In dgvGetAverageAnswer.Rows
-            If Not row.IsNewRow Then
+            If Not row.IsNewRow AndAlso row.Index >= printRowIndex Then
+                If yPos + 20 > e.MarginBounds.Bottom AndAlso yPos > e.MarginBounds.Top + 20 Then
+                    printRowIndex = row.Index
+                    e.HasMorePages = True
+                    Exit For
+                End If
                 xPos = e.MarginBounds.Left
                 For Each cell As DataGridViewCell In row.Cells
                     e.Graphics.DrawString(cell.Value?.ToString(), printFont, printBrush, xPos, yPos)

@@ -2,6 +2,8 @@ Imports System.Drawing.Printing
 Imports System.IO
 
 Public Class frmSetAnswersFailedCount
+    Private printRowIndex As Integer
+
 #Region "Form Load"
     Private Sub frmSetAnswersFailedCount_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         dgvFailedCount.Rows.Clear()
@@ -120,12 +122,13 @@ Public Class frmSetAnswersFailedCount
 
         If printDialog.ShowDialog() = DialogResult.OK Then
             ' Print the document
+            printRowIndex = 0
             printDoc.Print()
         End If
     End Sub
 
     ''' <summary>
-    ''' Draws every row on one page.
+    ''' Rows that do not fit above the bottom margin continue on the next page.
     ''' </summary>
     Private Sub PrintDataGridView(sender As Object, e As PrintPageEventArgs)
         ' Mono's printer draws text in points: with the page in points scaled by 0.72, one unit
@@ -143,7 +146,13 @@ Public Class frmSetAnswersFailedCount
 
         ' Print each row of data
         For Each row As DataGridViewRow In dgvFailedCount.Rows
-            If Not row.IsNewRow Then
+            If Not row.IsNewRow AndAlso row.Index >= printRowIndex Then
+                If yPos + font.Height > e.MarginBounds.Bottom AndAlso row.Index > printRowIndex Then
+                    printRowIndex = row.Index
+                    e.HasMorePages = True
+                    font.Dispose()
+                    Return
+                End If
                 Dim rowText As String = String.Join(" | ", row.Cells.OfType(Of DataGridViewCell)().Select(Function(cell) If(cell.Value IsNot Nothing, cell.Value.ToString(), "")))
                 e.Graphics.DrawString(rowText, font, Brushes.Black, xPos, yPos)
                 yPos += font.Height + 2
@@ -152,6 +161,7 @@ Public Class frmSetAnswersFailedCount
 
         ' Flag that there are no more pages
         e.HasMorePages = False
+        font.Dispose()
     End Sub
 
 #End Region
