@@ -19,6 +19,9 @@ Public Class EditWindowTests
             bands.txbHF.Text = "50" : bands.txbMF.Text = "30" : bands.txbLF.Text = "1"
             bands.txbLT.Text = "20" : bands.txbMT.Text = "45" : bands.txbHT.Text = "69"
             Answering(DialogResult.OK, Sub() bands.btnSaveAddNew.PerformClick())
+            ' An empty box is refused and the saved bands stay.
+            bands.txbHT.Text = ""
+            Answering(DialogResult.OK, Sub() bands.btnSaveAddNew.PerformClick())
         End Using
         Assert.Equal({"50,30,1,20,45,69"}, ReadData("Database/HighLow/high_low_values.txt"))
     End Sub
@@ -33,6 +36,7 @@ Public Class EditWindowTests
             For k = 0 To 4
                 boxes(k).Text = CStr(7 * (k + 1)) : codes(k).Text = CStr(k Mod 3)
             Next
+            boxes(0).Text = "07"   ' already padded: stays two digits
             Answering(DialogResult.OK, Sub() editor.btnAddRow.PerformClick())
         End Using
         Assert.Contains("07 00 14 01 21 02 28 00 35 01", ReadData("Database/HotCold/HotColdSave.txt"))

@@ -124,6 +124,23 @@ Public Class FilterTests
     End Sub
 
     <Fact>
+    Public Sub AResumeFromTheResumeListItselfReadsIt()
+        ' An earlier resume left lotto_filter30.txt; resuming from it again keeps and reads it.
+        RunChain({"01 02 03 04 05 06"}, False, {4, 11, 12})
+        WriteData("Database/Filters/lotto_filter30.txt", "05 07 11 13 17 06", "34 45 50 60 65 06")
+        Dim main = PB_Filter_System.My.Forms.FrmPBFS
+        main.Update_Check_numbers()
+        main.CmbResume.SelectedItem = main.CmbResume.Items.Cast(Of String)().First(Function(item) item.StartsWith("lotto_filter30 - "))
+        Click(main.btnSelectResume)
+        main.ChkFilter4.Checked = True
+        FilterNumber = 0
+        Answering(DialogResult.No, Sub() main.CmdStartm_Click(Nothing, EventArgs.Empty))
+        Assert.False(FilterResumeClicked)
+        Assert.Equal({"05 07 11 13 17 06"}, ReadData("Database/Filters/lotto_filter1.txt"))
+        Assert.Equal(2, ReadData("Database/Filters/lotto_filter30.txt").Length)
+    End Sub
+
+    <Fact>
     Public Sub TestModeScoresEachDrawingAgainstTheOneBeforeIt()
         ' Smart_List--(Test) holds the history itself: record n is drawing n, scored against the
         ' drawings from n + 1 on. Against itself the first would score 20 in filter 7, not 41.

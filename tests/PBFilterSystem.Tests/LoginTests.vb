@@ -138,6 +138,12 @@ Public Class LoginTests
         FillAccount(create, "bob", "secret123", "bob@example.com")
         Assert.True(create.IsDisposed)
         Assert.Equal("success", Accounts.Login(dataFolder, "bob", "secret123")("status").ToString())
+        ' With the service down the window says so.
+        server.Stop()
+        ClickLink(login.lnkCreateAccount)
+        create = PB_Filter_System.My.Forms.frmCreatAccount
+        Assert.StartsWith("Error occurred", Messages(DialogResult.OK, Sub() FillAccount(create, "carol", "secret123", "carol@example.com")).Single())
+        create.Close()
         ' The login form keeps its own boxes, now holding the new account's name and password.
         Assert.Contains(login.UsernameTextBox, login.Controls.Cast(Of Control)())
         Assert.Equal("bob", login.UsernameTextBox.Text)

@@ -170,6 +170,10 @@ Public Class MainWindowTests
         main.btnSelectResume.PerformClick()
         Assert.True(FilterResumeClicked)
         Assert.Equal("lotto_filter98.txt", GetFilterFileName("x"))
+        ' Each visit to the Settings tab lists each list once.
+        main.TabSetings_Click(Nothing, EventArgs.Empty)
+        main.TabSetings_Click(Nothing, EventArgs.Empty)
+        Assert.Equal(1, main.CmbResume.Items.Cast(Of String)().Count(Function(item) item = "lotto_filter98"))
         FilterResumeClicked = False
         main.chkBoxMD.Checked = False
         DeleteData(CheckList)

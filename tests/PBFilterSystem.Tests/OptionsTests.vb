@@ -165,6 +165,7 @@ Public Class OptionsTests
         Assert.Equal(3, rows.Count)
         Assert.StartsWith("2|1 2|3|2 3|", rows(0))
         Assert.StartsWith("1|8 2|3|2 3|", rows(2))
+        Assert.EndsWith("|24 25|3|25 26", rows(0))
         Answering(DialogResult.OK, Sub() t.btnSave.PerformClick())
         Assert.StartsWith("2 1 2 3 2 3 ", ReadData(Tm & "TwoTwo.txt")(0))
 
@@ -219,6 +220,16 @@ Public Class OptionsTests
 
         Answering(DialogResult.OK, Sub() o.btnAutoSA.PerformClick())   ' same drawing: up to date
         Assert.Equal(29, ReadData(Ans & "SAP.txt").Length)
+        ' The main window's own save keeps all 29 answers, a line each, in the next SAP file.
+        main.SaveFilteredResults()
+        Assert.Equal(Enumerable.Range(1, 29).Select(Function(n) $"{n:000} 07 14 21 28 35 09 12/14/2024"), ReadData(Ans & "SAP3.txt"))
+        Assert.Equal(58, ReadData(Ans & "SAP.txt").Length)
+        ' Checking one way of setting the scale unchecks the other, and leaves itself checked.
+        o.ckBoxAutoSetAnswersCycle.Checked = True
+        o.ckBoxAutoSetAnswersCount.Checked = True
+        Assert.False(o.ckBoxAutoSetAnswersCycle.Checked)
+        Assert.True(o.ckBoxAutoSetAnswersCount.Checked)
+        o.ckBoxAutoSetAnswersCount.Checked = False
         main.chkAll.Checked = False : main.chkBoxSL.Checked = False : main.tabPBFS.SelectedIndex = 0 : mdlPublic.AutoSetA = False
     End Sub
 
