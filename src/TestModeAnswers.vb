@@ -32,12 +32,12 @@ Public Class TestModeAnswers
     ''' <summary>
     ''' Prints the grid from its first row on the default printer.
     ''' </summary>
-    Private Sub BtnPrintTMA_Print(sender As Object, e As EventArgs) Handles btnPrintTMA.Click
+    Private Sub BtnPrintTMA_Click(sender As Object, e As EventArgs) Handles btnPrintTMA.Click
         mRow = 0
         newpage = True
         printDocument.Print()
     End Sub
-    Private Sub BtnPrintTMA_Click(sender As Object, e As PrintPageEventArgs) Handles printDocument.PrintPage
+    Private Sub PrintDocument_PrintPage(sender As Object, e As PrintPageEventArgs) Handles printDocument.PrintPage
         ' Mono's printer draws text in points: with the page in points scaled by 0.72, one unit
         ' stays 1/100 inch for text and shapes alike.
         e.Graphics.PageUnit = GraphicsUnit.Point : e.Graphics.ScaleTransform(0.72F, 0.72F)
