@@ -851,13 +851,13 @@ Public Class Filter21
                                     If Skip_Total = 8 Then sF = "08"
                                     If Skip_Total = 9 Then sF = "09"
                                     If Skip_Total > 9 Then sF = Skip_Total
-                                    Dim path67c51sAF1 As String = String.Format("{0}/Database/Previous/TestMode/Failed/Filter21.txt",
+                                    Dim failedLogPath As String = String.Format("{0}/Database/Previous/TestMode/Failed/Filter21.txt",
                                         My.Application.Info.DirectoryPath)
                                     ' The file is opened in append mode for every hit rule, so
                                     ' after the delete at the start it gathers every line of the
                                     ' run.
                                     Using filterDate As StreamWriter =
-                                    New StreamWriter(path67c51sAF1, True)
+                                    New StreamWriter(failedLogPath, True)
                                         ' The format is skip total, balls 1 to 5, then the rule
                                         ' number, e.g. "300 03 11 24 38 45 042".
                                         filterDate.Write(sF & " " & balls(1) & " " & balls(2) & " " & balls(3) & " " &
@@ -877,11 +877,11 @@ Public Class Filter21
                             If Skip_Total = 8 Then sF = "08"
                             If Skip_Total = 9 Then sF = "09"
                             If Skip_Total > 9 Then sF = Skip_Total
-                            Dim path67c51sAF As String = String.Format("{0}/Database/Previous/TestMode/Filter21.txt",
+                            Dim testModeLogPath As String = String.Format("{0}/Database/Previous/TestMode/Filter21.txt",
                                 My.Application.Info.DirectoryPath)
                             ' This log gets one line per combination, with no rule number.
                             Using filterDate As StreamWriter =
-                                New StreamWriter(path67c51sAF, True)
+                                New StreamWriter(testModeLogPath, True)
                                 filterDate.Write(sF & " " & balls(1) & " " & balls(2) & " " & balls(3) & " " &
                                     balls(4) & " " & balls(5) & vbNewLine)
                                 filterDate.Close()
@@ -1259,15 +1259,15 @@ Public Class Filter21
                         Dim iiii As Integer = CInt(SetAnswers.sAF21.Text)
                         iiii -= 1
                         SetAnswers.sAF21.Text = iiii
-                        Dim path67c51sAF44 As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database", "Answers", "sAf21.txt")
+                        Dim answerFilePath As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database", "Answers", "sAf21.txt")
                         ' The writer appends, so the old file is deleted first and ends up holding
                         ' a single value.
-                        If File.Exists(path67c51sAF44) Then
-                            File.Delete(path67c51sAF44)
+                        If File.Exists(answerFilePath) Then
+                            File.Delete(answerFilePath)
                         End If
-                        Dim path67c51sAF As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database", "Answers", "sAf21.txt")
+                        Dim newAnswerFilePath As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Database", "Answers", "sAf21.txt")
                         Using sAfDate As StreamWriter =
-                        New StreamWriter(path67c51sAF, True)
+                        New StreamWriter(newAnswerFilePath, True)
                             sAfDate.Write(iiii)
                         End Using
                         FrmPBFS.ChkFilter21.Checked = True
