@@ -84,9 +84,8 @@ Public Class PatternRecognition
             For f As Integer = 0 To data(0).Length - 1
                 Dim feature As Integer = f
                 For Each threshold In rows.Select(Function(r) data(r)(feature)).Distinct()
-                    Dim cut As Double = threshold
-                    Dim left = rows.Where(Function(r) data(r)(feature) <= cut).ToList()
-                    Dim right = rows.Where(Function(r) data(r)(feature) > cut).ToList()
+                    Dim left = rows.Where(Function(r) data(r)(feature) <= threshold).ToList()
+                    Dim right = rows.Where(Function(r) data(r)(feature) > threshold).ToList()
                     If left.Count = 0 OrElse right.Count = 0 Then Continue For
                     Dim score As Double = (left.Count * gini(left) + right.Count * gini(right)) / rows.Count
                     If score < bestScore Then

@@ -740,7 +740,7 @@ Partial Public Class FrmPBFS
 
         lblPerSecond.Text = $"Calculations Second: ({Start_Total})"
         ' Calculate remaining time; with no rate yet (Start_Total 0) it is 0.
-        Calculate_Total = If(Start_Total = 0, 0, CInt(Val(End_Total / Start_Total)))
+        Calculate_Total = If(Start_Total = 0, 0, CInt(End_Total / Start_Total))
         ' This is seconds left at the current rate. With a gap of 6000 and a rate of 200, the
         ' result is 30.
         Remain_Time = Calculate_Total

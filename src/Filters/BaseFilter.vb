@@ -292,12 +292,12 @@ Public MustInherit Class BaseFilter
                             For x = 1 To Checks
                                 If Save1(x) = False Then
                                     yF = Format(x, digits)
-                                    writer.Write(sF & " " & bit(1) & " " & bit(2) & " " & bit(3) & " " & bit(4) & " " & bit(5) & " " & yF & Chr(13) & Chr(10))
+                                    writer.Write(sF & " " & bit(1) & " " & bit(2) & " " & bit(3) & " " & bit(4) & " " & bit(5) & " " & yF & vbCrLf)
                                 End If
                             Next
                         End Using
                         Using writer As New StreamWriter(testModeLog, True)
-                            writer.Write(sF & " " & bit(1) & " " & bit(2) & " " & bit(3) & " " & bit(4) & " " & bit(5) & Chr(13) & Chr(10))
+                            writer.Write(sF & " " & bit(1) & " " & bit(2) & " " & bit(3) & " " & bit(4) & " " & bit(5) & vbCrLf)
                         End Using
                     End If
 

@@ -194,7 +194,7 @@ OrElse (Odd = 5 AndAlso Even = 0) OrElse (Odd = 0 AndAlso Even = 5) OrElse (Odd 
                             Skip_Total += 1
                         End If
                         If Save1(1) = False Then
-                            Console.WriteLine("Fail | Filter 18: " & CStr(1))
+                            Console.WriteLine("Fail | Filter 18: 1")
                         End If
                         ' Display Error List.
                         Console.WriteLine("Odd | Even | Filter 18: " & CStr(Odd) & " | " & CStr(Even))

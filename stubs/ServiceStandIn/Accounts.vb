@@ -139,7 +139,7 @@ Public Class Accounts
         Dim file As String = Path.Combine(dataFolder, "accounts.txt")
         If Not IO.File.Exists(file) Then Return New List(Of Account)
         Return IO.File.ReadAllLines(file).
-            Select(Function(line) line.Split(Convert.ToChar(vbTab))).
+            Select(Function(line) line.Split(ControlChars.Tab)).
             Where(Function(f) f.Length = 5).
             Select(Function(f) New Account With {.Username = f(0), .Email = f(1), .Salt = f(2), .Hash = f(3), .Paid = f(4) = "True"}).
             ToList()
@@ -152,7 +152,7 @@ Public Class Accounts
     Private Shared Function ReadTokens(dataFolder As String) As List(Of String())
         Dim file As String = Path.Combine(dataFolder, "reset_tokens.txt")
         If Not IO.File.Exists(file) Then Return New List(Of String())
-        Return IO.File.ReadAllLines(file).Select(Function(line) line.Split(Convert.ToChar(vbTab))).Where(Function(f) f.Length = 2).ToList()
+        Return IO.File.ReadAllLines(file).Select(Function(line) line.Split(ControlChars.Tab)).Where(Function(f) f.Length = 2).ToList()
     End Function
 
     Private Shared Function HashPassword(salt As String, password As String) As String
