@@ -1,5 +1,5 @@
 ''' <summary>
-''' Answer data (issue #5): the answer ranges of Set Answers, the all-filter test-mode answers
+''' Answer data: the answer ranges of Set Answers, the all-filter test-mode answers
 ''' (TestModeAnswersAll, AllTestMode.txt) and Last15's second pass over the Top drawings file.
 ''' </summary>
 Public Class AnswerDataTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The main window's buttons of issue #6: create master database, defaults, check results (start,
+''' The main window's buttons: create master database, defaults, check results (start,
 ''' view, close), prize chart and select resume, clicked on the shown window.
 ''' </summary>
 Public Class MainWindowTests
