@@ -636,6 +636,7 @@ Partial Public Class FrmPBFS
     End Sub
 
     Public Sub TabSetings_Click(sender As Object, e As EventArgs) Handles tabSetings.Click
+
         CmbResume.Items.Clear()
         x = 0
         While x <= 100
