@@ -247,13 +247,12 @@ Public Class AutoChangeAnswersCode
 
         z = 1
 
-        ' z follows y as z = y + 1 for draws 1 to 28, so draw 1 is checked under slot 2 and draw
-        ' 28 under slot 29. From draw 29 on z stays at 30, no slot branch runs and the scan below
-        ' records nothing.
+        ' Every draw y is checked under each of the 29 slots.
         For y = 1 To CountTotalPrevious
-            ' i counts the draws matching the current key and starts again at 0 for each draw y.
+            ' i counts the draws matching draw y's keys in all 29 slots and starts again at 0 for
+            ' each draw y.
             i = 0
-            If z <= 29 Then z = z + 1
+            For z = 1 To 29
             ' The key is text, not a sum: Val gives numbers and & joins them, so answer 12 with
             ' ball 5 gives "125". Each pN is written only at index N, so pN needs an upper bound
             ' of at least N.
@@ -289,13 +288,13 @@ Public Class AutoChangeAnswersCode
 
 #Region "Check Procedure"
 
-            ' Scans every draw for the key that draw y produced in slot z. For z from 2 to 29 draw
-            ' y matches its own key, so i is at least 1 after the scan.
+            ' Scans every draw for the key that draw y produced in slot z. Draw y matches its own
+            ' key, so i is at least 1 after the scan.
             For x = 1 To CountTotalPrevious
-                If z = 1 AndAlso Val(A1(x)) & Val(Ab2(x)) = p1(z) Then
+                If z = 1 AndAlso Val(A1(x)) & Val(Ab1(x)) = p1(z) Then
                     i = i + 1
-                    asCount1 = Ab2(x)
-                    pac1(x) = Ab2(x)
+                    asCount1 = Ab1(x)
+                    pac1(x) = Ab1(x)
                 End If
                 ' pacN is written only at the indexes of matching draws, and other entries keep
                 ' what they held before. asCountN ends up holding the ball of the last matching
@@ -442,6 +441,7 @@ Public Class AutoChangeAnswersCode
                 End If
             Next
 #End Region
+            Next z
 
         Next
 

@@ -127,6 +127,19 @@ Public Class AnswerDataTests
     End Sub
 
     <Fact>
+    Public Sub StartUpAnswerStatsPairEveryDrawInEverySlot()
+        LayOutTestModeLogs()
+        WriteData("Database/Previous/TestMode/Filter1.txt", Enumerable.Range(1, 30).Select(Function(n) $"{n} {n + 1:00} 02 03 04 05").ToArray())
+        CountTotalPrevious = 30
+        Array.Clear(pac1, 0, pac1.Length)
+        Stats_Updated = False
+        Answering(DialogResult.OK, Sub() Call New SetAnswersStatsCode().db())
+
+        ' Slot 1 and the draws from 29 on are checked too: each draw records its own answer.
+        Assert.Equal({"1", "29", "30"}, {pac1(1), pac1(29), pac1(30)})
+    End Sub
+
+    <Fact>
     Public Sub SecondPassFillsTheTopArraysFromTheTopFile()
         WriteData("Database/PB_Drawings_Compare_Top.txt",
                   "05 12 23 34 45 07 02 150 Million 01/03/2024",
