@@ -1013,37 +1013,37 @@ B5:
 
     ''' <summary>
     ''' The pair is checked in the four adjacent field positions (1-2, 2-3, 3-4, 4-5) independently.
-    ''' Each count is indexed by xp alone, so per position only the first yp found with a given xp
-    ''' is appended. xpc1 to xpc4 are ByRef and extend the caller's list lengths.
+    ''' Each count is indexed by the pair (xp * 100 + yp), so per position every pair found is
+    ''' appended once. xpc1 to xpc4 are ByRef and extend the caller's list lengths.
     ''' </summary>
     Private Sub UpdatePairCounts(ByVal xp As Integer, ByVal yp As Integer, ByVal currentStatsPairs As String(), ByRef xpc1 As Integer, ByRef xpc2 As Integer, ByRef xpc3 As Integer, ByRef xpc4 As Integer)
         If Val(currentStatsPairs(1)) = xp AndAlso Val(currentStatsPairs(2)) = yp Then
-            PairFirstTwoCount(xp) += 1
-            If PairFirstTwoCount(xp) = 1 Then
+            PairFirstTwoCount(xp * 100 + yp) += 1
+            If PairFirstTwoCount(xp * 100 + yp) = 1 Then
                 xpc1 += 1
                 PairFirstTwo(xpc1) = $"{xp} {yp}"
             End If
         End If
 
         If Val(currentStatsPairs(2)) = xp AndAlso Val(currentStatsPairs(3)) = yp Then
-            PairSecondTwoCount(xp) += 1
-            If PairSecondTwoCount(xp) = 1 Then
+            PairSecondTwoCount(xp * 100 + yp) += 1
+            If PairSecondTwoCount(xp * 100 + yp) = 1 Then
                 xpc2 += 1
                 PairSecondTwo(xpc2) = $"{xp} {yp}"
             End If
         End If
 
         If Val(currentStatsPairs(3)) = xp AndAlso Val(currentStatsPairs(4)) = yp Then
-            PairThirdTwoCount(xp) += 1
-            If PairThirdTwoCount(xp) = 1 Then
+            PairThirdTwoCount(xp * 100 + yp) += 1
+            If PairThirdTwoCount(xp * 100 + yp) = 1 Then
                 xpc3 += 1
                 PairThirdTwo(xpc3) = $"{xp} {yp}"
             End If
         End If
 
         If Val(currentStatsPairs(4)) = xp AndAlso Val(currentStatsPairs(5)) = yp Then
-            PairForthTwoCount(xp) += 1
-            If PairForthTwoCount(xp) = 1 Then
+            PairForthTwoCount(xp * 100 + yp) += 1
+            If PairForthTwoCount(xp * 100 + yp) = 1 Then
                 xpc4 += 1
                 PairForthTwo(xpc4) = $"{xp} {yp}"
             End If

@@ -31,6 +31,24 @@ Public Class StatsTests
         Dim between = Function(n As Integer, k As Integer) CStr(main.DgvAverages.Rows(n - 1).Cells(k).Value)
         Assert.Equal({"1", "3", "1", "2", "1", "2", "3"}, {between(5, 1), between(7, 1), between(12, 2), between(13, 2), between(23, 3), between(24, 3), between(25, 3)})
     End Sub
+
+    <Fact>
+    Public Sub PairsListEveryPairOfNeighboursOnce()
+        WriteData("Database/PB_Drawings_Compare.txt", History.Concat({History(0)}).ToArray())
+        WriteData("Database/Login/checkbox_states.txt", "chkShowSplashScreen:False", "chkEnableCount:False", "chkEnableBetweenLast:False",
+                  "chkEnableBetweenAverage:False", "chkEnableProbability:False", "chkEnableProbabilityPval:False", "chkEnableHotCold:False",
+                  "chkEnablePairs:True", "chkEnableFrequency:False", "chkEnableHistory:False", "cmbLoadingImage:Loading Ball")
+        TabStats_Updated = False
+        For Each counts In {PairFirstTwoCount, PairSecondTwoCount, PairThirdTwoCount, PairForthTwoCount}
+            Array.Clear(counts, 0, counts.Length)
+        Next
+        PB_Filter_System.My.Forms.FrmPBFS.Dispose()
+        Dim main = PB_Filter_System.My.Forms.FrmPBFS
+        Call New Stats().GetUpdateStats()
+
+        ' 5 12 and 5 13 share their first number; 5 12 stands twice.
+        Assert.Equal({"5 12", "5 13", "7 12"}, main.DgvPairs.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+    End Sub
 End Class
 
 Public Class HotColdNeutralStatsTests
