@@ -166,15 +166,16 @@ Public Class PrintTickets
     End Sub
 
     ''' <summary>
-    ''' The six multi-draw boxes form a single choice. Each handler sets its own flag, then unchecks
-    ''' the other five and zeroes their flags, so at most one stays checked. Unchecking a box that
-    ''' was checked raises that box's handler from inside this one.
+    ''' The six multi-draw boxes form a single choice. Each handler sets its own flag; a checked box
+    ''' then unchecks the other five and zeroes their flags, so at most one stays checked. Unchecking
+    ''' a box that was checked raises that box's handler, which only clears its own flag.
     ''' </summary>
     Private Sub CkbMD10_CheckedChanged(sender As Object, e As EventArgs) Handles CkbMD10.CheckedChanged
         If CkbMD10.Checked = True Then
             _pbPrintNumbersMd(5) = 1
         Else
             _pbPrintNumbersMd(5) = 0
+            Exit Sub
         End If
 
         CkbMD4.CheckState = CheckState.Unchecked
@@ -197,6 +198,7 @@ Public Class PrintTickets
             _pbPrintNumbersMd(6) = 1
         Else
             _pbPrintNumbersMd(6) = 0
+            Exit Sub
         End If
 
         CkbMD4.CheckState = CheckState.Unchecked
@@ -219,6 +221,7 @@ Public Class PrintTickets
             _pbPrintNumbersMd(1) = 1
         Else
             _pbPrintNumbersMd(1) = 0
+            Exit Sub
         End If
 
         CkbMD4.CheckState = CheckState.Unchecked
@@ -241,6 +244,7 @@ Public Class PrintTickets
             _pbPrintNumbersMd(2) = 1
         Else
             _pbPrintNumbersMd(2) = 0
+            Exit Sub
         End If
 
         CkbMD2.CheckState = CheckState.Unchecked
@@ -263,6 +267,7 @@ Public Class PrintTickets
             _pbPrintNumbersMd(3) = 1
         Else
             _pbPrintNumbersMd(3) = 0
+            Exit Sub
         End If
 
         CkbMD4.CheckState = CheckState.Unchecked
@@ -285,6 +290,7 @@ Public Class PrintTickets
             _pbPrintNumbersMd(4) = 1
         Else
             _pbPrintNumbersMd(4) = 0
+            Exit Sub
         End If
 
         CkbMD4.CheckState = CheckState.Unchecked

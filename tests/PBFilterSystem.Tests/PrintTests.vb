@@ -76,6 +76,10 @@ Public Class PrintTests
             Assert.True(Marked(pages(0), 360, 218))
             Assert.False(Ball(pages(0), 0, 1))
             Assert.True(Ball(pages(0), 1, 6))
+            ' Another multi-draw box takes over from the checked one.
+            form.CkbMD2.Checked = True
+            Assert.False(form.CkbMD4.Checked)
+            Assert.True(Marked(PrintPages(document)(0), 200 + 40 + 30, 940))
         End Using
     End Sub
 
