@@ -639,8 +639,8 @@ Partial Public Class frmPBFS
         answer = PadNumber(answer)
         ' Save individual results to file
         Dim filePath = $"{My.Application.Info.DirectoryPath}/Database/Answers/{FilterFileSAP}"
-        Using Streamsaf As New StreamWriter(filePath, False)
-            Streamsaf.Write($"{answer} {lblWb1.Text} {lblWb2.Text} {lblWb3.Text} {lblWb4.Text} {lblWb5.Text} {lblPb.Text} {lblDd.Text}")
+        Using Streamsaf As New StreamWriter(filePath, True)
+            Streamsaf.WriteLine($"{answer} {lblWb1.Text} {lblWb2.Text} {lblWb3.Text} {lblWb4.Text} {lblWb5.Text} {lblPb.Text} {lblDd.Text}")
             Streamsaf.Close()
         End Using
 
