@@ -77,7 +77,7 @@ Public Class ForgotPassword
         Using message As New MailMessage(senderEmail, email, subject, body)
             message.IsBodyHtml = False
             ' Configure your SMTP client and send the email
-            Using smtpClient As New SmtpClient("app.example", 465)
+            Using smtpClient As New SmtpClient("app.example", 587)
                 smtpClient.Credentials = New Net.NetworkCredential("noreply@app.example", "<SMTP_PASSWORD>")
                 smtpClient.EnableSsl = True
                 smtpClient.Send(message)
