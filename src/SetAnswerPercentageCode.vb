@@ -55,11 +55,10 @@ Public Class SetAnswerPercentageCode
                 ' sARc(z) gains one entry for each sAR(z) entry, so index i names the same pair in
                 ' both.
                 If i < sARc(z).Count AndAlso sARc(z)(i) > 0 Then
-                    ' The divisor is the number of kept pairs across all 28 columns, so each
-                    ' column sums to well under 100%. For example, 5 / 200 = 2.5, which Math.Round
-                    ' takes to the even value, 2. When totalPairs is 0 no count exists, so this
-                    ' line is never reached.
-                    Dim percentage As Double = Math.Round((CDbl(sARc(z)(i)) / totalPairs) * 100)
+                    ' The divisor is the number of lines the two files share, the lines the
+                    ' count was taken over. For example, 5 / 200 = 2.5, which Math.Round takes to
+                    ' the even value, 2.
+                    Dim percentage As Double = Math.Round((CDbl(sARc(z)(i)) / Math.Min(sARz(z).Count, sARz(z + 1).Count)) * 100)
                     sARp(z).Add(percentage)
                 Else
                     sARp(z).Add("0")
@@ -110,20 +109,13 @@ Public Class SetAnswerPercentageCode
                         FirstPairNumber(pairIndex) = sl1
                         SecondPairNumber(pairIndex) = sl2
 
-                        ' The count adds how often sl1 appears in the first file to how often sl2
-                        ' appears in the second, not how often the two appear together. For
-                        ' example, 3 matches plus 4 matches gives 7.
+                        ' The count is how many lines hold sl1 in the first file and sl2 in the
+                        ' second on the same line.
                         c = 0
-                        For Each item In filterData(pairIndex)
-                            Dim numVal As Double
-                            If Double.TryParse(item, numVal) AndAlso numVal = sl1 Then
-                                c += 1
-                            End If
-                        Next
-
-                        For Each item In filterData(pairIndex + 1)
-                            Dim numVal As Double
-                            If Double.TryParse(item, numVal) AndAlso numVal = sl2 Then
+                        For k = 0 To Math.Min(filterData(pairIndex).Count, filterData(pairIndex + 1).Count) - 1
+                            Dim numVal As Double, numVal2 As Double
+                            If Double.TryParse(filterData(pairIndex)(k), numVal) AndAlso numVal = sl1 AndAlso
+                                Double.TryParse(filterData(pairIndex + 1)(k), numVal2) AndAlso numVal2 = sl2 Then
                                 c += 1
                             End If
                         Next

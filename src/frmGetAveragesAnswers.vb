@@ -69,11 +69,11 @@ Public Class frmGetAveragesAnswers
 
             ' Populate DataGridView with sorted data
             dgvGetAverageAnswer.Rows.Clear()
-            ' The divisor is always 29, however many files exist. For example, a count of 10 gives
-            ' 10 / 29, shown as 0.34.
+            ' The average is the answer's count over all filters divided by 29, however many files
+            ' exist. For example, a total of 10 gives 10 / 29, shown as 0.34.
             For Each item In sortedData
                 ' Calculate the average
-                Dim average As Double = item.Count / 29.0
+                Dim average As Double = answersByFilter(item.Answer).Values.Sum() / 29.0
 
                 ' Add the row to the DataGridView
                 dgvGetAverageAnswer.Rows.Add(New Object() {item.Filter, item.Answer, item.Count, Math.Round(average, 2).ToString()})

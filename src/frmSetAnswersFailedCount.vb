@@ -32,15 +32,14 @@ Public Class frmSetAnswersFailedCount
                     Dim ans As Integer
                     If Integer.TryParse(line(0), ans) Then
                         ' A zero after position 1 is skipped but still advances the position. A
-                        ' zero at position 1 matches no pair, so it is counted for filter 1.
+                        ' zero at position 1 is below its minimum, so it is counted for filter 1.
                         If ctr <> 1 AndAlso ans = 0 Then
                             ctr = If(ctr = 29, 1, ctr + 1) : Continue While
                         End If
-                        ' An answer is counted only when it lies outside every one of the 29
-                        ' min/max pairs, not just the pair for its own position. For example, 6
-                        ' matches no pair and is counted, while 12 matches the fourth pair and is
-                        ' not.
-                        If Not SPss.Zip(SPos, Function(min, max) ans >= min AndAlso ans <= max).Any(Function(valid) valid) Then
+                        ' An answer is counted when it lies outside the min/max pair for its own
+                        ' position. For example, 12 at position 2 is counted, while 12 at position
+                        ' 4 is not.
+                        If ans < SPss(ctr - 1) OrElse ans > SPos(ctr - 1) Then
                             Dim key = (Filter:=ctr, Answer:=ans)
                             If failedCounts.ContainsKey(key) Then
                                 failedCounts(key) += 1

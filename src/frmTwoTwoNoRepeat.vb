@@ -286,10 +286,10 @@ Public Class frmTwoTwoNoRepeat
                     currentKey22(22) = Val(barray(22)) & Val(barray(23))
                     currentKey23(23) = Val(barray(23)) & Val(barray(24))
                     currentKey24(24) = Val(barray(24)) & Val(barray(25))
-                    currentKey25(25) = Val(barray(25)) & Val(barray(26))
                     currentKey25(25) = Val(barray(26)) & Val(barray(27))
                     currentKey25(25) = Val(barray(27)) & Val(barray(28))
                     currentKey25(25) = Val(barray(28)) & Val(barray(29))
+                    currentKey25(25) = Val(barray(25)) & Val(barray(26))
 
                     ' Built per line and shown next to that line's count in the grid.
                     pairText1(i) = Val(barray(1)) & " " & Val(barray(2))
@@ -316,14 +316,13 @@ Public Class frmTwoTwoNoRepeat
                     pairText22(i) = Val(barray(22)) & " " & Val(barray(23))
                     pairText23(i) = Val(barray(23)) & " " & Val(barray(24))
                     pairText24(i) = Val(barray(24)) & " " & Val(barray(25))
-                    pairText25(i) = Val(barray(25)) & " " & Val(barray(26))
                     pairText25(i) = Val(barray(26)) & " " & Val(barray(27))
                     pairText25(i) = Val(barray(27)) & " " & Val(barray(28))
                     pairText25(i) = Val(barray(28)) & " " & Val(barray(29))
+                    pairText25(i) = Val(barray(25)) & " " & Val(barray(26))
 
-                    ' Compares line i against every stored line, including itself. For pairs 1 to
-                    ' 24 a line always matches its own key, so a count of 1 means no other line
-                    ' shares that pair. This loop runs Count times for each of Count lines.
+                    ' Compares line i against every stored line, including itself. A line always
+                    ' matches its own key, so a count of 1 means no other line shares that pair. This loop runs Count times for each of Count lines.
                     For x = 1 To Count
                         If lineKey1(x) = currentKey1(1) Then
                             matchCount1(i) += 1
@@ -459,7 +458,7 @@ Public Class frmTwoTwoNoRepeat
                     With dgvMCABSNR
                         .ColumnHeadersDefaultCellStyle.Font = New Font("Arial", 10, FontStyle.Bold)
 
-                        .ColumnCount = 46
+                        .ColumnCount = 50
 
                         ' Columns alternate in the order of the row array below. Even indexes take
                         ' a matchCount value and odd indexes take a pairText value.
@@ -495,28 +494,31 @@ Public Class frmTwoTwoNoRepeat
                         .Columns(29).Name = "Answers: "
                         .Columns(30).Name = "Filters: (16-17)"
                         .Columns(31).Name = "Answers: "
-                        .Columns(32).Name = "Filters: (19-20)"
+                        .Columns(32).Name = "Filters: (17-18)"
                         .Columns(33).Name = "Answers: "
-                        .Columns(34).Name = "Filters: (20-21)"
+                        .Columns(34).Name = "Filters: (18-19)"
                         .Columns(35).Name = "Answers: "
-                        .Columns(36).Name = "Filters: (21-22)"
+                        .Columns(36).Name = "Filters: (19-20)"
                         .Columns(37).Name = "Answers: "
-                        .Columns(38).Name = "Filters: (22-23)"
+                        .Columns(38).Name = "Filters: (20-21)"
                         .Columns(39).Name = "Answers: "
-                        .Columns(40).Name = "Filters: (26-27)"
+                        .Columns(40).Name = "Filters: (21-22)"
                         .Columns(41).Name = "Answers: "
-                        .Columns(42).Name = "Filters: (27-28)"
+                        .Columns(42).Name = "Filters: (22-23)"
                         .Columns(43).Name = "Answers: "
-                        .Columns(44).Name = "Filters: (28-29)"
+                        .Columns(44).Name = "Filters: (23-24)"
                         .Columns(45).Name = "Answers: "
+                        .Columns(46).Name = "Filters: (24-25)"
+                        .Columns(47).Name = "Answers: "
+                        .Columns(48).Name = "Filters: (25-26)"
+                        .Columns(49).Name = "Answers: "
 
 
                         ' Add a row of data
                         Dim row As String() = New String() {matchCount1(i), pairText1(i), matchCount2(i), pairText2(i), matchCount3(i), pairText3(i), matchCount4(i), pairText4(i), matchCount5(i), pairText5(i), matchCount6(i), pairText6(i), matchCount7(i), pairText7(i), matchCount8(i), pairText8(i), matchCount9(i), pairText9(i), matchCount10(i), pairText10(i), matchCount11(i), pairText11(i), matchCount12(i), pairText12(i), matchCount13(i), pairText13(i), matchCount14(i), pairText14(i), matchCount15(i), pairText15(i), matchCount16(i), pairText16(i), matchCount17(i), pairText17(i), matchCount18(i), pairText18(i), matchCount19(i), pairText19(i), matchCount20(i), pairText20(i), matchCount21(i), pairText21(i), matchCount22(i), pairText22(i), matchCount23(i), pairText23(i), matchCount24(i), pairText24(i), matchCount25(i), pairText25(i)}
                         ' One grid row is added per source line, in file order. Rows are never
                         ' cleared in this method, so each call to da appends another full set.
-                        ' Only the 46 columns' values: Windows drops the rest, Mono throws.
-                        dgvMCABSNR.Rows.Add(row.Take(.ColumnCount).ToArray())
+                        dgvMCABSNR.Rows.Add(row)
 
                     End With
                 End While

@@ -88,8 +88,9 @@ Public Class OptionsTests
         Assert.Equal({"1|5|2", "1|7|1", "2|5|1", "2|9|1"}, Grid(PB_Filter_System.My.Forms.SetAnswersViewStats.dgvViewStats))
         Assert.Equal({"Filter,Answer,Count", "1,5,2"}, SavedAs(PB_Filter_System.My.Forms.SetAnswersViewStats.btnSave).Take(2))
         o.btnSetAnswersPer.PerformClick()
-        Assert.Equal({"1|5|2|0.07", "1|7|1|0.03", "2|5|1|0.03", "2|9|1|0.03"}, Grid(PB_Filter_System.My.Forms.frmGetAveragesAnswers.dgvGetAverageAnswer))
-        Assert.Equal({"Filter,Answer,Count,Average", "1,5,2,0.07"}, SavedAs(PB_Filter_System.My.Forms.frmGetAveragesAnswers.btnSave).Take(2))
+        ' Answer 5 occurs three times over both filters: 3 / 29 on each of its rows.
+        Assert.Equal({"1|5|2|0.1", "1|7|1|0.03", "2|5|1|0.1", "2|9|1|0.03"}, Grid(PB_Filter_System.My.Forms.frmGetAveragesAnswers.dgvGetAverageAnswer))
+        Assert.Equal({"Filter,Answer,Count,Average", "1,5,2,0.1"}, SavedAs(PB_Filter_System.My.Forms.frmGetAveragesAnswers.btnSave).Take(2))
         o.btnSABLV.PerformClick()
         Assert.Equal({"2|5|3|2|1", "1|7|1|1|1", "2|9|1|2|2"}, Grid(PB_Filter_System.My.Forms.frmBetweenLastSetAnswers.dgvBLSA))
         Assert.Equal({"Filter,Answer,Count,Last Seen,Gap", "2,5,3,2,1"}, SavedAs(PB_Filter_System.My.Forms.frmBetweenLastSetAnswers.btnSave).Take(2))
@@ -112,11 +113,12 @@ Public Class OptionsTests
         o.btnSARTp.PerformClick()
         Dim p = PB_Filter_System.My.Forms.frmSetAnswerPairsPercentage
         Assert.True(p.Visible)
-        Assert.StartsWith("1 2|4%|2 3|4%|", Grid(p.dgvSATp)(0))
+        ' Pair "1 2" stands on one of the two lines files 1 and 2 share.
+        Assert.StartsWith("1 2|50%|2 3|50%|", Grid(p.dgvSATp)(0))
         Answering(DialogResult.OK, Sub() p.btnSave.PerformClick())
         Dim saved = ReadData("Database/Other/PairsPercent.txt")
         Assert.StartsWith("Pairs: (1-2),Percent:,Pairs: (2-3)", saved(0))
-        Assert.StartsWith("1 2,4%,2 3,4%,", saved(1))
+        Assert.StartsWith("1 2,50%,2 3,50%,", saved(1))
         Assert.Equal(101, saved.Length)
     End Sub
 
@@ -130,8 +132,13 @@ Public Class OptionsTests
         o.btnSetAnswersFailedAll.PerformClick()
         Assert.Equal({"2|033 to 034|050|07|14|21|28|35|09|12/14/2024 $20|0"}, Grid(PB_Filter_System.My.Forms.frmSetAnswersAllFailed.DgvSetAnswersAllFailed))
         o.btnSAFailedCount.PerformClick()
-        Assert.Equal({"2|50|2"}, Grid(PB_Filter_System.My.Forms.frmSetAnswersFailedCount.dgvFailedCount))
-        Assert.Equal({"Filter,Answer,Failed Count", "2,50,2"}, SavedAs(PB_Filter_System.My.Forms.frmSetAnswersFailedCount.btnSave))
+        ' Each position holds to its own range: SAP.txt's 1 fails at positions 2 to 29 but 14 and 18.
+        Dim failed = Grid(PB_Filter_System.My.Forms.frmSetAnswersFailedCount.dgvFailedCount)
+        Assert.Equal(27, failed.Count)
+        Assert.Contains("2|50|2", failed)
+        Assert.Contains("4|1|1", failed)
+        Assert.DoesNotContain("14|1|1", failed)
+        Assert.Equal({"Filter,Answer,Failed Count"}.Concat(failed.Select(Function(r) r.Replace("|", ","))), SavedAs(PB_Filter_System.My.Forms.frmSetAnswersFailedCount.btnSave))
         o.btnSAFailedAverages.PerformClick()
         Dim fa = Grid(PB_Filter_System.My.Forms.frmSetAnswersFailedAverage.dgvFailedAverage)
         Assert.Equal(29, fa.Count)
@@ -174,6 +181,7 @@ Public Class OptionsTests
         Dim nrows = Grid(nr.dgvMCABSNR)
         Assert.Equal(3, nrows.Count)
         Assert.StartsWith("1|8 2|3|2 3|", nrows(2))
+        Assert.EndsWith("|24 25|3|25 26", nrows(0))
         Answering(DialogResult.OK, Sub() nr.btnSave.PerformClick())
         Assert.Equal(nrows(0).Replace("|", " ") & " ", ReadData(Tm & "TwoTwoNoRepeat.txt")(0))
         nr.Close()
