@@ -808,9 +808,9 @@ B5:
             ' instead of stopping the start.
             If LoadFilter1 = True AndAlso File.Exists(My.Application.Info.DirectoryPath & "\Database\Filters\Smart_List.txt") Then
                 ' Each line of Smart_List.txt is split on single spaces, and field j goes to
-                ' position j + 1. Only positions 1 to 6 exist, so a seventh field throws
-                ' KeyNotFoundException. Convert.ToInt32 throws on a non-numeric or empty field,
-                ' such as one produced by two spaces in a row.
+                ' position j + 1. Only positions 1 to 6 exist, so a seventh number throws
+                ' KeyNotFoundException. A non-numeric or empty field, such as a blank line or a
+                ' trailing space gives, is skipped.
                 Dim dataRows As String() = File.ReadAllLines(My.Application.Info.DirectoryPath & "\Database\Filters\Smart_List.txt")
                 Dim NumbersByPosition As New Dictionary(Of Integer, List(Of Integer))
                 For i As Integer = 1 To 6
@@ -819,7 +819,8 @@ B5:
                 For Each line As String In dataRows
                     Dim numbers As String() = line.Split(" "c)
                     For j = 0 To numbers.Length - 1
-                        NumbersByPosition(j + 1).Add(Convert.ToInt32(numbers(j)))
+                        Dim num As Integer
+                        If Integer.TryParse(numbers(j), num) Then NumbersByPosition(j + 1).Add(num)
                     Next
                 Next
                 Dim FrequencyByPosition As New Dictionary(Of Integer, Dictionary(Of Integer, Integer))

@@ -7,7 +7,7 @@ Public Class StatsTests
     <Fact>
     Public Sub StatsGridsHoldTheCountsOfTheHistory()
         WriteData("Database/PB_Drawings_Compare.txt", History)
-        WriteData("Database/Filters/Smart_List.txt", "05 12 23 34 45 10", "07 13 25 36 47 11")
+        WriteData("Database/Filters/Smart_List.txt", "05 12 23 34 45 10", "07 13 25 36 47 11 ", "")
         ' The saved options, every stage on but Pairs; the settings window's own boxes (the direct
         ' path, where no splash loaded them) say otherwise.
         WriteData("Database/Login/checkbox_states.txt", "chkShowSplashScreen:False", "chkEnableCount:True", "chkEnableBetweenLast:True",
@@ -26,6 +26,8 @@ Public Class StatsTests
         Dim counts = main.DgvCounts.Rows.Cast(Of DataGridViewRow)().First(Function(r) Val(r.Cells(0).Value) = 5)
         Assert.Equal(2, CInt(Val(counts.Cells(1).Value)))
         Assert.Equal(3, main.DgvHistory.Rows.Cast(Of DataGridViewRow)().Count(Function(r) r.Cells(0).Value IsNot Nothing))
+        ' A trailing space and a blank line in the smart list are skipped, not fatal.
+        Assert.Equal(1, CInt(CType(main.dgvFrequency.DataSource, DataTable).Rows(4)("Frequency_Pos1")))
         Assert.Empty(main.DgvPairs.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow))
         ' Between Last: row n, column WBk holds the first drawing with n at place k.
         Dim between = Function(n As Integer, k As Integer) CStr(main.DgvAverages.Rows(n - 1).Cells(k).Value)
