@@ -809,8 +809,8 @@ B5:
             If LoadFilter1 = True AndAlso File.Exists(My.Application.Info.DirectoryPath & "\Database\Filters\Smart_List.txt") Then
                 ' Each line of Smart_List.txt is split on single spaces, and field j goes to
                 ' position j + 1. Only positions 1 to 6 exist, so a seventh number throws
-                ' KeyNotFoundException. A non-numeric or empty field, such as a blank line or a
-                ' trailing space gives, is skipped.
+                ' KeyNotFoundException. A non-numeric or empty field, such as the one a blank
+                ' line or a trailing space gives, is skipped.
                 Dim dataRows As String() = File.ReadAllLines(My.Application.Info.DirectoryPath & "\Database\Filters\Smart_List.txt")
                 Dim NumbersByPosition As New Dictionary(Of Integer, List(Of Integer))
                 For i As Integer = 1 To 6

@@ -322,7 +322,8 @@ Public Class frmTwoTwoNoRepeat
                     pairText25(i) = Val(barray(25)) & " " & Val(barray(26))
 
                     ' Compares line i against every stored line, including itself. A line always
-                    ' matches its own key, so a count of 1 means no other line shares that pair. This loop runs Count times for each of Count lines.
+                    ' matches its own key, so a count of 1 means no other line shares that pair.
+                    ' This loop runs Count times for each of Count lines.
                     For x = 1 To Count
                         If lineKey1(x) = currentKey1(1) Then
                             matchCount1(i) += 1
